@@ -1,0 +1,111 @@
+Public Class frmSkuLookUp
+
+    ''' <summary>
+    ''' Set True only by OK, double-click or Enter with a row selected; getSelectedSku returns
+    ''' Nothing unless it is True.
+    ''' </summary>
+    Public blnOkClick As Boolean = False
+
+    Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
+        On Error GoTo errHandler
+
+        Dim sk As Collection ' collection of sku objects
+
+        Dim itemSku As clsProduct
+        Dim dpt As clsDepartment
+        Dim sdesc As String = ""
+        Dim iSkuNo, iDept As Integer
+
+        iSkuNo = 0
+        iDept = 0
+
+        ' Empty or non-numeric text leaves the value at 0.
+        If IsNumeric(txtSku.Text) Then
+            iSkuNo = Val(txtSku.Text)
+        End If
+        sdesc = Trim(txtDescription.Text)
+
+        If IsNumeric(txtDeptNo.Text) Then
+            iDept = Val(txtDeptNo.Text)
+        End If
+        sk = modLookUp.fnSearchSku(iSkuNo, sdesc, iDept)
+        ' A Nothing result disables OK but leaves the previous rows in the grid.
+        If sk Is Nothing Then
+            cmdOk.Enabled = False
+            Exit Sub
+        End If
+        Me.grdSkuLookup.Rows.Clear()
+        For Each itemSku In sk
+            dpt = New clsDepartment(itemSku.dept)
+            ' Values are positional and must follow the column order, including the hidden Dept
+            ' column.
+            grdSkuLookup.Rows.Add(itemSku.SkuNo, itemSku.longDesc, itemSku.dept, dpt.DeptName, itemSku.Cost, _
+                                 itemSku.RetailPrice, itemSku.SellingPrice, itemSku.UOM)
+
+        Next itemSku
+        ' An empty result makes Rows(0) raise an error, which jumps to errHandler.
+        grdSkuLookup.Rows(0).Selected = True
+        grdSkuLookup.Focus()
+        cmdOk.Enabled = True
+
+        Exit Sub
+errHandler:
+        frmError.showForm()
+    End Sub
+
+    ''' <summary>
+    ''' Load runs only on the first show, so a hidden and reshown form keeps its last search.
+    ''' </summary>
+    Private Sub frmSkuLookUp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        'initialize
+        blnOkClick = False
+        txtSku.Text = ""
+        txtDescription.Text = ""
+        txtDeptNo.Text = ""
+        txtDeptName.Text = ""
+        grdSkuLookup.Rows.Clear()
+        cmdOk.Enabled = False
+        LocalizeContainer(Me)
+        LocalizeGrid(grdSkuLookup)
+    End Sub
+    Public Function getSelectedSku() As clsProduct
+        Dim iSku As Integer
+        If blnOkClick = True Then
+            iSku = grdSkuLookup.CurrentRow.Cells(colSku.Index).Value
+            Return New clsProduct(iSku)
+        Else
+            getSelectedSku = Nothing
+        End If
+
+    End Function
+
+    Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
+        If grdSkuLookup.SelectedRows.Count > 0 Then
+            blnOkClick = True
+            ' Hide keeps the form and its rows alive so getSelectedSku can read them afterward.
+            Me.Hide()
+        End If
+
+    End Sub
+
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
+        blnOkClick = False
+        Me.Hide()
+
+    End Sub
+
+    Private Sub grdSkuLookup_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSkuLookup.CellDoubleClick
+        If grdSkuLookup.SelectedRows.Count > 0 Then
+            blnOkClick = True
+            Me.Hide()
+        End If
+    End Sub
+
+    Private Sub grdSkuLookup_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdSkuLookup.KeyDown
+        If (e.KeyCode = System.Windows.Forms.Keys.Enter And grdSkuLookup.SelectedRows.Count > 0) Then
+            blnOkClick = True
+            Me.Hide()
+            e.Handled = True
+        End If
+    End Sub
+End Class
