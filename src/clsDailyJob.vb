@@ -8,6 +8,9 @@ Public NotInheritable Class clsDailyJob
         Finished = 4
         Bypassed = 8
         Aborted = 16
+        Pending = Waiting
+        NotStarted = Waiting
+        Completed = Finished
     End Enum
 
     '    These are the jobs run from the store closure process
@@ -207,7 +210,7 @@ Public NotInheritable Class clsDailyJob
 
             ' Only sale and return line types are written; any other type is ignored.
             Select Case l_enmItemType
-                Case clsSale.eLineItemType.eg_Sales
+                Case clsSale.eLineItemType.Sales
                     l_dblQty = l_Rs.Fields(2).Value
                     l_dblAmount = l_Rs.Fields(3).Value
                     l_dblPromo_gain = l_Rs.Fields(4).Value
@@ -226,7 +229,7 @@ Public NotInheritable Class clsDailyJob
                                 & " and sku = " & l_intSkuId _
                                 & "  and wh = " & v_intWh
 
-                Case clsSale.eLineItemType.eg_Returns
+                Case clsSale.eLineItemType.Returns
                     Dim l_dblRetQty, l_dblRetAmount As Double
                     Dim l_dblRetPromo_gain, l_dblRetDiscount As Double
                     Dim l_dblRetCost, l_dblRetTax As Double

@@ -100,7 +100,7 @@ Public Class clsDrillDown
                 If SkuExists(lngSku) = True Then
 
                     sku = New frmSkuMaster
-                    sku.showForm(New clsProduct(lngSku))
+                    sku.showForm(New clsProduct(CInt(lngSku)))
                 End If
 
             Case eDrillForm.CycleCount

@@ -7,6 +7,13 @@ Public Class clsEgControl
 
     Private Const LABEL_OFFSET As Integer = 90
 
+    ' Report-column kinds of a field; only an amount (numeric) field is right-aligned.
+    Public Enum eControlTypes
+        Colour_Details = 6
+        Remarks_Entry = 7
+        Amount_Entry = enumControlType.ctlNumTextBox
+    End Enum
+
     Public objLabel As Label
     Public objControl As Object
     Public ControlType As enumControlType

@@ -7,7 +7,7 @@ Public Class clsGenReport
     ''' <summary>
     ''' report_no values for reports that this code refers to by name.
     ''' </summary>
-    Public Enum eStandardReport
+    Public Enum eReportTypes
         ' These constants correspond to report_no in the report_head table
         OrderList = 1
         InvTranList = 3
@@ -21,6 +21,13 @@ Public Class clsGenReport
         CycleCountWorksheet = 14
         AccountTranList = 15
         PromotionList = 20
+        PoFind = OrderList
+        StockLedger = InvTranList
+        SalesHistory = SaleList
+        PosSaleList = RegisterTranListSelf
+        RecvFind = ReceiptList
+        InvCountList = CycleCountList
+        Ledger = AccountTranList
 
         ' This enumeration is incomplete, valid values are there in the  report_head table
     End Enum

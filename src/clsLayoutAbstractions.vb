@@ -7,10 +7,10 @@ End Enum
 ''' Declaration order differs from numeric order; value 1 is unassigned.
 ''' </summary>
 Public Enum enumControlType
-    [ctlTextBox] = 2
+    [ctlDateTimePicker] = 2
     [ctlNumTextBox] = 3
-    [ctlCombo] = 4
+    [ctlDropDown] = 4
     [ctlCheckBox] = 5
-    [ctlForm] = 0
-    [ctlFrame] = -1
+    [ctlFormTitle] = 0
+    [ctlOthers] = -1
 End Enum

@@ -462,7 +462,7 @@ Public Class clsProduct
 
         strSql = "select count(*) from inventory " & _
                  " where sku = " & SKU & _
-                 "and avail_qty > 0"
+                 " and avail_qty > 0"
 
         rs = getRs(strSql, False)
         If rs(0).Value > 0 Then

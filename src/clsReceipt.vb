@@ -318,7 +318,7 @@ Public Class clsReceipt
 
             If rcptStatus = "C" And rcptOriginalStatus = "R" Then
                 'Complete the receipt
-                objAccTran = New clsAccountTran(clsAccountTranMaster.eTranCodes.MerchReceipt)
+                objAccTran = New clsAccountTran(AccountMaster.eAcctCodes.acctVendRcpt)
 
                 objAccTran.PartyId = VendorNo
                 objAccTran.XrefNo = receiptNo

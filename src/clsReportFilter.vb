@@ -19,6 +19,13 @@ Public Class clsReportFilter
         ctlGrid = -1
         SysVariable = 7
         ctlSortFrame = -2
+        ' Kinds that no report definition uses.
+        DateRange = 101
+        SelectNto1 = 102
+        SelectOne = 103
+        SelectSet = 104
+        Button = 105
+        Text = 106
     End Enum
     Public Enum eLookup
         PartyLookup = 1

@@ -212,12 +212,12 @@ Public Class clsSkuTransform
 
 
         Dim objAcctTran As clsAccountTran
-        ' Higher output cost books InventoryAdj, and lower books WriteOff. The amount is always
-        ' positive. In the example, 10 is booked as a WriteOff.
+        ' Higher output cost books a transform gain, and lower books a transform loss. The amount
+        ' is always positive. In the example, 10 is booked as a loss.
         If lngCostToXfmDetl > lngCostFromXfmDetl Then
-            objAcctTran = New clsAccountTran(clsAccountTran.eAcctTranCode.InventoryAdj)
+            objAcctTran = New clsAccountTran(AccountMaster.eAcctCodes.acctXfmGain)
         Else
-            objAcctTran = New clsAccountTran(clsAccountTran.eAcctTranCode.WriteOff)
+            objAcctTran = New clsAccountTran(AccountMaster.eAcctCodes.acctXfmLoss)
         End If
 
         objAcctTran.PartyId = -1

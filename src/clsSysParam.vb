@@ -115,6 +115,10 @@ Public Class clsSysParam
         AlphaNumeric = 1
         YesNo = 2
         DbEnum = 3
+        eNumber = Numeric
+        eString = AlphaNumeric
+        eYesNo = YesNo
+        eDropDownList = DbEnum
 
         DbEnumMask = 2097088
         EnumDivisor = 64

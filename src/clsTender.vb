@@ -160,12 +160,12 @@ Public Class clsTender
         If Not fnValidate() Then Return
 
         Select Case v_TranType
-            Case AccountMaster.eAccountType.Sale
+            Case AccountMaster.eAccountType.Credit
                 ' Sales post the internal amount, and both return types post it negated.
                 objRegister.PostTran(AccountTranNo, strInstrument, dblAmount, v_intAcctCode, intTenderType)
-            Case AccountMaster.eAccountType.ReturnNB
+            Case AccountMaster.eAccountType.Debit
                 objRegister.PostTran(AccountTranNo, strInstrument, -dblAmount, v_intAcctCode, intTenderType)
-            Case AccountMaster.eAccountType.ReturnWB
+            Case AccountMaster.eAccountType.Debit
                 objRegister.PostTran(AccountTranNo, strInstrument, -dblAmount, v_intAcctCode, intTenderType)
         End Select
 

@@ -138,7 +138,7 @@ Public Class clsVatTran
             objAccountTran = New clsAccountTran(clsVatTranMaster.getAcctCode(Me.TranCode))
             With objAccountTran
                 'The Master Account to which the Account Tran needs to posted here
-                .PartyId = clsPartyMaster.eIds.VatAccount
+                .PartyId = PARTY_GOVERNMENT
 
                 If objVatTranMaster.isMonitory Then
                     .Tenders = colTenders

@@ -437,7 +437,7 @@ L0:
         ' open.
         Call rv_global.StartTransaction()
 
-        objAcctPayable = New clsAccountTran(acc.eCodeEntryType.PMT_TO_VEND)
+        objAcctPayable = New clsAccountTran(AccountMaster.eAcctCodes.acctPayablePaid)
         objAcctPayable.PartyId = gobjParty.Party_Id
         objAcctPayable.Tenders = colTenders
 
@@ -494,13 +494,13 @@ L0:
         On Error GoTo L0
         Dim intAcctTranNo As Integer = Val(grdAcctTran.CurrentRow.Cells(colAcctTranNo.Index).Value)
         Dim intEntityNo As Integer = Val(grdAcctTran.CurrentRow.Cells(colEntityNo.Index).Value)
-        Dim objAcctTran As clsAccountTran = New clsAccountTran(intAcctTranNo)
+        Dim objAcctTran As clsAccountTran = New clsAccountTran(intAcctTranNo, True)
 
         ' Account code 5 zooms to the receipt numbered by the Entity # column; other rows open
         ' only when their account is an entry guide code.
         Select Case objAcctTran.Acct.AcctCode
             Case Is = 5
-                frmPoRecv.showFormEditExistingRcpt(New clsReceipt(intEntityNo))
+                frmPoRecv.showFormEditExistingRcpt(New clsReceipt(intEntityNo, True))
             Case Else
                 If objAcctTran.Acct.isEntryGuideCode Then
                     frmEntryGuide.showEntryGuide(objAcctTran)

@@ -398,7 +398,7 @@ L0:     frmError.showForm()
         Dim colForcedTrans As New Collection
         rv_global.StartTransaction()
         Dim i As Integer
-        Dim objAcctTran = New clsAccountTran(clsAccountTran.eTranTypes.ReceivedPayment)
+        Dim objAcctTran = New clsAccountTran(AccountMaster.eAcctCodes.acctReceivableRcvd)
 
         objAcctTran.PartyId = gobjParty.Party_Id
 

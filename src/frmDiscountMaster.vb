@@ -16,7 +16,7 @@ Public Class frmDiscountMaster
         On Error GoTo L0
         ' Any access right opens the screen. The list of actions on offer is then narrowed by the
         ' Edit and Delete rights in the Load handler.
-        If Not isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Any) Then
+        If Not rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Any) Then
             mesgHandler("You do not have Access Permissions to view this screen.", eMesgType.Blocking)
             Exit Sub
         End If
@@ -43,20 +43,20 @@ L0:
 
         ' enumMasterActions must be filled before SelectedIndex is set below, because that raises
         ' SelectedIndexChanged, which reads it.
-        enumMasterActions = getEnumerate(clsEnumList.eEnumList.MasterAction)
+        enumMasterActions = rv_global.getEnumerate(clsEnumList.eEnumList.MasterAction)
         cboAction.Items.Clear()
         ' View is always the first entry, so SelectedIndex 0 always starts the form in view state.
         cboAction.Items.Add(enumMasterActions.getValue(eFormState.statView))
-        If isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then
+        If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statNew))
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statEdit))
         End If
-        If isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Delete) Then
+        If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Delete) Then
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statDelete))
         End If
         ' This fires cboAction_SelectedIndexChanged, which runs subSetFormState for view.
         cboAction.SelectedIndex = 0
-        enumDiscountType = getEnumerate(clsEnumList.eEnumList.DiscountTypes)
+        enumDiscountType = rv_global.getEnumerate(clsEnumList.eEnumList.DiscountTypes)
         cboType.Items.Clear()
         cboType.Items.AddRange(enumDiscountType.getValueList)
         cboType.SelectedIndex = 0
@@ -322,7 +322,7 @@ L0:
             Return blnStatus
         End If
 
-        StartTransaction()
+        rv_global.StartTransaction()
         If intFormState = eFormState.statNew Then
             objDiscount = New clsDiscount
         Else
@@ -353,13 +353,13 @@ L0:
         End Select
         ' Commit is reached only if Save or Delete raised no error; any error jumps to L0, which
         ' rolls back.
-        CommitTransaction()
+        rv_global.CommitTransaction()
         ' Returning here keeps success from falling through into the rollback at L0.
         Return True
 
 L0:
         frmError.showForm()
-        RollbackTransaction()
+        rv_global.RollbackTransaction()
         Return blnStatus
     End Function
 #End Region

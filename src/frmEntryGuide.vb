@@ -311,7 +311,7 @@ PROC_ERR:
     Private Sub cmdPartyLookup_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdPartyLookup.Click
         On Error GoTo PROC_ERR
 
-        Dim objParty As clsParty = fnPartyLookup("", clsParty.ePartyType.ALL)
+        Dim objParty As clsParty = fnPartyLookup("", NULL_CODE)
         If objParty Is Nothing Then
             Exit Sub
         End If

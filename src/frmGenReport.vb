@@ -194,7 +194,7 @@ ErrorHandler:
     Private Sub cmdReasonLu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReasonLu.Click
         On Error GoTo ErrorHandler
         Dim objReason As clsReason
-        objReason = fnReasonLookup(clsReason.eReasonType.Reason)
+        objReason = fnReasonLookup(clsReason.eReasonFilters.InventoryReasons Or clsReason.eReasonFilters.FinancialReason)
         Call subShowReaon(objReason)
         Exit Sub
 ErrorHandler:

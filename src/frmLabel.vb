@@ -193,7 +193,7 @@ L0:
     End Sub
 
     Private Function fnPrintBarcode() As Boolean
-        Dim objExcel As Microsoft.Office.Interop.Excel.Application
+        Dim objExcel As Object
 
         objExcel = CreateObject("excel.application")
 

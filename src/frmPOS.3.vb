@@ -88,7 +88,7 @@ Partial Public Class frmPOS
                         ' passes.
                         If objInventory.AvailableQty < Val(txtQty.Text) Then
                             Select Case rv_global.BillNoInventoryAction
-                                Case eInventoryAction.Prompt
+                                Case eAllowTypes.AllowWithWarning
                                     If mesgHandler("The Available inventory (" & _
                                             Format(objInventory.AvailableQty, objSku.QtyFormat) & _
                                             ") is lesser than the entered inventory (" & txtQty.Text & ") ," & _
@@ -97,7 +97,7 @@ Partial Public Class frmPOS
                                         txtQty.Focus()
                                         Return
                                     End If
-                                Case eInventoryAction.DoNot
+                                Case eAllowTypes.DontAllow
                                     mesgHandler("The Available inventory (" & _
                                             Format(objInventory.AvailableQty, objSku.QtyFormat) & _
                                             ") is lesser than the entered inventory (" & txtQty.Text & ") ," & _
@@ -108,7 +108,7 @@ Partial Public Class frmPOS
                         End If
                     Else
                         Select Case rv_global.BillNoInventoryAction
-                            Case eInventoryAction.Prompt
+                            Case eAllowTypes.AllowWithWarning
                                 If mesgHandler("The Available inventory (0" & ") is lesser than the " & _
                                                 "entered inventory (" & txtQty.Text & ") ," & _
                                         " do you want to continue?", _
@@ -116,7 +116,7 @@ Partial Public Class frmPOS
                                     txtQty.Focus()
                                     Return
                                 End If
-                            Case eInventoryAction.DoNot
+                            Case eAllowTypes.DontAllow
                                 mesgHandler("The Available inventory (0" & ") is lesser than the " & _
                                         "entered inventory (" & txtQty.Text & ") ," & _
                                         " cannot add the item.", eMesgType.Blocking)
@@ -380,12 +380,12 @@ Partial Public Class frmPOS
         If Not objReturnBill Is Nothing Then
         Else
             Select Case rv_global.NoBillReturnAction
-                Case eInventoryAction.Prompt
+                Case eAllowTypes.AllowWithWarning
                     If mesgHandler("No bill number specified, do you want to accept returns without bill?", _
                                         eMesgType.QuestionYesNo) = MsgBoxResult.No Then
                         Return
                     End If
-                Case eInventoryAction.DoNot
+                Case eAllowTypes.DontAllow
                     mesgHandler("Cannot accept returns without bill.", eMesgType.Blocking)
                     Return
             End Select
@@ -652,7 +652,7 @@ ErrHandler:
             Return False
         Else
             Select Case objCustomer.CreditType
-                Case clsParty.eCreditType.NA
+                Case clsParty.eCreditType.generalCustomer
                     ' An NA customer must pay the total to within 0.00999, after change. Example:
                     ' total 100.00, paid 120.00, change 20.00 gives 100.00 and passes.
                     If System.Math.Abs(Val(txtTotalAmt.Text) - (numPaidAmount - numReturnAmount)) > 0.00999 Then
@@ -662,7 +662,7 @@ ErrHandler:
                         txtPaidAmt.Focus()
                         Return False
                     End If
-                Case clsParty.eCreditType.No
+                Case clsParty.eCreditType.NonCredit
                     ' A customer with no credit is compared exactly, with no tolerance. A mismatch
                     ' asks whether to continue instead of blocking.
                     If Val(txtTotalAmt.Text) <> (numPaidAmount - numReturnAmount) Then

@@ -39,13 +39,13 @@ ErrorHandler:
         ' Actions are added only where access allows, so a list position does not map to an
         ' action; the selected text is turned back into its key with getKey.
         If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.View) Then _
-            cboAction.Items.Add(enumMasterActions.getValue(eMasterAction.View))
+            cboAction.Items.Add(enumMasterActions.getValue(eFormState.statView))
 
         If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then _
-            cboAction.Items.Add(enumMasterActions.getValue(eMasterAction.AddNew))
+            cboAction.Items.Add(enumMasterActions.getValue(eFormState.statNew))
 
         If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then _
-            cboAction.Items.Add(enumMasterActions.getValue(eMasterAction.Update))
+            cboAction.Items.Add(enumMasterActions.getValue(eFormState.statEdit))
 
         ' Selecting the first allowed action raises SelectedIndexChanged, which sets the starting
         ' form state and clears the fields.
@@ -111,7 +111,7 @@ ErrorHandler:
                 cmdPartyLu.Enabled = True
                 subClearAllFields()
 
-            Case eFormState.statApproval
+            Case eFormState.statDelete
 
                 subEnableDisableControls(False)
                 cmdPartyLu.Enabled = True
@@ -416,7 +416,7 @@ ErrorHandler:
                     chkCreditFlag.Enabled = True
                     txtVatRegNo.Enabled = False
                     txtVatRegNo.Text = ""
-                Case clsParty.ePartyType.Supplier
+                Case clsParty.ePartyType.Vendor
                     chkCreditFlag.Enabled = False
                     chkCreditFlag.Checked = False
                     txtVatRegNo.Enabled = True

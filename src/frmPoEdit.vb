@@ -103,9 +103,9 @@ errHandler:
 
         lngOrdNo = objOrder.OrderNo
         Select Case lngOrdNo
-            Case clsOrder.eOrderNo.NewId
+            Case NEWID
                 txtOrderNo.Text = "New ID"
-            Case clsOrder.eOrderNo.Adhoc
+            Case rcptAdhocOrderNo
                 txtOrderNo.Text = "Adhoc"
             Case Else
                 txtOrderNo.Text = objOrder.OrderNo
@@ -182,7 +182,7 @@ errHandler:
                 WorksheetToolStripMenuItem.Enabled = False
                 ApproveToolStripMenuItem.Enabled = True
                 ' Cancel stays disabled for a worksheet that has never been saved (NewId).
-                If gObjOrder.OrderNo = clsOrder.eOrderNo.NewId Then
+                If gObjOrder.OrderNo = NEWID Then
                     CancelToolStripMenuItem.Enabled = False
                 Else
                     CancelToolStripMenuItem.Enabled = True

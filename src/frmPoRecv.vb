@@ -78,7 +78,7 @@ Public Class frmPoRecv
         txtVendorNo.Text = gobjOrder.Vendor
 
         Dim objParty As clsParty = New clsParty(CInt(gobjOrder.Vendor))
-        txtVendorName.Text = objParty.Name()
+        txtVendorName.Text = objParty.Name
 
         txtWhId.Text = gobjOrder.WH
         ' Refreshing discards every grid row, including lines entered under the previous order.
@@ -311,13 +311,13 @@ Public Class frmPoRecv
                 ' and any other setting lets the line through.
                 If CDbl(objOrderDet.OrdQty) < CDbl(objOrderDet.RecvQty) + dblRecvQty Then
                     Select Case rv_global.ReceiptOverReceive
-                        Case clsGlobalVars.eOverReceive.WARNING
+                        Case eAllowTypes.AllowWithWarning
                             If mesgHandler("The total receive quantity is more than the ordered quantity, do you want to update the detail?" & vbCrLf & _
                                            "Qty already received : " & objOrderDet.RecvQty & vbCrLf & _
                                            "Qty Ordered          : " & objOrderDet.OrdQty, eMesgType.QuestionYesNo) = MsgBoxResult.No Then
                                 Exit Sub
                             End If
-                        Case clsGlobalVars.eOverReceive.DENIED
+                        Case eAllowTypes.DontAllow
                             mesgHandler("The total receive quantity is more than the ordered quantity, item cannot be updated.", eMesgType.Blocking)
                             Exit Sub
                     End Select
@@ -325,11 +325,11 @@ Public Class frmPoRecv
             Else
                 ' A SKU that is not on the order goes through the same over-receive policy.
                 Select Case rv_global.ReceiptOverReceive
-                    Case clsGlobalVars.eOverReceive.WARNING
+                    Case eAllowTypes.AllowWithWarning
                         If mesgHandler("Item doesnt exist in the order, do you want to update the detail?", eMesgType.QuestionYesNo) = MsgBoxResult.No Then
                             Exit Sub
                         End If
-                    Case clsGlobalVars.eOverReceive.DENIED
+                    Case eAllowTypes.DontAllow
                         mesgHandler("The total receive quantity is more than the ordered quantity, item cannot be updated.", eMesgType.QuestionYesNo)
                         Exit Sub
                 End Select

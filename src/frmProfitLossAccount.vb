@@ -45,7 +45,7 @@ Public Class frmProfitLossAccount
         iWhId = txtWarehouse.Text
         iMthNo = txtMonthNo.Text
 
-        If isMonthEndProfitLossAccountCompleted(iMthNo, iWhId) Then
+        If clsProfitLossAccount.isMonthEndProfitLossAccountCompleted(iMthNo, iWhId) Then
             Dim iResponse As Integer
             iResponse = mesgHandler("Monthend run for month " & iMthNo & " is already completed." & _
                vbCrLf & "Do you want to overwrite the previous data?", eMesgType.QuestionYesNo)
@@ -56,7 +56,7 @@ Public Class frmProfitLossAccount
 
         lblWarning.Visible = True
 
-        runMonthEndProfitLossAccount(iMthNo, iWhId, dtMonthStart, dtMonthEnd, txtDescription.Text.Trim)
+        clsProfitLossAccount.runMonthEndProfitLossAccount(iMthNo, iWhId, dtMonthStart, dtMonthEnd, txtDescription.Text.Trim)
 
         lblWarning.Visible = False
 

@@ -168,10 +168,10 @@ Public Class frmPromotion
         chkDiscountPreferred.Checked = False
         chkDiscountRange.Checked = False
 
-        If (objPromotion.intDiscountBitmap And clsMasterProm.ePromBitMap.Employee) > 0 Then chkDiscountEmpl.Checked = True
-        If (objPromotion.intDiscountBitmap And clsMasterProm.ePromBitMap.Other) > 0 Then chkDiscountOther.Checked = True
-        If (objPromotion.intDiscountBitmap And clsMasterProm.ePromBitMap.Preferred) > 0 Then chkDiscountPreferred.Checked = True
-        If (objPromotion.intDiscountBitmap And clsMasterProm.ePromBitMap.QtyDiscount) > 0 Then chkDiscountRange.Checked = True
+        If (objPromotion.intDiscountBitmap And clsDiscount.eDiscountType.Employee) > 0 Then chkDiscountEmpl.Checked = True
+        If (objPromotion.intDiscountBitmap And clsDiscount.eDiscountType.Other) > 0 Then chkDiscountOther.Checked = True
+        If (objPromotion.intDiscountBitmap And clsDiscount.eDiscountType.Preferred) > 0 Then chkDiscountPreferred.Checked = True
+        If (objPromotion.intDiscountBitmap And clsDiscount.eDiscountType.Range) > 0 Then chkDiscountRange.Checked = True
 
         If objPromotion.PromType = clsMasterProm.ePromType.Threshold Then
 
@@ -764,11 +764,11 @@ MySub_Err:
         ' is still checked.
         objMaster.intDiscountBitmap = 0
 
-        If chkDiscountEmpl.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsMasterProm.ePromBitMap.Employee
+        If chkDiscountEmpl.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsDiscount.eDiscountType.Employee
         ' Each checked box ORs its own bit in, so any combination of the four can be stored.
-        If chkDiscountOther.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsMasterProm.ePromBitMap.Other
-        If chkDiscountPreferred.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsMasterProm.ePromBitMap.Preferred
-        If chkDiscountRange.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsMasterProm.ePromBitMap.QtyDiscount
+        If chkDiscountOther.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsDiscount.eDiscountType.Other
+        If chkDiscountPreferred.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsDiscount.eDiscountType.Preferred
+        If chkDiscountRange.Checked Then objMaster.intDiscountBitmap = objMaster.DiscountBitmap Or clsDiscount.eDiscountType.Range
 
         If Val(enumPromotionTypes.getKey(cboPromoType.SelectedItem)) = clsMasterProm.ePromType.Threshold Then
             intSku = Val(txtThreshBuySku.Text)

@@ -53,7 +53,7 @@ Public Class frmReason
                 subClearAllFields()
                 cmdReasonLu.Enabled = False
                 chkIsEnabled.Checked = True
-            Case eFormState.statModi
+            Case eFormState.statEdit
                 subEnableDisableControls(False)
                 cmdSave.Enabled = False
                 cmdReasonLu.Enabled = True

@@ -257,22 +257,22 @@ Public Class frmRtv
             If (objReceiptDetail Is Nothing) Then
                 ' For settings other than Prompt or Block, the line is added without asking.
                 Select Case rv_global.RtvOverReturn
-                    Case clsGlobal.OverReturnTypes.PromptOverReturn
+                    Case eAllowTypes.AllowWithWarning
                         If mesgHandler("The " & lblSku.Text & " isnt the part of the receipt. Do you still want to add it to RTV?", eMesgType.QuestionYesNo) = MsgBoxResult.No Then
                             Exit Sub
                         End If
-                    Case clsGlobal.OverReturnTypes.BlockOverReturn
+                    Case eAllowTypes.DontAllow
                         mesgHandler("The " & lblSku.Text & " isnt the part of the receipt. It cannot be added to the RTV?", eMesgType.Blocking)
                         Exit Sub
                 End Select
 
             ElseIf (objReceiptDetail.ReceiptQty < Val(txtQty.Text)) Then
                 Select Case rv_global.RtvOverReturn
-                    Case clsGlobal.OverReturnTypes.PromptOverReturn
+                    Case eAllowTypes.AllowWithWarning
                         If mesgHandler("The Return Qty (" & txtQty.Text & ") is more than the Received Qty (" & Format(objReceiptDetail.ReceiptQty, "0.000") & "). Do you still want to add it to RTV?", eMesgType.QuestionYesNo) = MsgBoxResult.No Then
                             Exit Sub
                         End If
-                    Case clsGlobal.OverReturnTypes.BlockOverReturn
+                    Case eAllowTypes.DontAllow
                         mesgHandler("The Return Qty (" & txtQty.Text & ") is more than the Received Qty (" & Format(objReceiptDetail.ReceiptQty, "0.000") & "). It cannot be added to the RTV?", eMesgType.Blocking)
                         Exit Sub
                 End Select

@@ -16,7 +16,7 @@ Public Class frmTender
 
         cboTenderType.Items.Add(objEnumTenderType.getValue(clsTender.eTenderType.Cash))
         cboTenderType.Items.Add(objEnumTenderType.getValue(clsTender.eTenderType.Card))
-        cboTenderType.Items.Add(objEnumTenderType.getValue(clsTender.eTenderType.OrgVoucher))
+        cboTenderType.Items.Add(objEnumTenderType.getValue(clsTender.eTenderType.Other))
         cboTenderType.Items.Add(objEnumTenderType.getValue(clsTender.eTenderType.CashReturn))
 
         'Set Controls Value

@@ -326,7 +326,7 @@ Public Class frmUserEdit
             If objAdminAccess Is Nothing Then
                 ' A screen the user has no record for gets one created with noAccess, so the ticks
                 ' have somewhere to be stored.
-                objAdminAccess = gobjUser.addFormUserAccess(v_strScreenName, clsMain.eUserAccess.noAccess)
+                objAdminAccess = gobjUser.addFormUserAccess(v_strScreenName, clsUserAccess.eAccessTypes.Any)
             End If
 
             ' Access is rebuilt from nothing, so a box the user unticked removes that right
@@ -636,7 +636,7 @@ ErrorHandler:
             If objUserAccess Is Nothing Then
                 ' As with forms, a report with no access record gets one created before the ticks
                 ' are written.
-                objUserAccess = gobjUser.addReportUserAccess(v_intReportNo, clsMain.eUserAccess.noAccess)
+                objUserAccess = gobjUser.addReportUserAccess(v_intReportNo, clsUserAccess.eAccessTypes.Any)
             End If
 
             objUserAccess.resetAccess()

@@ -17,7 +17,7 @@ Public Class frmWhMaster
     Public Sub showForm()
         On Error GoTo L0
         'check for permission for view screen
-        If Not isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Any) Then
+        If Not rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Any) Then
             mesgHandler("You do not have Access Permissions to view this screen.", eMesgType.Blocking)
             Exit Sub
         End If
@@ -34,21 +34,21 @@ L0:
     Private Sub frmWhMaster_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         On Error GoTo L0
         '-- Initialize the view type
-        enumMasterActions = getEnumerate(clsEnumList.eEnumList.MasterAction)
+        enumMasterActions = rv_global.getEnumerate(clsEnumList.eEnumList.MasterAction)
         cboAction.Items.Clear()
         'check for permission
-        If isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.View) Then
+        If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.View) Then
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statView))
         End If
         ' New and Edit are both granted by the Edit access type; there is no separate permission
         ' for adding.
-        If isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then
+        If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statNew))
         End If
-        If isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then
+        If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statEdit))
         End If
-        If isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Delete) Then
+        If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Delete) Then
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statDelete))
         End If
         ' Setting index 0 raises SelectedIndexChanged, which sets the starting form state. The
@@ -176,10 +176,10 @@ L0:
         If Not (fnValidateFields()) Then Exit Sub
 
         ' subSave opens and commits its own transaction inside this one.
-        StartTransaction()
+        rv_global.StartTransaction()
         '-- No errors, save
         subSave()
-        CommitTransaction()
+        rv_global.CommitTransaction()
 
         '-- All ok, reset the screen
         subClearAllFields()
@@ -189,7 +189,7 @@ L0:
 L0:
         frmError.showForm()
         ' The error screen is shown first, then the open transaction is rolled back.
-        RollbackTransaction()
+        rv_global.RollbackTransaction()
     End Sub
     Private Function fnValidateFields() As Boolean
         ' With Resume Next, an error inside one check is skipped and the remaining checks still
@@ -237,7 +237,7 @@ L0:
     Private Sub subSave()
         On Error GoTo L0
 
-        StartTransaction()
+        rv_global.StartTransaction()
         Dim objWh As clsWarehouse
         If intFormState = eFormState.statNew Then
             objWh = New clsWarehouse
@@ -259,11 +259,11 @@ L0:
         End With
 
         objWh = Nothing
-        CommitTransaction()
+        rv_global.CommitTransaction()
         Exit Sub
 L0:
         frmError.showForm()
-        RollbackTransaction()
+        rv_global.RollbackTransaction()
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()

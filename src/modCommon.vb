@@ -521,7 +521,7 @@ discDoesntExist:
     Public Const NULL_STRING As String = ""
     Public Const PERCENTAGE_FORMAT As String = "0.00"
     Public Const ZERO As Double = 0.00999
-    Public Const SKU_ALIAS_CASE_SENSITIVE As Boolean = False
+    Public Const USE_CASE_SENSITIVE_SKU_ALIAS As Boolean = False
     Public DATE_LOW As Date = CDate("1-1-2000")
     Public DATE_HIGH As Date = CDate("1-1-2099")
     Public CURRENCY_FORMAT As String = "0.00"
@@ -537,6 +537,7 @@ discDoesntExist:
     Public Const PARTY_GOVERNMENT As Integer = -2
     Public Const PARTY_GENERAL_CUSTOMER As Integer = 0
     Public Const ERROR_USER_DEFINED As Integer = 20001
+    Public Const ERR_INVALID As Integer = ERROR_USER_DEFINED
     Public Const IRETAIL_DEFAULT_BASE_DIRECTORY As String = "C:\iRetail"
 
     '    database values used across any class

@@ -31,7 +31,7 @@ Friend Module modLookUp
         ' Reading stops after 100 rows. When no row matches, callers receive Nothing rather than
         ' an empty collection.
         Do While Not rsData.EOF And v_cnt < 100
-            fnSearchSku.Add(New clsProduct(rsData.Fields(0).Value))
+            fnSearchSku.Add(New clsProduct(CInt(rsData.Fields(0).Value)))
             rsData.MoveNext()
             v_cnt = v_cnt + 1
         Loop

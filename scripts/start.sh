@@ -1,0 +1,13 @@
+#!/bin/bash
+# Starts WELNOLIN: builds it, prepares the database 'postgres' and the DSN iRetail, puts the
+# database password into the program's settings file and runs it under Mono (under Xvfb when
+# no display is set).
+set -e
+cd "$(dirname "$0")/.."
+dotnet build src -v q -nologo >/dev/null
+scripts/db.sh postgres iRetail
+OUT=src/bin/Debug/net48
+python3 scripts/settings.py "$OUT/WELNOLIN.exe.config" dbPassword "$(scripts/password.sh)"
+export MONO_IOMAP=all
+cd "$OUT"
+if [ -n "$DISPLAY" ]; then exec mono WELNOLIN.exe; else exec xvfb-run -a mono WELNOLIN.exe; fi
