@@ -11,7 +11,7 @@ PW=$(scripts/password.sh)
 
 CLUSTER=$(pg_lsclusters -h | head -1 | awk '{print $1" "$2}')
 [ -n "$CLUSTER" ] || { echo "no PostgreSQL cluster found" >&2; exit 1; }
-pg_ctlcluster $CLUSTER start 2>/dev/null || true
+pg_ctlcluster $CLUSTER start >/dev/null 2>&1 || true
 PORT=$(pg_lsclusters -h | head -1 | awk '{print $3}')
 psql_su() { su postgres -c "psql -q -v ON_ERROR_STOP=1 -p $PORT $*" >/dev/null; }
 

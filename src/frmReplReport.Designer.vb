@@ -147,7 +147,7 @@ Partial Class frmReplReport
         '
         'colSelect
         '
-        Me.colSelect.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.colSelect.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.colSelect.HeaderText = "Select"
         Me.colSelect.Name = "colSelect"
         Me.colSelect.ReadOnly = True
