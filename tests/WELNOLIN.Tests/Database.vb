@@ -27,3 +27,33 @@ Public Class DbFixture
         rs.Close()
     End Function
 End Class
+
+' Test data made through the program's own master classes, as the master forms save it.
+Public Module TestData
+    ' A product in department 10 with its base alias, as frmSkuMaster saves a new SKU.
+    Public Function NewProduct(ByVal intSku As Integer, ByVal dblCost As Double, ByVal dblPrice As Double, _
+                               Optional ByVal dblVat As Double = 0) As clsProduct
+        Dim objSku As New clsProduct()
+        objSku.SkuNo = intSku
+        objSku.longDesc = "Item " & intSku
+        objSku.shortDesc = "Item " & intSku
+        objSku.dept = 10
+        objSku.UOM = "UN"
+        objSku.Cost = dblCost
+        objSku.RetailPrice = dblPrice
+        objSku.SellingPrice = dblPrice
+        objSku.vatPercent = dblVat
+        objSku.Save()
+        Return New clsProduct(intSku)
+    End Function
+
+    ' The stock row of a SKU in a warehouse, as frmInitialInventory saves it.
+    Public Sub NewStock(ByVal intSku As Integer, ByVal intWh As Integer, ByVal dblQty As Double)
+        Dim objInv As New clsInventory(intSku, intWh, 0, 100, dblQty, "")
+        objInv.Save()
+    End Sub
+
+    Public Function StockOf(ByVal intSku As Integer, ByVal intWh As Integer) As Double
+        Return CDbl(DbFixture.Scalar("select avail_qty from inventory where sku = " & intSku & " and wh_id = " & intWh))
+    End Function
+End Module
