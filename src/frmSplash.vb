@@ -51,12 +51,14 @@ Public NotInheritable Class frmSplash
 
                 If l_objCon Is Nothing Then
                     Application.Exit()
+                    Return
                 End If
 
                 rvDebug("Calling RV Init", eDebugLevel.Exhaustive)
 
                 If rv_init(l_objCon) = False Then
                     Application.Exit()
+                    Return
                 End If
 
                 rvDebug("Initialization successful.", eDebugLevel.Exhaustive)
