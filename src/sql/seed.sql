@@ -384,3 +384,8 @@ INSERT INTO print_layout (layout_no, seq_no, field_name, field_type, parent_fiel
  (3,  10, 'Title',        1, '',          '',                 40, 1, 'MERCHANDISE RECEIPT',                       1, '',                         1, ''),
  (3,  20, 'StoreName',    1, '',          '',                 40, 1, 'global(storeName)',                         1, '',                         1, ''),
  (3,  30, 'PrintDate',    1, '',          '',                 40, 1, 'global(datetime)',                          1, '',                         1, '');
+
+-- startup: the customer id the licence screen (frmLicence) reads and saves; empty, so it adds
+-- nothing to the key until one is entered with a valid key.
+INSERT INTO sys_param (param_id, description, param_value, param_type, last_updated_by, last_update_time, read_only) VALUES
+ ('custId',     'Customer ID',                                '',                    0,    'System', now(), 0);
