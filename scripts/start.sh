@@ -7,7 +7,8 @@ cd "$(dirname "$0")/.."
 dotnet build src -v q -nologo >/dev/null
 scripts/db.sh postgres iRetail
 OUT=src/bin/Debug/net48
-python3 scripts/settings.py "$OUT/WELNOLIN.exe" dbDSN=iRetail dbUserId=postgres "dbPassword=$(scripts/password.sh)"
+python3 scripts/settings.py "$OUT/WELNOLIN.exe" dbDSN=iRetail dbUserId=postgres "dbPassword=$(scripts/password.sh)" \
+  defaultUser=iAdmin defaultPos=POS101
 export MONO_IOMAP=all
 cd "$OUT"
 if [ -n "$DISPLAY" ]; then exec mono WELNOLIN.exe; else exec xvfb-run -a mono WELNOLIN.exe; fi
