@@ -89,13 +89,13 @@ notDone:
     End Function
 
     ''' <summary>
-    ''' Falls back to the default location when no path is set. Trim removes backslashes at both
-    ''' ends before \bin is appended.
+    ''' Falls back to the default location when no path is set. TrimEnd removes trailing backslashes
+    ''' before \bin is appended.
     ''' </summary>
     Public ReadOnly Property DatabaseRestoreExecutable() As String
         Get
             If DatabaseInstallPath <> "" Then
-                Return DatabaseInstallPath.Trim("\") & "\bin\pg_restore.exe"
+                Return DatabaseInstallPath.TrimEnd("\") & "\bin\pg_restore.exe"
             Else
                 Return "C:\Program Files\Postgres\bin\pg_restore.exe"
             End If
