@@ -290,7 +290,8 @@ Public Class clsOrder
                         rvErrorHandler(20001, "Order status can be changed from Receiving to Complete.")
                     End If
                 Case "C"
-                    rvErrorHandler(20001, "Order status cannot be changed from Complete.")
+                    ' Only clsReceipt.PostVoid takes a complete order back to Receiving.
+                    If Value <> "R" Then rvErrorHandler(20001, "Order status cannot be changed from Complete.")
             End Select
             Order_status = Value
         End Set

@@ -143,9 +143,9 @@ ErrHnd:
 
     Private Sub grdReplenish_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdReplenish.CellClick
         If grdReplenish.SelectedRows.Count = 0 Then Exit Sub
-        ' The grid is read-only, so ticks are toggled here; with MultiSelect off and full-row
-        ' select, at most one row is selected.
-        grdReplenish.SelectedRows(0).Cells(colSelect.Index).Value = Not grdReplenish.SelectedRows(0).Cells(colSelect.Index).Value
+        ' The grid is read-only, so ticks are toggled here. Mono raises CellClick before it moves
+        ' the selection to the clicked row, but after it moves the current row.
+        grdReplenish.CurrentRow.Cells(colSelect.Index).Value = Not grdReplenish.CurrentRow.Cells(colSelect.Index).Value
     End Sub
 
 
