@@ -192,6 +192,7 @@ Public Class PurchaseTests
         Assert.Equal(0, CInt(DbFixture.Scalar("select order_no from receipt_head where receipt_no = " & objRcpt.ReceiptNumber)))
         Assert.Equal(10.0, StockOf(200501, 1))
         Fails("Completed receipt", Sub() objRcpt.Save())
+        Fails("changed from Complete", Sub() objRcpt.Status = "R")
         NewVendor(2015, clsParty.ePartyType.Customer)
         Assert.Equal("Party is not of correct type", fnValidateParty("2015", Nothing, False, False, clsParty.ePartyType.Vendor))
     End Sub
