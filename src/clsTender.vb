@@ -161,11 +161,11 @@ Public Class clsTender
 
         Select Case v_TranType
             Case AccountMaster.eAccountType.Credit
-                ' Sales post the internal amount, and both return types post it negated.
+                ' Credit entries post the internal amount; debit and general-expense entries post it negated.
                 objRegister.PostTran(AccountTranNo, strInstrument, dblAmount, v_intAcctCode, intTenderType)
             Case AccountMaster.eAccountType.Debit
                 objRegister.PostTran(AccountTranNo, strInstrument, -dblAmount, v_intAcctCode, intTenderType)
-            Case AccountMaster.eAccountType.Debit
+            Case AccountMaster.eAccountType.GeneralExpense
                 objRegister.PostTran(AccountTranNo, strInstrument, -dblAmount, v_intAcctCode, intTenderType)
         End Select
 

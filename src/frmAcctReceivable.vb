@@ -351,7 +351,7 @@ L0:     frmError.showForm()
         Else
             ' The grid rows belong to the party from the last search, so posting is blocked when
             ' the party number has been changed since then.
-            If objParty.Party_Id <> gobjParty.Party_Id Then
+            If gobjParty Is Nothing OrElse objParty.Party_Id <> gobjParty.Party_Id Then
                 If strMesg = "" Then
                     txtPartyId.Focus()
                 End If

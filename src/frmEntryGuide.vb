@@ -174,8 +174,9 @@ PROC_ERR:
             flgErrorOccured = True
         End If
 
-        ' The extra-field check is told whether the fixed fields passed.
-        strError = gobjEntryGuide.Validate(Not flgErrorOccured)
+        ' The extra-field check is told whether the fixed fields passed; there are no extra fields
+        ' until a valid account code has been entered.
+        If Not gobjEntryGuide Is Nothing Then strError = gobjEntryGuide.Validate(Not flgErrorOccured) Else strError = ""
         If strError <> "" Then
             strErrorMesg &= vbCrLf & strError
         End If
