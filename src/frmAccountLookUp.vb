@@ -30,6 +30,8 @@ Public Class frmAccountLookUp
     Private Sub subHideMe(ByVal v_blnOkClick As Boolean)
         blnOkClick = v_blnOkClick
         txtAcctCode.Focus()
+        ' Mono re-enables the other forms after a dialog only when its DialogResult is set.
+        If v_blnOkClick Then DialogResult = DialogResult.OK
         Hide()
     End Sub
 

@@ -58,7 +58,9 @@ Public Class frmTender
 
         blnOkClick = True
         ' Hide, rather than Close, ends ShowDialog without disposing the form, so getTenders can
-        ' still read the grid rows afterwards.
+        ' still read the grid rows afterwards. Mono re-enables the other forms after a dialog only
+        ' when its DialogResult is set, so OK sets it as the Cancel button does.
+        Me.DialogResult = DialogResult.OK
         Me.Hide()
 
     End Sub
