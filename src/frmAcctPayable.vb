@@ -237,7 +237,7 @@ L0:
 
         ' The grid is edit-programmatically, so a click on any cell toggles the row's Select value
         ' here.
-        grdAcctTran.SelectedRows(0).Cells(colSelect.Index).Value = Not (grdAcctTran.SelectedRows(0).Cells(colSelect.Index).Value)
+        grdAcctTran.CurrentRow.Cells(colSelect.Index).Value = Not (grdAcctTran.CurrentRow.Cells(colSelect.Index).Value)
 
         ' The toggled value is committed before totals are recalculated so subRefreshTotals reads
         ' it.

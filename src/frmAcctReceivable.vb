@@ -224,7 +224,7 @@ L0:     frmError.showForm()
 
         ' The grid is set to edit only through code, so a click on any cell of the row flips its
         ' Select box here instead of through direct editing.
-        grdAcctTran.SelectedRows(0).Cells(colSelect.Index).Value = Not grdAcctTran.SelectedRows(0).Cells(colSelect.Index).Value
+        grdAcctTran.CurrentRow.Cells(colSelect.Index).Value = Not grdAcctTran.CurrentRow.Cells(colSelect.Index).Value
 
         grdAcctTran.CommitEdit(DataGridViewDataErrorContexts.Commit)
 

@@ -33,6 +33,7 @@ Public Class frmDateLookup
 
     Private Sub subHideMe(ByVal v_blnOkClick As Boolean)
         blnOkClick = v_blnOkClick
+        If v_blnOkClick Then Me.DialogResult = DialogResult.OK
         Hide()
     End Sub
 

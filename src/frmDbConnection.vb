@@ -67,6 +67,7 @@ notOpened:
 
         If blnDialog Then
             blnOkClick = True
+            Me.DialogResult = DialogResult.OK
             Hide()
         Else
             ' The running program keeps its connection; the settings are used at the next start.
