@@ -69,8 +69,6 @@ Public Class clsPromoLineItem
         objParent = objSaleLineItem.Parent
         objParentLineItem = objSaleLineItem
 
-        isReturn = eDbYesNo.No
-
         objectStatus = eObjStatus.StatusOriginal ' For return, the object builds Parent
 
 

@@ -731,13 +731,13 @@ Public Class clsSale
             CustCntrlObj.Save(Nothing)
         End If
 
-        ' Type 3 is the return credit: 20 returned - 2 negating promotion - 1.8 return tax = 16.2.
+        ' Type 3 is the return credit: 20 returned - 2 negating promotion + 1.8 return tax = 19.8.
         ' It is linked to the customer charge when both exist.
         If ReturnSubTotal() > 0 Then
             SalCntrlObj = New clsAccountTran(3)
             SalCntrlObj.PartyId = intCustomerNo
             SalCntrlObj.XrefNo = BillNo
-            SalCntrlObj.TranAmount = ReturnSubTotal() - NegatingPromoTotal() - TaxAmountReturns()
+            SalCntrlObj.TranAmount = ReturnSubTotal() - NegatingPromoTotal() + TaxAmountReturns()
             ''''' It must be error, If we are indicating that we dont want to populate colCntrlTranIds manually and thus
             ''''' leaving it blank in all other cases except this subroutine
             If CustCntrlObj Is Nothing Then
