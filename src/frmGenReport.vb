@@ -498,13 +498,14 @@ ErrorHandler:
         objGenReport.PopulateFilters(v_strFilterXml)
     End Sub
     Private Sub grdResult_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdResult.CellDoubleClick
-        ' In lookup mode a double-click ends the ShowDialog opened by showLookup. Hide keeps the
-        ' form and grid alive, so the caller can still read getSelectedKey afterwards.
+        ' In lookup mode a double-click ends the ShowDialog opened by showLookup. Setting
+        ' DialogResult keeps the form and grid alive, so the caller can still read getSelectedKey
+        ' afterwards. (Under Mono, Hide ended it without enabling the other windows again.)
         On Error GoTo ErrorHandler
         Select Case intInvokeMethod
             Case eInvokeMethod.Lookup
                 isLookupSelected = True
-                Me.Hide()
+                Me.DialogResult = DialogResult.OK
 
             Case eInvokeMethod.Report
                 subDrillDown()

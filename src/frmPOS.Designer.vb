@@ -202,7 +202,7 @@ Partial Class frmPOS
         DataGridViewCellStyle3.FormatProvider = New System.Globalization.CultureInfo("en-US")
         Me.grdSales.RowsDefaultCellStyle = DataGridViewCellStyle3
         Me.grdSales.RowTemplate.DefaultCellStyle.Font = New System.Drawing.Font("Times New Roman", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.grdSales.RowTemplate.Height = 18
+        Me.grdSales.RowTemplate.Height = 23
         Me.grdSales.RowTemplate.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         Me.grdSales.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.grdSales.Size = New System.Drawing.Size(803, 279)

@@ -57,9 +57,10 @@ Public Class frmTender
         If Not fnValidate() Then Exit Sub
 
         blnOkClick = True
-        ' Hide, rather than Close, ends ShowDialog without disposing the form, so getTenders can
-        ' still read the grid rows afterwards.
-        Me.Hide()
+        ' Setting DialogResult, rather than Close, ends ShowDialog without disposing the form, so
+        ' getTenders can still read the grid rows afterwards. (Under Mono, Hide ended it without
+        ' enabling the other windows again.)
+        Me.DialogResult = DialogResult.OK
 
     End Sub
 
