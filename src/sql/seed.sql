@@ -384,3 +384,8 @@ INSERT INTO print_layout (layout_no, seq_no, field_name, field_type, parent_fiel
  (3,  10, 'Title',        1, '',          '',                 40, 1, 'MERCHANDISE RECEIPT',                       1, '',                         1, ''),
  (3,  20, 'StoreName',    1, '',          '',                 40, 1, 'global(storeName)',                         1, '',                         1, ''),
  (3,  30, 'PrintDate',    1, '',          '',                 40, 1, 'global(datetime)',                          1, '',                         1, '');
+
+-- pos ------------------------------------------------------------------------------------------
+-- POS101's bill printer: the CUPS queue "PDF" (cups-pdf) that scripts/start.sh and .ci/run add,
+-- printing the sales bill layout 1.
+INSERT INTO printer (register_id, print_type, printer_name, layout_no) VALUES (101, 1, 'PDF', 1);
