@@ -5,6 +5,8 @@
 set -e
 cd "$(dirname "$0")/.."
 dotnet build src -v q -nologo >/dev/null
+# The CUPS scheduler and its PDF queue, the POS bill printer.
+scripts/printer.sh
 scripts/db.sh postgres iRetail
 OUT=src/bin/Debug/net48
 python3 scripts/settings.py "$OUT/WELNOLIN.exe" dbDSN=iRetail dbUserId=postgres "dbPassword=$(scripts/password.sh)"
