@@ -494,12 +494,12 @@ Public Class clsAccountTran
 
             If Not colTenders Is Nothing Then
                 For Each objTender In colTenders
-                    objTender.PostVoid()
+                    objTender.PostVoid(tran_type)
                 Next
             End If
 
             If objTenderChange Is Nothing = False Then
-                objTenderChange.PostVoid()
+                objTenderChange.PostVoid(tran_type)
             End If
 
             ' Picks the post-void account code by the original entry's type.

@@ -1134,7 +1134,7 @@ Public Class clsSale
             Case "subTotal"
                 ' Range and Preferred discounts are left out here and printed separately as
                 ' negative amounts.
-                Return Me.SaleSubTotal - Me.ReturnSubTotal - Me.PromoTotal - Me.DiscountTotal(clsDiscount.eDiscountType.Employee) - Me.DiscountTotal(clsDiscount.eDiscountType.Other)
+                Return Me.SaleSubTotal - Me.ReturnSubTotal - Me.PromoTotal + Me.NegatingPromoTotal - Me.DiscountTotal(clsDiscount.eDiscountType.Employee) - Me.DiscountTotal(clsDiscount.eDiscountType.Other)
             Case "Tax"
                 Return Me.TaxAmountSales - Me.TaxAmountReturns
             Case "GrandTotal"

@@ -190,9 +190,10 @@ Public Class clsTender
         Return fnValidate
     End Function
 
-    Public Sub PostVoid()
-        ' Passes the internal signed amount, so a cash return is voided with its negative value.
-        objRegister.PostVoid(AccountTranNo, strInstrument, dblAmount, intTenderType)
+    Public Sub PostVoid(ByVal v_TranType As AccountMaster.eAccountType)
+        ' Passes the internal signed amount, so a cash return is voided with its negative value;
+        ' for a Debit transaction it is negated, as Save posted it.
+        objRegister.PostVoid(AccountTranNo, strInstrument, If(v_TranType = AccountMaster.eAccountType.Debit, -dblAmount, dblAmount), intTenderType)
     End Sub
 
     'This function will return null if no tenders exist

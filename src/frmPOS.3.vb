@@ -544,10 +544,15 @@ Partial Public Class frmPOS
         objSale.SalesPerson = txtSalesPerson.Text.Trim()
         objSale.CustomerName = txtCustomerName.Text.Trim()
 
-
+        ' As in subDoneClick, the return bill is reloaded and set before the lines are read, and its
+        ' cancelled promotions are taken back after the discounts.
+        If Not objReturnBill Is Nothing Then
+            objSale.ReturnBill = New clsSale(objReturnBill.BillNo)
+        End If
         subAddSaleReturnLineItems(objSale)
         objSale.ApplyAllPromotions()
         subApplyDiscounts(objSale)
+        If Not objReturnBill Is Nothing Then objSale.ApplyCancellingPromo()
 
         objSale.ArrangeLineItems()
 
@@ -567,10 +572,6 @@ Partial Public Class frmPOS
             objTender = New clsTender(clsTender.eTenderType.CashReturn)
             objTender.Amount = Val(txtReturnAmt.Text)
             objSale.TenderReturn = objTender
-        End If
-
-        If Not objReturnBill Is Nothing Then
-            objSale.ReturnBill = objReturnBill
         End If
 
 

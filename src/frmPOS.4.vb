@@ -159,10 +159,10 @@ Partial Public Class frmPOS
         txtSalesPerson.Text = objSale.SalesPerson
 
         ' Preferred and Range discounts are shown in their own boxes and are not taken off here.
-        ' For example, sales 100.00, returns 10.00, promo 5.00, employee 2.00 and other 1.00 give
-        ' 82.00.
+        ' For example, sales 100.00, returns 10.00, promo 5.00, promo given back on the returns
+        ' 2.00, employee 2.00 and other 1.00 give 84.00.
         txtSubTotal.Text = Format((objSale.SaleSubTotal - _
-                            objSale.ReturnSubTotal - objSale.PromoTotal - _
+                            objSale.ReturnSubTotal - objSale.PromoTotal + objSale.NegatingPromoTotal - _
                             objSale.DiscountTotal(clsDiscount.eDiscountType.Employee) - _
                             objSale.DiscountTotal(clsDiscount.eDiscountType.Other)), CURRENCY_FORMAT)
         txtTaxAmt.Text = Format(objSale.TaxAmountSales - objSale.TaxAmountReturns, CURRENCY_FORMAT)

@@ -155,6 +155,7 @@ Public Class PosTests
         Settle(objReturn, New Collection, 5.25)
 
         Assert.Equal(-5.25, objReturn.BillAmount(), 3)
+        Assert.Equal(-5.0, CDbl(objReturn.PrintingGetValue("subTotal")), 3)
         Assert.Equal(18.0, StockOf(100201, 1))
         Assert.Equal(objSold.BillNo, Q("select ref_bill_no from sales_head where bill_no = " & objReturn.BillNo))
         Assert.Equal(1.0, Q("select count(*) from lineitem_promo where isreturn = 1 and bill_no = " & objReturn.BillNo))
@@ -200,6 +201,26 @@ Public Class PosTests
         Dim objAgain As New clsSale(objSale.BillNo)
         Assert.ThrowsAny(Of Exception)(Function() objAgain.PostVoid())
         Assert.Equal("This bill is already postvoided.", sys_last_error)
+    End Sub
+
+    ' P7 on a refund: voiding a return puts the refunded cash back in the till and takes the stock out.
+    <Fact>
+    Public Sub PostVoidOfARefundPutsTheCashBack()
+        Item(100451, 10, 0)
+        Dim dblCash As Double = Q("select cur_balance from register where register_id = 101")
+        Dim objReturn As New clsSale()
+        objReturn.CustomerId = 0
+        objReturn.AddReturnLineItem(100451, 10, 2)
+        Settle(objReturn, New Collection, 20)
+        Assert.Equal(dblCash - 20, Q("select cur_balance from register where register_id = 101"), 3)
+
+        rv_global.StartTransaction()
+        Dim objBill As New clsSale(objReturn.BillNo)
+        objBill.PostVoid()
+        rv_global.CommitTransaction()
+
+        Assert.Equal(dblCash, Q("select cur_balance from register where register_id = 101"), 3)
+        Assert.Equal(20.0, StockOf(100451, 1))
     End Sub
 
     ' Threshold promotion: 2 bought earn nothing, 3 earn one half price, 7 earn two.
