@@ -9,6 +9,8 @@
 set -e
 cd "$(dirname "$0")/.."
 dotnet build src -v q -nologo >/dev/null
+# The CUPS scheduler and its PDF queue, the POS bill printer.
+scripts/printer.sh
 OUT=src/bin/Debug/net48
 if [ "$1" != --setup ]; then
   scripts/db.sh postgres iRetail

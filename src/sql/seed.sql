@@ -389,3 +389,8 @@ INSERT INTO print_layout (layout_no, seq_no, field_name, field_type, parent_fiel
 -- nothing to the key until one is entered with a valid key.
 INSERT INTO sys_param (param_id, description, param_value, param_type, last_updated_by, last_update_time, read_only) VALUES
  ('custId',     'Customer ID',                                '',                    0,    'System', now(), 0);
+
+-- pos ------------------------------------------------------------------------------------------
+-- POS101's bill printer: the CUPS queue "PDF" (cups-pdf) that scripts/start.sh and .ci/run add,
+-- printing the sales bill layout 1.
+INSERT INTO printer (register_id, print_type, printer_name, layout_no) VALUES (101, 1, 'PDF', 1);
