@@ -188,7 +188,6 @@ Public Class mdiMain
         frmReplReport.MdiParent = Me
 
         'PO
-        frmPoEdit.MdiParent = Me
         frmPoRecv.MdiParent = Me
 
         'Receipt
