@@ -24,5 +24,9 @@ ln -sf "$PWD/stubs/setup/postgresql-8.3.5-2-windows.exe" "$PWD/stubs/setup/psqlo
 export PATH="$PWD/stubs/setup:$PATH" APPDATA=${APPDATA:-$HOME/.config}
 mkdir -p "$APPDATA/postgresql"
 export MONO_IOMAP=all
+# Report Print Text opens its file with notepad.exe: the stand-in in stubs/notepad.
+export PATH="$PWD/stubs/notepad:$PATH"
 cd "$OUT"
+# Report exports go to C:\RetailVision\ReportOut\, which MONO_IOMAP=all finds as this folder.
+mkdir -p "C:/RetailVision/ReportOut"
 if [ -n "$DISPLAY" ]; then exec mono WELNOLIN.exe; else exec xvfb-run -a mono WELNOLIN.exe; fi
