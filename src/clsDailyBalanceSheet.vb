@@ -450,7 +450,7 @@ Public Class clsDailyBalanceSheet
             " ( tran_date, wh, entity_type, " & _
             "   entity_id, amount ) " & _
             " select '" & formatDate(v_tranDate) & "' as trandate, " & v_intWh & " as wh, " & clsDailyBalanceSheet.eEntityType.Inventory & " as entityType " & _
-            " , 0 as entity_id, sum(i.avail_qty * p.sku_cost) " & _
+            " , 0 as entity_id, coalesce(sum(i.avail_qty * p.sku_cost), 0) " & _
             " from inventory i, product p " & _
             " where wh_id = " & v_intWh & _
             " and i.sku = p.sku "

@@ -131,7 +131,7 @@ CREATE TABLE daily_balance_sheet (
     wh                  integer         NOT NULL,
     entity_type         integer         NOT NULL,   -- 0 AcctPayable, 1 AcctReceivable, 2 Cash, 3 Inventory
     entity_id           integer         NOT NULL,   -- party_id, register_id, or 0 for inventory
-    amount              double precision NOT NULL DEFAULT 0,   -- NB: the inventory row's sum() is NULL for a wh without stock
+    amount              double precision NOT NULL DEFAULT 0,
     PRIMARY KEY (tran_date, wh, entity_type, entity_id)
 );
 

@@ -18,7 +18,7 @@ INSERT INTO sys_param (param_id, description, param_value, param_type, last_upda
  ('dispDtFmt',  'Display Date Format',                        'dd/MM/yyyy',          1,    'System', now(), 0),
  ('dbDtFmt',    'Database Date Format',                       'yyyy-MM-dd HH:mm:ss', 1,    'System', now(), 1),
  ('custRating', 'Customer Rating Rule (trough:max:width:min)', '0:2:12:1',           1,    'System', now(), 0),
- ('bkpExe',     'Backup Program',                             'pg_dump',             1,    'System', now(), 0),
+ ('bkpExe',     'Backup Program',                             './pg_dump',           1,    'System', now(), 0),
  ('bkpFile',    'Backup File',                                '/tmp/iRetail.backup', 1,    'System', now(), 0);
 
 -- Lookup lists (database_enum, clsEnumList.eEnumList) ----------------------------------------

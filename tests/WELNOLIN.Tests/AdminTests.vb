@@ -1,0 +1,320 @@
+' Reports and administration jobs (RP4-RP8, AD1-AD5) through the classes their forms call.
+' Own data: warehouses/stores/POS 9001 (a sale and a receipt, closed today) and 9002 (an expense
+' and no stock), SKU 900101, parties 9001-9002, user adm9001.
+<Collection("db")>
+Public Class AdminTests
+    ' The program's default form instances (My.Forms), as its own code reaches them.
+    Private Shared ReadOnly Property Forms() As Global.WELNOLIN.My.MyProject.MyForms
+        Get
+            Return Global.WELNOLIN.My.MyProject.Forms
+        End Get
+    End Property
+    Private Shared blnClosed As Boolean = False
+    Private Shared blnClosedOk As Boolean
+    Private Shared ReadOnly BackupFile As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "closure9001.backup")
+
+    ' A warehouse with one store and one POS of the same id, as the master forms save them.
+    Private Shared Sub NewLocation(ByVal intId As Integer)
+        If DbFixture.Scalar("select 1 from warehouse where wh_id = " & intId) IsNot Nothing Then Exit Sub
+        Dim objWh As New clsWarehouse() With {.Wh = intId, .wh_name = "WH " & intId, .add_line1 = "", .add_line2 = "",
+            .city = "", .state = "", .pin = "", .phone = "", .mobile = ""}
+        objWh.Save()
+        Dim objStore As New clsStore() With {.Store = intId, .StoreName = "Store " & intId, .AddressLine1 = "", .AddressLine2 = "",
+            .City = "", .State = "", .Pin = "", .Phone = "", .Mobile = "", .WarehouseID = intId}
+        objStore.Save()
+        Dim objReg As New clsRegister() With {.RegisterId = intId, .Description = "POS " & intId, .Store = intId, .TenderBitmap = 1}
+        objReg.Save()
+    End Sub
+
+    Private Shared Sub NewParty(ByVal intId As Integer, ByVal eType As clsParty.ePartyType)
+        If DbFixture.Scalar("select 1 from party where party_id = " & intId) IsNot Nothing Then Exit Sub
+        Dim objParty As New clsParty With {.Party_Id = intId, .Name = "Party " & intId, .Type = eType, .Address1 = "",
+            .Address2 = "", .City = "", .State = "", .Pin = "", .Phone = "", .Mobile = "", .eMailId = "", .VatRegistrationNo = ""}
+        objParty.Save()
+    End Sub
+
+    ' The day's data of warehouse 9001, once per run: a sale of 2 x 900101 at 10 (+5% VAT, cost 6)
+    ' paid in cash at POS 9001, and a completed receipt of 5 at cost 6 from vendor 9001, then the
+    ' store closure for today with all 14 jobs ticked (frmStoreClosure.subStartJob). Warehouse 9002
+    ' gets a general expense of 50 (account 100) and no stock.
+    Private Shared Function ClosedDay() As Boolean
+        If blnClosed Then Return blnClosedOk
+        blnClosed = True
+        NewLocation(9001) : NewLocation(9002)
+        NewProduct(900101, 6, 10, 5)
+        NewStock(900101, 9001, 10)
+        NewParty(9001, clsParty.ePartyType.Vendor)
+        NewParty(9002, clsParty.ePartyType.Other)
+        Try
+            DbFixture.Login("iAdmin", 9001)
+            ' frmPOS: lines, promotions, tenders, save.
+            Dim objSale As New clsSale() With {.CustomerId = 0, .SalesPerson = "S1", .CustomerName = ""}
+            objSale.AddSaleLineItem(900101, 10, 2)
+            objSale.ApplyAllPromotions()
+            objSale.ArrangeLineItems()
+            Dim objTender As New clsTender(clsTender.eTenderType.Cash) With {.Amount = 21}
+            objSale.Tenders = New Collection From {objTender}
+            rv_global.StartTransaction()
+            objSale.Save()
+            rv_global.CommitTransaction()
+            ' frmPoRecv.subSave: an ad hoc receipt, completed.
+            Dim objRcpt As New clsReceipt() With {.OrderNo = 0, .VendorNo = 9001, .WhId = 9001, .InvoiceNo = "INV-9001", .VatAmount = 0, .Status = "C"}
+            objRcpt.startUpdateAll()
+            objRcpt.AddReceiptDetail(900101, 5, 6, 0, False)
+            objRcpt.endUpdateAll()
+            rv_global.StartTransaction()
+            objRcpt.Save()
+            rv_global.CommitTransaction()
+
+            DbFixture.Login("iAdmin", 9002)
+            ' frmEntryGuide.cmdOk: an expense of account 100 with its guide fields.
+            Dim objGuide As New clsEntryGuide(100)
+            objGuide.ShowControls(New frmEntryGuide)
+            objGuide.setValueFromXml("<root><ExpenseType>Postage</ExpenseType><Units>3</Units></root>")
+            Dim objExpense As New clsAccountTran(100) With {.PartyId = 9002}
+            objExpense.Tenders = New Collection From {New clsTender(clsTender.eTenderType.Cash) With {.Amount = 50}}
+            objExpense.egDetails = objGuide.getDataXml()
+            rv_global.StartTransaction()
+            objExpense.Save(Nothing)
+            rv_global.CommitTransaction()
+        Finally
+            DbFixture.Login("iAdmin", 101)
+        End Try
+        Dim strOld As String = rv_global.getSysParam("bkpFile").ParamValue
+        SaveParam("bkpFile", BackupFile)
+        IO.File.Delete(BackupFile)
+        Try
+            blnClosedOk = RunClosure(16383, 9001)
+        Finally
+            SaveParam("bkpFile", strOld)
+        End Try
+        Return blnClosedOk
+    End Function
+
+    ' frmStoreClosure Start for today at a POS of the warehouse (the form closes the current POS's
+    ' warehouse), with the backup run by the program's own database login (My.Settings) from the
+    ' program's folder, where bkpExe './pg_dump' lies.
+    Private Shared Function RunClosure(ByVal intJobs As Integer, ByVal intWh As Integer) As Boolean
+        Dim strCon As String = Environment.GetEnvironmentVariable("WELNOLIN_TEST_CONNECTION")
+        Dim objSet As Global.WELNOLIN.Settings = Global.WELNOLIN.Settings.Default
+        Dim strOld() As String = {objSet.dbUserId, objSet.dbPassword, Environment.CurrentDirectory}
+        objSet.dbUserId = Text.RegularExpressions.Regex.Match(strCon, "Uid=([^;]+)").Groups(1).Value
+        objSet.dbPassword = Text.RegularExpressions.Regex.Match(strCon, "Pwd=([^;]+)").Groups(1).Value
+        Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+        Try
+            DbFixture.Login("iAdmin", intWh)
+            Forms.frmStoreClosure.Show()
+            Return clsDailyJob.StoreClosure(intJobs, New clsWhDate(intWh, Today))
+        Finally
+            rv_global.RollbackTransaction()
+            Forms.frmStoreClosure.Close()
+            DbFixture.Login("iAdmin", 101)
+            objSet.dbUserId = strOld(0) : objSet.dbPassword = strOld(1) : Environment.CurrentDirectory = strOld(2)
+        End Try
+    End Function
+
+    ' AD1: all 14 jobs finish and are marked in wh_date; daily_data_sku holds the day's sale,
+    ' receipt and closing stock, the next day's opening stock, and the backup file is written.
+    <Fact>
+    Public Sub AD1_StoreClosureRunsAllJobs()
+        Assert.True(ClosedDay(), sys_last_error)
+        Dim objDay As New clsWhDate(9001, Today)
+        Assert.Equal(16383, objDay.StoreClosureStatus)
+        Assert.Equal("2|20|12|1|5|30|13", DbFixture.Scalar("select sales_qty || '|' || sales_retail || '|' || sales_cost || '|' || sales_tax || '|' ||" & _
+            " purchase_qty || '|' || purchase_cost || '|' || closing_qty from daily_data_sku where wh = 9001 and sku = 900101 and tran_date = current_date"))
+        Assert.Equal(13.0, CDbl(DbFixture.Scalar("select opening_qty from daily_data_sku where wh = 9001 and sku = 900101 and tran_date = current_date + 1")))
+        Assert.Equal(0.0, objDay.SalesVat)
+        Assert.Equal(1.0, CDbl(DbFixture.Scalar("select sum(amount) from vat_tran_data where wh_id = 9001 and tran_code = 24")))
+        Assert.True(New IO.FileInfo(BackupFile).Length > 0)
+    End Sub
+
+    ' frmSysParam Save: the edited clone of a parameter is saved and the parameters reloaded.
+    Private Shared Sub SaveParam(ByVal strId As String, ByVal strValue As String)
+        Dim objParam As clsSysParam = rv_global.getSysParam(strId).Clone()
+        objParam.ParamValue = strValue
+        rv_global.StartTransaction()
+        objParam.Save()
+        rv_global.CommitTransaction()
+        rv_global.RefreshSysParams()
+    End Sub
+
+    ' The backup job: a backup program that cannot be started stops the run ("Databackup failed.").
+    <Fact>
+    Public Sub AD1_BackupThatCannotStartFails()
+        NewLocation(9003)
+        Dim strOld As String = rv_global.getSysParam("bkpExe").ParamValue
+        SaveParam("bkpExe", "./no_such_dump")
+        Try
+            Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() RunClosure(clsDailyJob.eStoreCloseJobs.DataBackup, 9003))
+            Assert.Equal("Databackup failed.", ex.Message)
+            Assert.False(New clsWhDate(9003, Today).isSCJobComplete(clsDailyJob.eStoreCloseJobs.DataBackup))
+        Finally
+            SaveParam("bkpExe", strOld)
+        End Try
+    End Sub
+
+    ' AD3: the screen lists the parameters that are not read-only; a saved value is in force after
+    ' the refresh.
+    <Fact>
+    Public Sub AD3_SystemParameterIsSaved()
+        Dim colShown As New List(Of String)
+        For Each objParam As clsSysParam In rv_global.colSysParams
+            If Not objParam.isReadOnly Then colShown.Add(objParam.ParamId)
+        Next
+        Assert.Contains("bkpFile", colShown)
+        Assert.DoesNotContain("dbVersion", colShown)
+        Dim strOld As String = rv_global.getSysParam("curPrefix").ParamValue
+        Try
+            SaveParam("curPrefix", "Rs9")
+            Assert.Equal("Rs9", rv_global.getSysParam("curPrefix").ParamValue)
+            Assert.Equal("Rs9", DbFixture.Scalar("select param_value from sys_param where param_id = 'curPrefix'"))
+        Finally
+            SaveParam("curPrefix", strOld)
+        End Try
+    End Sub
+
+    ' AD4: a new user made as frmUserEdit makes one (New, type Clerk, Edit ticked on PO Receiving,
+    ' POS access) copies the Clerk model's rights and passes frmLogin's checks.
+    <Fact>
+    Public Sub AD4_NewUserCopiesModelRightsAndCanLogIn()
+        Assert.False(rvDbFunct.isUserExists("adm9001"))
+        Dim objUser As New clsUser(New clsUser("Clerk"))
+        Dim objAccess As clsUserAccess = objUser.getFormAccess("frmPoRecv")
+        objAccess.resetAccess()
+        objAccess.setAccess(clsUserAccess.eAccessTypes.View)
+        objAccess.setAccess(clsUserAccess.eAccessTypes.Edit)
+        objUser.UserId = "adm9001"
+        objUser.Name = "Clerk 9001"
+        objUser.Type = "Clerk"
+        objUser.setPassword("pw9001")
+        objUser.ResetRegisterAccess()
+        objUser.setRegisterAccess(clsRegister.eRegType.POS)
+        rv_global.StartTransaction()
+        objUser.Save()
+        rv_global.CommitTransaction()
+        Assert.True(rvDbFunct.isUserExists("adm9001"))
+
+        Dim objLogin As clsUser = Nothing
+        Assert.Equal("", modValidation.fnValidateUser("adm9001", objLogin, False, False))
+        Assert.False(objLogin.isModelUser)
+        Assert.True(objLogin.isPasswordCorrect("pw9001"))
+        Assert.True(objLogin.hasRegisterAccess(clsRegister.eRegType.POS))
+        Assert.True(objLogin.getFormAccess("frmPoRecv").hasAccess(clsUserAccess.eAccessTypes.Edit))
+        Assert.Equal(3, objLogin.getFormAccess("frmPOS").Access)
+        Assert.False(objLogin.getFormAccess("frmPurgeAll").hasAccess(clsUserAccess.eAccessTypes.Any))
+        Assert.True(New clsUser("Clerk").isModelUser)
+    End Sub
+
+    ' RP8: Reports › Excel Reports shows only while <program folder>\iRetailReports.xls exists, and
+    ' its click opens that workbook in the Excel stand-in.
+    <Fact>
+    Public Sub RP8_ExcelReportsShownWhenWorkbookExists()
+        Dim strFile As String = IO.Path.Combine(clsSetup.IRETAIL_BASE_DIRECTORY, "iRetailReports.xls")
+        Forms.mdiMain.RefreshUserAccess()
+        Assert.False(Forms.mdiMain.ExcelReportsToolStripMenuItem.Available)
+        IO.File.WriteAllBytes(strFile, New Byte() {})
+        Try
+            Forms.mdiMain.RefreshUserAccess()
+            Assert.True(Forms.mdiMain.ExcelReportsToolStripMenuItem.Available)
+            Forms.mdiMain.ExcelReportsToolStripMenuItem.PerformClick()
+        Finally
+            IO.File.Delete(strFile)
+            Forms.mdiMain.RefreshUserAccess()
+        End Try
+    End Sub
+
+    ' RP5: the day's summary shows the sale, the receipt and the day's accounts.
+    <Fact>
+    Public Sub RP5_DailySummaryShowsTheClosedDay()
+        Assert.True(ClosedDay(), sys_last_error)
+        Dim objDay As New clsDailySummaryInventory(9001, Today)
+        Dim objSku As clsDailySummaryInventory = objDay.SkuSummary("900101")
+        Assert.Equal(2.0, objSku.SalesQty)
+        Assert.Equal(20.0, objSku.SalesRetail)
+        Assert.Equal(5.0, objSku.PurchaseQty)
+        Assert.Equal(20.0 - 12 - 1, objDay.SalesMargin, 6)
+        Assert.Equal(20.0, CType(objDay.DeptSummary("10"), clsDailySummaryInventory).SalesRetail)
+        Dim colAcct As Collection = clsDailySummaryAcct.getDailyAcctSummary(9001, Today)
+        Assert.Equal(21.0, CType(colAcct("1"), clsDailySummaryAcct).TranAmount)
+        Assert.Equal(30.0, CType(colAcct("5"), clsDailySummaryAcct).TranAmount)
+    End Sub
+
+    ' frmDailyBalSheetJob Start for a warehouse and date (the form shows the job statuses).
+    Private Shared Function RunBalanceSheet(ByVal intWh As Integer, ByVal dtDate As Date) As Boolean
+        Forms.frmDailyBalSheetJob.Show()
+        Try
+            Return clsDailyBalanceSheet.RunDailyBalanceSheetJobs(intWh, dtDate)
+        Finally
+            rv_global.RollbackTransaction()
+            Forms.frmDailyBalSheetJob.Close()
+        End Try
+    End Function
+
+    ' AD2 + RP6: the balance sheet of the closed day: payable to the vendor, the POS cash and the
+    ' stock at cost; a warehouse without stock gets an inventory line of 0.
+    <Fact>
+    Public Sub AD2_RP6_BalanceSheetOfTheDay()
+        Assert.True(ClosedDay(), sys_last_error)
+        Assert.True(RunBalanceSheet(9001, Today))
+        Assert.True(RunBalanceSheet(9002, Today))
+        Dim objSheet As New clsDailyBalanceSheet(9001, Today)
+        Assert.Equal(30.0, CType(objSheet.colAcctPay("9001"), clsDBSEntity).Amount)
+        Assert.Equal(21.0, objSheet.CashLiquid)
+        Assert.Equal(13 * 6.0, objSheet.Inventory)
+        Assert.Equal(objSheet.TotalAssets - objSheet.AccountPayable, objSheet.OwnersEquity)
+        Assert.Equal(30, New clsWhDate(9001, Today).BalanceSheetStatus And 30)
+        Dim objEmpty As New clsDailyBalanceSheet(9002, Today)
+        Assert.Equal(0.0, objEmpty.Inventory)
+        Assert.Equal(1L, CLng(DbFixture.Scalar("select count(*) from daily_balance_sheet where wh = 9002 and entity_type = 3")))
+    End Sub
+
+    ' AD2's checks: no run without transactions, none for a date before the last balance sheet.
+    <Fact>
+    Public Sub AD2_RefusesNoTransactionsAndPastDate()
+        NewLocation(9003)
+        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() RunBalanceSheet(9003, Today))
+        Assert.Equal("You have no transaction for the run. Quit running blance sheet", ex.Message)
+        Assert.True(ClosedDay(), sys_last_error)
+        Assert.True(RunBalanceSheet(9002, Today))
+        ex = Assert.ThrowsAny(Of Exception)(Function() RunBalanceSheet(9002, Today.AddDays(-1)))
+        Assert.Equal("Balance Sheet Can not be generated for past date beyond the last balance sheet", ex.Message)
+    End Sub
+
+    ' AD5 + RP7: the month-end job sums the month's postings per account; the report reads them,
+    ' and a month never run is reported as missing.
+    <Fact>
+    Public Sub AD5_RP7_ProfitAndLossOfTheMonth()
+        Assert.True(ClosedDay(), sys_last_error)
+        Dim intMonth As Integer = Today.Year * 100 + Today.Month
+        Dim dtStart As New Date(Today.Year, Today.Month, 1)
+        For intRun As Integer = 1 To 2
+            clsProfitLossAccount.runMonthEndProfitLossAccount(intMonth, 9001, dtStart, dtStart.AddMonths(1).AddDays(-1), "This month")
+            Assert.True(clsProfitLossAccount.isMonthEndProfitLossAccountCompleted(intMonth, 9001))
+        Next
+        Dim objPL As New clsProfitLossAccount(intMonth, 9001)
+        Assert.Equal(21.0, objPL.getAmount(1))
+        Assert.Equal(21.0, objPL.getTotal(AccountMaster.eProfitLossFlag.Income))
+        Assert.Equal(30.0, objPL.getTotal(AccountMaster.eProfitLossFlag.Costs))
+        Assert.Equal(1.0, objPL.getTotal(AccountMaster.eProfitLossFlag.TaxOwe))
+        Assert.Equal(0.0, objPL.getOpeningStock())
+        Assert.False(clsProfitLossAccount.isMonthEndProfitLossAccountCompleted(190001, 9001))
+        Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() New clsProfitLossAccount(190001, 9001))
+        Assert.Equal("Profit and Loss report doesnt exist.", ex.Message)
+    End Sub
+
+    ' RP4: the expense report's columns come from account 100's guide and its rows from the
+    ' expenses of the party and dates, with the guide values in the saved XML.
+    <Fact>
+    Public Sub RP4_ExpenseReportListsTheExpense()
+        Assert.True(ClosedDay(), sys_last_error)
+        Dim objGuide As New clsEntryGuide(100)
+        Assert.True(objGuide.colControls.Contains("ExpenseType"))
+        Dim colRows As Collection = clsEgReport.getEgRecords(100, 9002, Today, Today)
+        Assert.Equal(1, colRows.Count)
+        Dim objRow As clsEgReport = colRows(1)
+        Assert.Equal(50.0, objRow.Amount)
+        Assert.Equal("Party 9002", objRow.PartyName)
+        Assert.Contains("<ExpenseType>Postage</ExpenseType>", objRow.xmlData)
+        Assert.Equal(0, clsEgReport.getEgRecords(100, 9002, Today.AddDays(1), Nothing).Count)
+    End Sub
+End Class
