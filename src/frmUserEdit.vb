@@ -574,10 +574,10 @@ ErrorHandler:
 
     ''' <summary>
     ''' Changing the type re-applies permissions from the matching model user, or from Admin.
-    ''' Nothing happens while no user is loaded.
+    ''' Nothing happens while no user is loaded, or when the type is cleared with the screen.
     ''' </summary>
     Private Sub cboUserType_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboUserType.SelectedIndexChanged
-        If gobjUser Is Nothing Then Exit Sub
+        If gobjUser Is Nothing Or cboUserType.SelectedItem Is Nothing Then Exit Sub
         Dim objFromUser As clsUser
         If isUserExists(cboUserType.SelectedItem) Then
             objFromUser = New clsUser(Trim(cboUserType.SelectedItem))

@@ -205,6 +205,25 @@ Public Class AdminTests
         Assert.True(New clsUser("Clerk").isModelUser)
     End Sub
 
+    ' frmUserEdit: once a new user's id is taken up (its LostFocus), clearing the screen, as Save
+    ' and every change of action do, empties the type without error.
+    <Fact>
+    Public Sub AD4_UserScreenClearsAfterAnIdIsTakenUp()
+        Dim frm As New frmUserEdit
+        frm.Show()
+        Try
+            frm.cboAction.SelectedItem = "New"
+            frm.cboUserType.SelectedItem = "Clerk"
+            frm.txtUserId.Text = "adm9002"
+            GetType(frmUserEdit).GetMethod("txtUserId_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                .Invoke(frm, New Object() {frm.txtUserId, EventArgs.Empty})
+            frm.cboAction.SelectedItem = "View"
+            Assert.Equal(-1, frm.cboUserType.SelectedIndex)
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     ' RP8: Reports › Excel Reports shows only while <program folder>\iRetailReports.xls exists, and
     ' its click opens that workbook in the Excel stand-in.
     <Fact>
