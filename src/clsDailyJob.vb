@@ -482,7 +482,7 @@ Public NotInheritable Class clsDailyJob
         ' and quantity arriving is positive, so 5 out and 3 in give -2.
         l_strSQL = " select td.sku, " _
                 & " sum((case when " & v_intWh & " = th.from_wh then -1 else 1 end) * td.transfer_qty) as Qty " _
-                & " , sum((case when 1 = th.from_wh" _
+                & " , sum((case when " & v_intWh & " = th.from_wh" _
                 & " then -1 else 1 end) * td.transfer_qty * td.cost) as Cost " _
                 & " from transfer_head th, transfer_detail td " _
                 & " where th.status = 'T' and " & v_intWh _
@@ -500,7 +500,7 @@ Public NotInheritable Class clsDailyJob
 
             l_strSQL = "update daily_data_sku " _
                         & " set   transfer_qty = " & l_dblQty _
-                        & ", transfer_cost = " & l_dblQty * l_dblCost _
+                        & ", transfer_cost = " & l_dblCost _
                         & "  where tran_date = '" & Format(v_CloseDate, rv_global.DateFormat) & "' " _
                         & " and sku = " & l_intSkuId _
                         & "  and wh = " & v_intWh
@@ -541,7 +541,7 @@ Public NotInheritable Class clsDailyJob
 
             l_strSQL = "update daily_data_sku " _
                         & " set   transform_qty = " & l_dblQty _
-                        & ", transform_cost = " & l_dblQty * l_dblCost _
+                        & ", transform_cost = " & l_dblCost _
                         & "  where tran_date = '" & Format(v_CloseDate, rv_global.DateFormat) & "' " _
                         & " and sku = " & l_intSkuId _
                         & "  and wh = " & v_intWh
@@ -592,7 +592,7 @@ Public NotInheritable Class clsDailyJob
                         & " where wh_id = " & v_intWh _
                         & " and i.sku = p.sku " _
                         & " and i.sku not in " _
-                        & " (select sku from daily_data_sku   where wh_id = " & v_intWh _
+                        & " (select sku from daily_data_sku   where wh = " & v_intWh _
                         & "  and tran_date = '" & formatDate(v_CloseDate.AddDays(1)) & "' )"
         End If
 

@@ -1,6 +1,7 @@
 ' Reports and administration jobs (RP4-RP8, AD1-AD5) through the classes their forms call.
-' Own data: warehouses/stores/POS 9001 (a sale and a receipt, closed today) and 9002 (an expense
-' and no stock), SKU 900101, parties 9001-9002, user adm9001.
+' Own data: warehouses/stores/POS 9001 (a sale, a receipt, a transfer out and a transform, closed
+' today), 9002 (an expense, no stock), 9003 (nothing), 9004; SKUs 9001xx, parties 9001-9002,
+' users adm9001-9002.
 <Collection("db")>
 Public Class AdminTests
     ' The program's default form instances (My.Forms), as its own code reaches them.
@@ -40,9 +41,9 @@ Public Class AdminTests
     Private Shared Function ClosedDay() As Boolean
         If blnClosed Then Return blnClosedOk
         blnClosed = True
-        NewLocation(9001) : NewLocation(9002)
-        NewProduct(900101, 6, 10, 5)
-        NewStock(900101, 9001, 10)
+        NewLocation(9001) : NewLocation(9002) : NewLocation(9004)
+        NewProduct(900101, 6, 10, 5) : NewProduct(900102, 6, 10)
+        NewStock(900101, 9001, 10) : NewStock(900102, 9001, 0) : NewStock(900101, 9004, 0)
         NewParty(9001, clsParty.ePartyType.Vendor)
         NewParty(9002, clsParty.ePartyType.Other)
         Try
@@ -64,6 +65,22 @@ Public Class AdminTests
             objRcpt.endUpdateAll()
             rv_global.StartTransaction()
             objRcpt.Save()
+            rv_global.CommitTransaction()
+            ' frmTransfer.fnSave("T"): 4 x 900101 at cost 6 sent from 9001 to 9004.
+            Dim objXfer As New clsTransfer With {.FromWh = 9001, .ToWh = 9004, .Comment = ""}
+            objXfer.startUpdateAll()
+            objXfer.AddDetail(900101, 4, 6)
+            objXfer.endUpdateAll()
+            objXfer.Status = "T"
+            rv_global.StartTransaction()
+            objXfer.Save()
+            rv_global.CommitTransaction()
+            ' frmSkuTransform.subSave: 2 x 900101 made into 2 x 900102 (same cost) in 9001.
+            Dim objXfm As New clsSkuTransform With {.Wh = 9001, .Reason = 4, .TransformType = clsSkuTransform.eXfmType.OneToMany}
+            objXfm.AddFromSkuDetail(900101, 2)
+            objXfm.AddToSkuDetail(900102, 2)
+            rv_global.StartTransaction()
+            objXfm.Save()
             rv_global.CommitTransaction()
 
             DbFixture.Login("iAdmin", 9002)
@@ -114,18 +131,33 @@ Public Class AdminTests
     End Function
 
     ' AD1: all 14 jobs finish and are marked in wh_date; daily_data_sku holds the day's sale,
-    ' receipt and closing stock, the next day's opening stock, and the backup file is written.
+    ' receipt, transfer out, transform and closing stock, the next day's opening stock, the sales
+    ' VAT is posted and the backup file is written.
     <Fact>
     Public Sub AD1_StoreClosureRunsAllJobs()
         Assert.True(ClosedDay(), sys_last_error)
         Dim objDay As New clsWhDate(9001, Today)
         Assert.Equal(16383, objDay.StoreClosureStatus)
-        Assert.Equal("2|20|12|1|5|30|13", DbFixture.Scalar("select sales_qty || '|' || sales_retail || '|' || sales_cost || '|' || sales_tax || '|' ||" & _
-            " purchase_qty || '|' || purchase_cost || '|' || closing_qty from daily_data_sku where wh = 9001 and sku = 900101 and tran_date = current_date"))
-        Assert.Equal(13.0, CDbl(DbFixture.Scalar("select opening_qty from daily_data_sku where wh = 9001 and sku = 900101 and tran_date = current_date + 1")))
+        Assert.Equal("2|20|12|1|5|30|-4|-24|-2|-12|7", DbFixture.Scalar("select sales_qty || '|' || sales_retail || '|' || sales_cost || '|' ||" & _
+            " sales_tax || '|' || purchase_qty || '|' || purchase_cost || '|' || transfer_qty || '|' || transfer_cost || '|' ||" & _
+            " transform_qty || '|' || transform_cost || '|' || closing_qty from daily_data_sku where wh = 9001 and sku = 900101 and tran_date = current_date"))
+        Assert.Equal(7.0, CDbl(DbFixture.Scalar("select opening_qty from daily_data_sku where wh = 9001 and sku = 900101 and tran_date = current_date + 1")))
         Assert.Equal(0.0, objDay.SalesVat)
         Assert.Equal(1.0, CDbl(DbFixture.Scalar("select sum(amount) from vat_tran_data where wh_id = 9001 and tran_code = 24")))
         Assert.True(New IO.FileInfo(BackupFile).Length > 0)
+    End Sub
+
+    ' The opening-stock job run again after more items were stocked adds them to this
+    ' warehouse's next day, whatever other warehouses hold for that day.
+    <Fact>
+    Public Sub AD1_OpeningStockRerunAddsNewItems()
+        Assert.True(ClosedDay(), sys_last_error)
+        NewProduct(900103, 0, 1)
+        NewStock(900103, 9004, 1)
+        Assert.True(RunClosure(clsDailyJob.eStoreCloseJobs.InsertOpeningStock, 9004))
+        NewStock(900103, 9001, 3)
+        Assert.True(RunClosure(clsDailyJob.eStoreCloseJobs.InsertOpeningStock, 9001))
+        Assert.Equal(3.0, CDbl(DbFixture.Scalar("select opening_qty from daily_data_sku where wh = 9001 and sku = 900103 and tran_date = current_date + 1")))
     End Sub
 
     ' frmSysParam Save: the edited clone of a parameter is saved and the parameters reloaded.
@@ -279,7 +311,7 @@ Public Class AdminTests
         Dim objSheet As New clsDailyBalanceSheet(9001, Today)
         Assert.Equal(30.0, CType(objSheet.colAcctPay("9001"), clsDBSEntity).Amount)
         Assert.Equal(21.0, objSheet.CashLiquid)
-        Assert.Equal(13 * 6.0, objSheet.Inventory)
+        Assert.Equal(9 * 6.0, objSheet.Inventory)
         Assert.Equal(objSheet.TotalAssets - objSheet.AccountPayable, objSheet.OwnersEquity)
         Assert.Equal(30, New clsWhDate(9001, Today).BalanceSheetStatus And 30)
         Dim objEmpty As New clsDailyBalanceSheet(9002, Today)
