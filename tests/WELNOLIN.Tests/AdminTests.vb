@@ -34,10 +34,9 @@ Public Class AdminTests
         objParty.Save()
     End Sub
 
-    ' The day's data of warehouse 9001, once per run: a sale of 2 x 900101 at 10 (+5% VAT, cost 6)
-    ' paid in cash at POS 9001, and a completed receipt of 5 at cost 6 from vendor 9001, then the
-    ' store closure for today with all 14 jobs ticked (frmStoreClosure.subStartJob). Warehouse 9002
-    ' gets a general expense of 50 (account 100) and no stock.
+    ' Once per run: in warehouse 9001 a sale of 2 x 900101 at 10 (+5% VAT, cost 6) paid in cash, a
+    ' receipt of 5 at cost 6, a transfer and a transform, then today's store closure with all 14
+    ' jobs ticked; in 9002 (no stock) a general expense of 50 (account 100).
     Private Shared Function ClosedDay() As Boolean
         If blnClosed Then Return blnClosedOk
         blnClosed = True
@@ -53,8 +52,7 @@ Public Class AdminTests
             objSale.AddSaleLineItem(900101, 10, 2)
             objSale.ApplyAllPromotions()
             objSale.ArrangeLineItems()
-            Dim objTender As New clsTender(clsTender.eTenderType.Cash) With {.Amount = 21}
-            objSale.Tenders = New Collection From {objTender}
+            objSale.Tenders = New Collection From {New clsTender(clsTender.eTenderType.Cash) With {.Amount = 21}}
             rv_global.StartTransaction()
             objSale.Save()
             rv_global.CommitTransaction()
@@ -210,14 +208,11 @@ Public Class AdminTests
     <Fact>
     Public Sub AD4_NewUserCopiesModelRightsAndCanLogIn()
         Assert.False(rvDbFunct.isUserExists("adm9001"))
-        Dim objUser As New clsUser(New clsUser("Clerk"))
+        Dim objUser As New clsUser(New clsUser("Clerk")) With {.UserId = "adm9001", .Name = "Clerk 9001", .Type = "Clerk"}
         Dim objAccess As clsUserAccess = objUser.getFormAccess("frmPoRecv")
         objAccess.resetAccess()
         objAccess.setAccess(clsUserAccess.eAccessTypes.View)
         objAccess.setAccess(clsUserAccess.eAccessTypes.Edit)
-        objUser.UserId = "adm9001"
-        objUser.Name = "Clerk 9001"
-        objUser.Type = "Clerk"
         objUser.setPassword("pw9001")
         objUser.ResetRegisterAccess()
         objUser.setRegisterAccess(clsRegister.eRegType.POS)
