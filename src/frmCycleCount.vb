@@ -272,10 +272,10 @@ ErrorHandler:
         txtStatus.Text = enumCycStatus.getValue(cycleCount.Status)
 
 
-        subRefreshActionMenu(cycleCount.Status)
         ' Once the id is numeric, later saves load and update this count instead of creating
         ' another.
         txtCycleId.Text = cycleCount.CycleId
+        subRefreshActionMenu(cycleCount.Status)
         rtnVal = True
         ' Fresh snapshot, so closing right after a save does not prompt.
         objPrevSnapshot = New clsSnapShot(Me)

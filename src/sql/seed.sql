@@ -1,7 +1,7 @@
 -- WELNOLIN seed data: only the rows the program needs to start, log in (iAdmin / iRetail at POS101)
 -- and run its jobs. Load after schema.sql into a database whose standard_conforming_strings is off.
 -- No products, inventory or transactions: account_tran_data must stay empty (licence trial window),
--- and the message table is left empty on purpose.
+-- and the message table holds only the row rqWh (see the inventory section at the end).
 
 -- System parameters ---------------------------------------------------------------------------
 -- param_type: 0 Numeric, 1 Text, 2 YesNo (enum 16), enum_id*64+3 for a drop-down of that enum.
@@ -384,3 +384,11 @@ INSERT INTO print_layout (layout_no, seq_no, field_name, field_type, parent_fiel
  (3,  10, 'Title',        1, '',          '',                 40, 1, 'MERCHANDISE RECEIPT',                       1, '',                         1, ''),
  (3,  20, 'StoreName',    1, '',          '',                 40, 1, 'global(storeName)',                         1, '',                         1, ''),
  (3,  30, 'PrintDate',    1, '',          '',                 40, 1, 'global(datetime)',                          1, '',                         1, '');
+
+-- Inventory: the one message the code asks for by id. fnValidateWh returns LocalizeID("rqWh", "")
+-- for an empty warehouse box; without this row that is "", so the box counts as valid with no
+-- warehouse and frmTransfer's From/To LostFocus (run as soon as the form opens under Mono) fails on
+-- Nothing. lable_name names no control, so LocalizeContainer relabels nothing.
+INSERT INTO message (mesg_id, narration, mesg_type, default_reply, lable_name) VALUES
+ ('rqWh', 'Warehouse is required', 1, 0, 'rqWh')
+ON CONFLICT (mesg_id) DO NOTHING;
