@@ -1,7 +1,7 @@
 -- WELNOLIN seed data: only the rows the program needs to start, log in (iAdmin / iRetail at POS101)
 -- and run its jobs. Load after schema.sql into a database whose standard_conforming_strings is off.
 -- No products, inventory or transactions: account_tran_data must stay empty (licence trial window),
--- and the message table is left empty on purpose.
+-- and the message table holds only the row rqWh (see the inventory section at the end).
 
 -- System parameters ---------------------------------------------------------------------------
 -- param_type: 0 Numeric, 1 Text, 2 YesNo (enum 16), enum_id*64+3 for a drop-down of that enum.
@@ -394,3 +394,10 @@ INSERT INTO sys_param (param_id, description, param_value, param_type, last_upda
 -- POS101's bill printer: the CUPS queue "PDF" (cups-pdf) that scripts/start.sh and .ci/run add,
 -- printing the sales bill layout 1.
 INSERT INTO printer (register_id, print_type, printer_name, layout_no) VALUES (101, 1, 'PDF', 1);
+
+-- Inventory: the one message the code asks for by id. fnValidateWh returns LocalizeID("rqWh", "")
+-- for an empty warehouse box; without this row that is "", so the box counts as valid with no
+-- warehouse and frmTransfer's From/To LostFocus (run as soon as the form opens under Mono) fails on
+-- Nothing. lable_name names no control, so LocalizeContainer relabels nothing.
+INSERT INTO message (mesg_id, narration, mesg_type, default_reply, lable_name) VALUES
+ ('rqWh', 'Warehouse is required', 1, 0, 'rqWh');
