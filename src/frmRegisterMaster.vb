@@ -68,8 +68,8 @@ Public Class frmRegisterMaster
         Dim intOldState As eFormState = intFormState
 
         Select Case v_intState
-            ' view mode
-            Case eFormState.statView
+            ' new mode
+            Case eFormState.statNew
                 subEnableDisableControls(True)
                 cmdRegisterLu.Enabled = False
                 txtCurBal.Enabled = True
@@ -78,8 +78,8 @@ Public Class frmRegisterMaster
 
                 subClearAllFields()
 
-                ' new mode
-            Case eFormState.statNew
+                ' view mode
+            Case eFormState.statView
                 subEnableDisableControls(False)
                 cmdRegisterLu.Enabled = True
 
@@ -173,15 +173,15 @@ Public Class frmRegisterMaster
         chkTendOther.Checked = objRegister.AcceptsTenderOther
 
         ' Printing Options
-        cboBillPrinter.SelectedIndex = 0
+        cboBillPrinter.SelectedIndex = Math.Min(0, cboBillPrinter.Items.Count - 1)
         cboBillTemplate.SelectedIndex = 0
-        cboPOPrinter.SelectedIndex = 0
+        cboPOPrinter.SelectedIndex = Math.Min(0, cboPOPrinter.Items.Count - 1)
         cboPOTemplate.SelectedIndex = 0
-        cboRcptPrinter.SelectedIndex = 0
+        cboRcptPrinter.SelectedIndex = Math.Min(0, cboRcptPrinter.Items.Count - 1)
         cboRcptTemplate.SelectedIndex = 0
-        cboRTVPrinter.SelectedIndex = 0
+        cboRTVPrinter.SelectedIndex = Math.Min(0, cboRTVPrinter.Items.Count - 1)
         cboRTVTemplate.SelectedIndex = 0
-        cboGeneralPrinter.SelectedIndex = 0
+        cboGeneralPrinter.SelectedIndex = Math.Min(0, cboGeneralPrinter.Items.Count - 1)
         If objRegister.RegisterType = clsRegister.eRegType.POS Then
             Dim objPrinter As clsPrinter
 
