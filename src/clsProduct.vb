@@ -508,6 +508,12 @@ Public Class clsProduct
                  " where sku = " & SKU
         execCmd(strSql)
 
+        ' Its aliases, the original name included, go too, or they would still resolve to it.
+        For Each objSkuAlias As clsSkuAlias In SkuAliases
+            objSkuAlias.CustomProperties.toBeDeleted = True
+        Next
+        SaveSkuAliases()
+
         strSql = "delete from product " & _
                  " where sku = " & SKU
         execCmd(strSql)

@@ -33,7 +33,7 @@ Public Class frmDateLookup
 
     Private Sub subHideMe(ByVal v_blnOkClick As Boolean)
         blnOkClick = v_blnOkClick
-        Hide()
+        DialogResult = If(v_blnOkClick, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
     End Sub
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click

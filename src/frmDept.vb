@@ -252,8 +252,9 @@ L0:
             ' Val reads the leading number of the key text, e.g. "12.5" gives 12.5.
             .vatPercent = Val(cboVatPercent.SelectedItem)
             .QtyFormat = cboQtyFormat.SelectedItem
-            ' Each ticked discount ORs its bit into DiscountBitmap, e.g. preferred and other give
-            ' 4 Or 1 = 5.
+            ' The bitmap starts from zero, so an unticked discount clears its bit on an edit, and
+            ' each ticked discount ORs its bit in, e.g. preferred and other give 4 Or 1 = 5.
+            .DiscountBitmap = 0
             If chkDiscountEmpl.Checked Then
                 .DiscountBitmap = .DiscountBitmap Or 8
             End If

@@ -52,16 +52,17 @@ L0:
 
         If grdGeneral.SelectedRows.Count > 0 Then
             blnOkClick = True
-            ' Hide rather than Close, so getSelectedKey can still read the grid after ShowDialog
-            ' returns.
-            Me.Hide()
+            ' The result hides the modal form rather than closing it, so getSelectedKey can still
+            ' read the grid after ShowDialog returns; a bare Hide leaves the other forms disabled
+            ' under Mono.
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
 
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         blnOkClick = False
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
     End Sub
 
@@ -80,7 +81,7 @@ L0:
 
     Private Sub grdGeneral_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdGeneral.CellDoubleClick
         blnOkClick = True
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
 End Class

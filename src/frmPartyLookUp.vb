@@ -132,7 +132,7 @@ ErrorHandler:
     Private Sub subHideMe(ByVal v_blnOkClick As Boolean)
         blnOkClick = v_blnOkClick
         txtPartyId.Focus()
-        Me.Hide()
+        Me.DialogResult = If(v_blnOkClick, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
     End Sub
 
 End Class

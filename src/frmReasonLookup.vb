@@ -35,7 +35,7 @@ Public Class frmReasonLookUp
     Private Sub subHideMe(ByVal v_blnOkClick As Boolean)
         blnOkClick = v_blnOkClick
         txtReasonCode.Focus()
-        Hide()
+        DialogResult = If(v_blnOkClick, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
     End Sub
 
 

@@ -82,29 +82,30 @@ errHandler:
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
         If grdSkuLookup.SelectedRows.Count > 0 Then
             blnOkClick = True
-            ' Hide keeps the form and its rows alive so getSelectedSku can read them afterward.
-            Me.Hide()
+            ' Setting the result hides the modal form (without disposing it), so getSelectedSku can
+            ' read its rows afterward; a bare Hide leaves the other forms disabled under Mono.
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
 
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         blnOkClick = False
-        Me.Hide()
+        Me.DialogResult = Windows.Forms.DialogResult.Cancel
 
     End Sub
 
     Private Sub grdSkuLookup_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdSkuLookup.CellDoubleClick
         If grdSkuLookup.SelectedRows.Count > 0 Then
             blnOkClick = True
-            Me.Hide()
+            Me.DialogResult = Windows.Forms.DialogResult.OK
         End If
     End Sub
 
     Private Sub grdSkuLookup_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles grdSkuLookup.KeyDown
         If (e.KeyCode = System.Windows.Forms.Keys.Enter And grdSkuLookup.SelectedRows.Count > 0) Then
             blnOkClick = True
-            Me.Hide()
+            Me.DialogResult = Windows.Forms.DialogResult.OK
             e.Handled = True
         End If
     End Sub

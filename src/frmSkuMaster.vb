@@ -141,8 +141,10 @@ L0:
                 .VatIncluded = chkVatIncluded.Checked
                 .SellingPriceEditable = chkSellPriceEditable.Checked
 
-                ' The bits are ORed into the DiscountBitmap already on the object. For example,
-                ' employee plus range gives 8 Or 2 = 10, and all four give 15.
+                ' The bitmap starts from zero, so an unticked box clears its bit on an edit, and
+                ' each ticked box ORs its bit in. For example, employee plus range gives 8 Or 2 =
+                ' 10, and all four give 15.
+                .DiscountBitmap = 0
                 If chkDiscountEmpl.Checked Then .DiscountBitmap = .DiscountBitmap Or 8
                 If chkDiscountPreferred.Checked Then .DiscountBitmap = .DiscountBitmap Or 4
                 If chkDiscountRange.Checked Then .DiscountBitmap = .DiscountBitmap Or 2

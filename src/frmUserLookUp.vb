@@ -161,9 +161,9 @@ ShowFormError:
 
         Me.blnOkClick = v_blnOkClick
         Me.txtName.Focus()
-        ' Hide ends ShowDialog without disposing the form, so getSelectedUser can still read the
-        ' grid afterwards.
-        Me.Hide()
+        ' The result ends ShowDialog without disposing the form, so getSelectedUser can still read
+        ' the grid afterwards (a bare Hide leaves the other forms disabled under Mono).
+        Me.DialogResult = If(v_blnOkClick, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
 
     End Sub
 
