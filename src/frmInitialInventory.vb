@@ -305,7 +305,7 @@ ErrorHandler:
             Dim intSkuNo As Integer = CInt(Val(grdItems.Item(colSku.Index, intRowNum).Value))
 
             ' No Min Qty on every Row then ignore for insertion
-            If grdItems.Item(colMinQty.Index, intRowNum).Value = Nothing Then
+            If grdItems.Item(colMinQty.Index, intRowNum).Value Is Nothing Then
                 ' Rows loaded from getAllMissingInventory hold only SKU and description, so they
                 ' stop here until Add fills their quantities.
                 Continue For

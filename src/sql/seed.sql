@@ -384,3 +384,9 @@ INSERT INTO print_layout (layout_no, seq_no, field_name, field_type, parent_fiel
  (3,  10, 'Title',        1, '',          '',                 40, 1, 'MERCHANDISE RECEIPT',                       1, '',                         1, ''),
  (3,  20, 'StoreName',    1, '',          '',                 40, 1, 'global(storeName)',                         1, '',                         1, ''),
  (3,  30, 'PrintDate',    1, '',          '',                 40, 1, 'global(datetime)',                          1, '',                         1, '');
+
+-- Masters: the one message the code looks up by id (modValidation.fnValidateWh, LocalizeID "rqWh").
+-- Without it an empty warehouse passes as valid and the warehouse LostFocus handlers of
+-- frmInventory and others fail on the missing warehouse. lable_name names no control.
+INSERT INTO message (mesg_id, narration, mesg_type, default_reply, lable_name) VALUES
+ ('rqWh', 'Warehouse is required', 1, 0, 'rqWh');
