@@ -37,7 +37,7 @@ Public Class clsParty
 
         strSQL = "select party_type, party_name," & _
         " address_line1, address_line2, city, pin, state, rating, credit_flag, " & _
-        " mobile, vat_reg_no, email_id" & _
+        " mobile, vat_reg_no, email_id, phone" & _
         " from party " & _
         " where party_id = " & v_party_id
 
@@ -61,6 +61,7 @@ Public Class clsParty
         Mobile = rsTemp(9).Value
         VatRegistrationNo = rsTemp(10).Value
         eMailId = rsTemp(11).Value
+        Phone = rsTemp(12).Value
         rsTemp.Close()
 
         objectStatus = eObjStatus.StatusOriginal
