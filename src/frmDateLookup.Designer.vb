@@ -26,6 +26,7 @@ Partial Class frmDateLookup
         '
         'calDate
         '
+        Me.calDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!)
         Me.calDate.Location = New System.Drawing.Point(12, 12)
         Me.calDate.MaxSelectionCount = 1
         Me.calDate.Name = "calDate"
@@ -33,7 +34,7 @@ Partial Class frmDateLookup
         '
         'cmdOk
         '
-        Me.cmdOk.Location = New System.Drawing.Point(12, 180)
+        Me.cmdOk.Location = New System.Drawing.Point(12, 218)
         Me.cmdOk.Name = "cmdOk"
         Me.cmdOk.Size = New System.Drawing.Size(80, 30)
         Me.cmdOk.TabIndex = 1
@@ -42,7 +43,7 @@ Partial Class frmDateLookup
         'cmdCancel
         '
         Me.cmdCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.cmdCancel.Location = New System.Drawing.Point(110, 180)
+        Me.cmdCancel.Location = New System.Drawing.Point(110, 218)
         Me.cmdCancel.Name = "cmdCancel"
         Me.cmdCancel.Size = New System.Drawing.Size(80, 30)
         Me.cmdCancel.TabIndex = 2
@@ -54,7 +55,7 @@ Partial Class frmDateLookup
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.cmdCancel
-        Me.ClientSize = New System.Drawing.Size(204, 222)
+        Me.ClientSize = New System.Drawing.Size(272, 260)
         Me.Controls.Add(Me.calDate)
         Me.Controls.Add(Me.cmdOk)
         Me.Controls.Add(Me.cmdCancel)
