@@ -325,6 +325,7 @@ L0:
         rv_global.StartTransaction()
         If intFormState = eFormState.statNew Then
             objDiscount = New clsDiscount
+            objDiscount.DiscountId = Val(txtDiscountId.Text)
         Else
             objDiscount = New clsDiscount(Val(txtDiscountId.Text))
         End If
