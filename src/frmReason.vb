@@ -53,11 +53,11 @@ Public Class frmReason
                 subClearAllFields()
                 cmdReasonLu.Enabled = False
                 chkIsEnabled.Checked = True
-            Case eFormState.statEdit
+            Case eFormState.statDelete
                 subEnableDisableControls(False)
                 cmdSave.Enabled = False
                 cmdReasonLu.Enabled = True
-            Case eFormState.statDelete
+            Case eFormState.statEdit
                 subEnableDisableControls(True)
                 cmdReasonLu.Enabled = True
             Case eFormState.statView
