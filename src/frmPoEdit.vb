@@ -141,6 +141,7 @@ errHandler:
             grdOrderDetails.SelectedRows(0).Selected = False
         End If
 
+        Me.MdiParent = mdiMain
         Me.Show()
 
         subRefreshTotal()
