@@ -3,19 +3,6 @@
 ' clsSale (acct 1) post them.
 <Collection("db")>
 Public Class AccountingTests
-    Private Shared Function NewParty(ByVal intId As Integer, ByVal intType As clsParty.ePartyType) As clsParty
-        Dim objParty As New clsParty()
-        objParty.Party_Id = intId
-        objParty.Type = intType
-        objParty.Name = "Party " & intId
-        objParty.Address1 = "" : objParty.Address2 = "" : objParty.City = "" : objParty.State = ""
-        objParty.Pin = "" : objParty.Phone = "" : objParty.Mobile = "" : objParty.VatRegistrationNo = ""
-        objParty.eMailId = ""
-        objParty.CreditType = clsParty.eCreditType.Credit
-        objParty.Save()
-        Return New clsParty(intId)
-    End Function
-
     ' An open item as clsReceipt (acct 5) or clsSale (acct 1) posts it.
     Private Shared Function OpenItem(ByVal intAcct As Integer, ByVal intParty As Integer, ByVal dblAmount As Double) As clsAccountTran
         Dim objTran As New clsAccountTran(intAcct)
@@ -44,7 +31,7 @@ Public Class AccountingTests
     ' knocked off first, the rest oldest first.
     <Fact>
     Public Sub PayableKnocksOffTickedRowsThenOldest()
-        Dim objVendor As clsParty = NewParty(400101, clsParty.ePartyType.Vendor)
+        Dim objVendor As clsParty = NewParty(400101, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
         Dim r1 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400101, 100)
         Dim r2 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400101, 60)
         Dim r3 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400101, 40)
@@ -75,7 +62,7 @@ Public Class AccountingTests
     ' back as a cash return, so the register gains received minus change.
     <Fact>
     Public Sub ReceivablePaysOldestFirstAndKeepsChangeOut()
-        Dim objCust As clsParty = NewParty(400201, clsParty.ePartyType.Customer)
+        Dim objCust As clsParty = NewParty(400201, clsParty.ePartyType.Customer, eCredit:=clsParty.eCreditType.Credit)
         Dim s1 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctCustSales, 400201, 70)
         Dim s2 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctCustSales, 400201, 30)
         Dim dblBefore As Double = Balance(101)
@@ -102,7 +89,7 @@ Public Class AccountingTests
     ' saves the expense with its XML details, paid in cash from the current POS.
     <Fact>
     Public Sub EntryGuideExpenseSavesXmlAndPaysFromRegister()
-        NewParty(400301, clsParty.ePartyType.Vendor)
+        NewParty(400301, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
         Dim frm As New frmEntryGuide
         Dim objGuide As New clsEntryGuide(100)
         objGuide.ShowControls(frm)
@@ -197,7 +184,7 @@ Public Class AccountingTests
     ' What a payment cannot match stays pending and is knocked off by the next opposite entry.
     <Fact>
     Public Sub UnmatchedPaymentKnocksOffLaterReceipt()
-        NewParty(400701, clsParty.ePartyType.Vendor)
+        NewParty(400701, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
         Dim r1 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400701, 40)
         Dim colTenders As New Collection
         colTenders.Add(Cash(50))
@@ -217,7 +204,7 @@ Public Class AccountingTests
     ' General expenses (type 0) and party -1 are never knocked off against open items.
     <Fact>
     Public Sub GeneralExpenseDoesNotKnockOff()
-        NewParty(400801, clsParty.ePartyType.Vendor)
+        NewParty(400801, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
         Dim r1 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400801, 40)
         Dim objExp As New clsAccountTran(AccountMaster.eAcctCodes.acctRegCountLost)
         objExp.PartyId = 400801

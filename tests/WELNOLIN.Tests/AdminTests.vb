@@ -27,13 +27,6 @@ Public Class AdminTests
         objReg.Save()
     End Sub
 
-    Private Shared Sub NewParty(ByVal intId As Integer, ByVal eType As clsParty.ePartyType)
-        If DbFixture.Scalar("select 1 from party where party_id = " & intId) IsNot Nothing Then Exit Sub
-        Dim objParty As New clsParty With {.Party_Id = intId, .Name = "Party " & intId, .Type = eType, .Address1 = "",
-            .Address2 = "", .City = "", .State = "", .Pin = "", .Phone = "", .Mobile = "", .eMailId = "", .VatRegistrationNo = ""}
-        objParty.Save()
-    End Sub
-
     ' Once per run: in warehouse 9001 a sale of 2 x 900101 at 10 (+5% VAT, cost 6) paid in cash, a
     ' receipt of 5 at cost 6, a transfer and a transform, then today's store closure with all 14
     ' jobs ticked; in 9002 (no stock) a general expense of 50 (account 100).

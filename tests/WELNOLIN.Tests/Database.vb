@@ -47,6 +47,15 @@ Public Module TestData
         Return New clsProduct(intSku)
     End Function
 
+    ' A party with blank address fields, as frmPartyMaster saves a new one.
+    Public Function NewParty(ByVal intId As Integer, ByVal eType As clsParty.ePartyType, Optional ByVal strName As String = Nothing, _
+                             Optional ByVal eCredit As clsParty.eCreditType = clsParty.eCreditType.NonCredit) As clsParty
+        Dim objParty As New clsParty With {.Party_Id = intId, .Type = eType, .Name = If(strName, "Party " & intId), .CreditType = eCredit, _
+            .Address1 = "", .Address2 = "", .City = "", .State = "", .Pin = "", .Phone = "", .Mobile = "", .eMailId = "", .VatRegistrationNo = ""}
+        objParty.Save()
+        Return New clsParty(intId)
+    End Function
+
     ' The stock row of a SKU in a warehouse, as frmInitialInventory saves it.
     Public Sub NewStock(ByVal intSku As Integer, ByVal intWh As Integer, ByVal dblQty As Double)
         Dim objInv As New clsInventory(intSku, intWh, 0, 100, dblQty, "")

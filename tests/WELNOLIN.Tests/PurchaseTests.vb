@@ -3,17 +3,6 @@
 <Collection("db")>
 Public Class PurchaseTests
     ' A vendor, as frmPartyMaster saves a new party.
-    Private Shared Sub NewVendor(ByVal intId As Integer, Optional ByVal eType As clsParty.ePartyType = clsParty.ePartyType.Vendor)
-        Dim objParty As New clsParty
-        objParty.Party_Id = intId
-        objParty.Name = "Vendor " & intId
-        objParty.Type = eType
-        objParty.Address1 = "" : objParty.Address2 = "" : objParty.City = "" : objParty.State = ""
-        objParty.Pin = "" : objParty.Phone = "" : objParty.Mobile = "" : objParty.eMailId = ""
-        objParty.VatRegistrationNo = ""
-        objParty.Save()
-    End Sub
-
     ' frmPoEdit.fnOrderSave: header, lines (sku, qty, cost), status, Save, audit, in one transaction.
     Private Shared Function SaveOrder(ByVal objOrder As clsOrder, ByVal intVendor As Integer, ByVal strStatus As String, _
                                       ByVal ParamArray lines() As Double) As clsOrder
@@ -105,7 +94,7 @@ Public Class PurchaseTests
         NewProduct(200101, 5, 8)
         Dim objInv As New clsInventory(200101, 1, 10, 50, 3, "")
         objInv.Save()
-        NewVendor(2001)
+        NewParty(2001, clsParty.ePartyType.Vendor)
         SaveOrder(New clsOrder, 2001, "A", 200101, 4, 5)
         Dim objFound As clsInventory = Nothing
         For Each objInv In New clsWarehouse(1).getInventoryList(10)
@@ -120,7 +109,7 @@ Public Class PurchaseTests
     Public Sub OrderIsSavedApprovedReceivedInPartAndCompleted()
         NewProduct(200201, 5, 8) : NewProduct(200202, 12, 20, 10)
         NewStock(200201, 1, 0) : NewStock(200202, 1, 2)
-        NewVendor(2002)
+        NewParty(2002, clsParty.ePartyType.Vendor)
         Dim objOrder As clsOrder = SaveOrder(New clsOrder, 2002, "W", 200201, 10, 5, 200202, 4, 12)
         Assert.Equal("W", Status("order_head", "order_no", objOrder.OrderNo))
         Assert.Equal(2L, CLng(DbFixture.Scalar("select count(*) from order_detail where order_no = " & objOrder.OrderNo)))
@@ -152,7 +141,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub OrderIsCancelledAndReopened()
         NewProduct(200301, 5, 8) : NewProduct(200302, 5, 8)
-        NewVendor(2003)
+        NewParty(2003, clsParty.ePartyType.Vendor)
         Dim objOrder As clsOrder = SaveOrder(New clsOrder, 2003, "W", 200301, 1, 5, 200302, 2, 5)
         SaveOrder(objOrder, 2003, "A", 200301, 1, 5)
         Assert.Equal(1L, CLng(DbFixture.Scalar("select count(*) from order_detail where order_no = " & objOrder.OrderNo)))
@@ -177,7 +166,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub PrintedOrderCarriesItsLines()
         NewProduct(200401, 5, 8)
-        NewVendor(2004)
+        NewParty(2004, clsParty.ePartyType.Vendor)
         Dim objOrder As clsOrder = SaveOrder(New clsOrder, 2004, "A", 200401, 3, 5)
         Dim strOut As String = New clsPrintEngine(clsPrintEngine.ePrintId.PurchaseOrder, objOrder).getFormattedData()
         Assert.Contains(CStr(objOrder.OrderNo), strOut)
@@ -187,20 +176,20 @@ Public Class PurchaseTests
     <Fact>
     Public Sub AdhocReceiptIsCompletedWithoutOrder()
         NewProduct(200501, 5, 8)
-        NewVendor(2005)
+        NewParty(2005, clsParty.ePartyType.Vendor)
         Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2005, "C", 200501, 10, 5, 0)
         Assert.Equal(0, CInt(DbFixture.Scalar("select order_no from receipt_head where receipt_no = " & objRcpt.ReceiptNumber)))
         Assert.Equal(10.0, StockOf(200501, 1))
         Fails("Completed receipt", Sub() objRcpt.Save())
         Fails("changed from Complete", Sub() objRcpt.Status = "R")
-        NewVendor(2015, clsParty.ePartyType.Customer)
+        NewParty(2015, clsParty.ePartyType.Customer)
         Assert.Equal("Party is not of correct type", fnValidateParty("2015", Nothing, False, False, clsParty.ePartyType.Vendor))
     End Sub
 
     <Fact>
     Public Sub ReceiptIsCancelledAndReopened()
         NewProduct(200601, 5, 8)
-        NewVendor(2006)
+        NewParty(2006, clsParty.ePartyType.Vendor)
         Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2006, "R", 200601, 1, 5, 0)
         SaveReceipt(objRcpt, 0, 2006, "X", 200601, 1, 5, 0)
         Assert.Equal("X", Status("receipt_head", "receipt_no", objRcpt.ReceiptNumber))
@@ -213,7 +202,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub PostVoidTakesStockAndOrderBack()
         NewProduct(200701, 5, 8)
-        NewVendor(2007)
+        NewParty(2007, clsParty.ePartyType.Vendor)
         Fails("Status is : W", Sub() SaveReceipt(New clsReceipt, CInt(SaveOrder(New clsOrder, 2007, "W", 200701, 5, 5).OrderNo), 2007, "C", 200701, 5, 5, 0))
         Dim objOrder As clsOrder = SaveOrder(New clsOrder, 2007, "A", 200701, 5, 5)
         Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, CInt(objOrder.OrderNo), 2007, "C", 200701, 5, 5, 0)
@@ -230,7 +219,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub RtvIsSavedAndCompletedAgainstReceipt()
         NewProduct(200801, 5, 8) : NewProduct(200802, 12, 20, 10)
-        NewVendor(2008)
+        NewParty(2008, clsParty.ePartyType.Vendor)
         Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2008, "C", 200801, 10, 5, 0, 200802, 4, 12, 4.8)
         Dim objRtv As clsRtvHead = SaveRtv(0, objRcpt.ReceiptNumber, "W", 0, 200801, 2, 5, 200802, 1, 12)
         Assert.Equal("W", Status("rtv_head", "rtv_no", objRtv.RtvNo))
@@ -247,7 +236,7 @@ Public Class PurchaseTests
     <Fact>
     Public Sub RtvIsCancelledAndMovesOnlyBackToWorksheet()
         NewProduct(200901, 5, 8)
-        NewVendor(2009)
+        NewParty(2009, clsParty.ePartyType.Vendor)
         Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2009, "C", 200901, 3, 5, 0)
         Dim objRtv As clsRtvHead = SaveRtv(0, objRcpt.ReceiptNumber, "X", 0, 200901, 1, 5)
         Assert.Equal("X", Status("rtv_head", "rtv_no", objRtv.RtvNo))

@@ -29,14 +29,6 @@ Public Class ReportTests
         If frm IsNot Nothing Then frm.Close()
     End Sub
 
-    Private Sub NewVendor(ByVal intId As Integer)
-        Dim p As New clsParty()
-        p.Party_Id = intId : p.Type = clsParty.ePartyType.Vendor : p.Name = "Vendor " & intId
-        p.Address1 = "" : p.Address2 = "" : p.City = "" : p.State = "" : p.Pin = "" : p.Phone = ""
-        p.Mobile = "" : p.VatRegistrationNo = "" : p.eMailId = ""
-        p.Save()
-    End Sub
-
     Private Function NewOrder(ByVal intVendor As Integer, ByVal intSku As Integer) As clsOrder
         NewOrder = New clsOrder()
         NewOrder.WH = 1 : NewOrder.Vendor = intVendor : NewOrder.Comment = ""
@@ -45,7 +37,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub PurchaseSearchesFindTheOrderReceiptAndReturnOfAVendor()
-        NewProduct(600001, 4, 6) : NewVendor(6001)
+        NewProduct(600001, 4, 6) : NewParty(6001, clsParty.ePartyType.Vendor)
         Dim objOrder As clsOrder = NewOrder(6001, 600001)
         Dim objRcpt As New clsReceipt()
         objRcpt.WhId = 1 : objRcpt.VendorNo = 6001 : objRcpt.AddReceiptDetail(600001, 5, 4, 0, False)
@@ -172,7 +164,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub PrintFormattedAndPrintTextWriteTheReportFiles()
-        NewProduct(600006, 1, 2) : NewVendor(6002)
+        NewProduct(600006, 1, 2) : NewParty(6002, clsParty.ePartyType.Vendor, "Vendor 6002")
         Dim objOrder As clsOrder = NewOrder(6002, 600006)
         ' The folder the code names, where MONO_IOMAP=all finds it: C:/RetailVision/ReportOut under the
         ' working folder (scripts/start.sh makes it beside the program).
