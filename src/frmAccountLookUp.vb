@@ -30,9 +30,9 @@ Public Class frmAccountLookUp
     Private Sub subHideMe(ByVal v_blnOkClick As Boolean)
         blnOkClick = v_blnOkClick
         txtAcctCode.Focus()
-        ' Mono re-enables the other forms after a dialog only when its DialogResult is set.
-        If v_blnOkClick Then DialogResult = DialogResult.OK
-        Hide()
+        ' Setting the result hides the modal form, as the other lookups do; a bare Hide leaves the
+        ' other forms disabled under Mono.
+        DialogResult = If(v_blnOkClick, Windows.Forms.DialogResult.OK, Windows.Forms.DialogResult.Cancel)
     End Sub
 
     ''' <summary>

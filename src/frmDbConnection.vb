@@ -6,9 +6,6 @@ Option Explicit On
 ''' </summary>
 Public Class frmDbConnection
 
-    Private blnOkClick As Boolean = False
-    Private blnDialog As Boolean = False
-
     ''' <summary>
     ''' Returns an open connection from the saved settings. When it cannot be opened the settings
     ''' are offered for correction and tried again; Nothing when the user cancels.
@@ -19,12 +16,8 @@ Public Class frmDbConnection
             objCon = fnOpenConnection(My.Settings.dbDSN, My.Settings.dbUserId, My.Settings.dbPassword)
             If Not objCon Is Nothing Then Return objCon
             rvDebug("Database connection failed : " & lblError.Text, eDebugLevel.Minimal)
-            blnDialog = True
             subLoadSettings()
-            blnOkClick = False
-            ShowDialog()
-            blnDialog = False
-            If Not blnOkClick Then Return Nothing
+            If ShowDialog() <> DialogResult.OK Then Return Nothing
         Loop
     End Function
 
@@ -65,10 +58,8 @@ notOpened:
         My.Settings.dbPassword = txtPassword.Text
         My.Settings.Save()
 
-        If blnDialog Then
-            blnOkClick = True
+        If Me.Modal Then
             Me.DialogResult = DialogResult.OK
-            Hide()
         Else
             ' The running program keeps its connection; the settings are used at the next start.
             objCon = fnOpenConnection(My.Settings.dbDSN, My.Settings.dbUserId, My.Settings.dbPassword)
@@ -82,9 +73,8 @@ notOpened:
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        If blnDialog Then
-            blnOkClick = False
-            Hide()
+        If Me.Modal Then
+            Me.DialogResult = DialogResult.Cancel
         Else
             Me.Close()
         End If
