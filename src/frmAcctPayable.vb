@@ -323,12 +323,14 @@ L0:
             txtPaid.Text = strMesg
             dblPaid = CDbl(Val(strMesg))
 
-            ' A default cash tender is added only when the list is empty, so tenders from the
-            ' lookup are left as they are.
+            ' A default cash tender is added when the list is empty; an edited Paid is the amount of a
+            ' single cash tender (Paid is editable only then). Other tenders from the lookup stay.
             If dblPaid > 0 And colTenders.Count = 0 Then
                 objTender = New clsTender(clsTender.eTenderType.Cash)
                 objTender.Amount = dblPaid
                 colTenders.Add(objTender)  ' Create a default Cash Tender object
+            ElseIf colTenders.Count = 1 AndAlso colTenders.Item(1).TenderType = clsTender.eTenderType.Cash Then
+                colTenders.Item(1).Amount = dblPaid
             End If
 
             subRefreshTotals()

@@ -58,6 +58,26 @@ Public Class AccountingTests
         Assert.Equal(-130.0, CDbl(DbFixture.Scalar("select tran_amount from register_tran_data where reg_tran_code = 12 and acct_tran_no = " & objPay.AcctTranNo)))
     End Sub
 
+    ' A1: Paid typed, then corrected, on frmAcctPayable: the corrected amount is the cash tender posted.
+    <Fact>
+    Public Sub PayablePostsCorrectedPaidAmount()
+        Dim objVendor As clsParty = NewParty(400102, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
+        OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400102, 1250)
+        OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400102, 610)
+        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+        Using frm As New frmAcctPayable
+            Dim Raise = Sub(strName As String) GetType(frmAcctPayable).GetMethod(strName, flags).Invoke(frm, {frm, EventArgs.Empty})
+            Raise("frmAcctPayable_Load")
+            frm.txtPaid.Text = "100" : Raise("txtPaid_LostFocus")
+            frm.txtPaid.Text = "1500" : Raise("txtPaid_LostFocus")
+            frm.txtChange.Text = ""
+            GetType(frmAcctPayable).GetField("gobjParty", flags).SetValue(frm, objVendor)
+            GetType(frmAcctPayable).GetMethod("subSave", flags).Invoke(frm, Nothing)
+        End Using
+        Assert.Equal(-1500.0, CDbl(DbFixture.Scalar("select r.tran_amount from register_tran_data r join account_tran_data a " & _
+            "on a.acct_tran_no = r.acct_tran_no where a.acct_code = 12 and a.party_id = 400102")))
+    End Sub
+
     ' A2: frmAcctReceivable with nothing ticked: the oldest debit is paid first; the change goes
     ' back as a cash return, so the register gains received minus change.
     <Fact>
