@@ -18,7 +18,7 @@ Public Class clsReceipt
 	Dim rcptStatus As String
 	''' <summary>
 	''' This is the status as last loaded or saved. Save compares it with rcptStatus so the account
-	''' and VAT postings happen only on the first move from "R" to "C".
+	''' and VAT postings happen only on the first move from "R" or "X" to "C".
 	''' </summary>
 	Dim rcptOriginalStatus As String = "R"
 	Dim isPostVoided As Boolean = False
@@ -316,7 +316,7 @@ Public Class clsReceipt
                 End If
             End If
 
-            If rcptStatus = "C" And rcptOriginalStatus = "R" Then
+            If rcptStatus = "C" And (rcptOriginalStatus = "R" Or rcptOriginalStatus = "X") Then
                 'Complete the receipt
                 objAccTran = New clsAccountTran(AccountMaster.eAcctCodes.acctVendRcpt)
 

@@ -199,6 +199,18 @@ Public Class PurchaseTests
         Fails("cannot be postvoided", Sub() objRcpt.PostVoid())
     End Sub
 
+    ' Action › Complete of a cancelled receipt posts the vendor payable and the VAT as from Receiving.
+    <Fact>
+    Public Sub CancelledReceiptCompletesWithItsAccounts()
+        NewProduct(202201, 12, 20, 10)
+        NewParty(2022, clsParty.ePartyType.Vendor)
+        Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2022, "R", 202201, 1, 12, 1.2)
+        SaveReceipt(objRcpt, 0, 2022, "X", 202201, 1, 12, 1.2)
+        SaveReceipt(New clsReceipt(objRcpt.ReceiptNumber, True), 0, 2022, "C", 202201, 1, 12, 1.2)
+        Assert.Equal(13.2, CDbl(DbFixture.Scalar("select tran_amount from account_tran_data where acct_code = 5 and xref_tran_no = " & objRcpt.ReceiptNumber)), 3)
+        Assert.Equal(1.2, CDbl(DbFixture.Scalar("select sum(amount) from vat_tran_data where tran_code = 25 and ref_no = " & objRcpt.ReceiptNumber)), 3)
+    End Sub
+
     <Fact>
     Public Sub PostVoidTakesStockAndOrderBack()
         NewProduct(200701, 5, 8)
