@@ -536,9 +536,6 @@ L0:
         End If
 
         '/* Validations for grid columns */
-        If grdRecvItems.RowCount = 0 Then
-            strErrors = strErrors & vbCrLf & "No Line-Items for the receipt"
-        End If
         For idx = grdRecvItems.RowCount - 1 To 0 Step -1
             ' remove the entry for sku which has no qty
             If grdRecvItems.Item(colRecvQty.Index, idx).Value = 0 Then
@@ -546,6 +543,9 @@ L0:
             Else
             End If
         Next
+        If grdRecvItems.RowCount = 0 Then
+            strErrors = strErrors & vbCrLf & "No Line-Items for the receipt"
+        End If
 
         '/* display errors */
         If strErrors <> "" Then
