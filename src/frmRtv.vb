@@ -192,6 +192,7 @@ Public Class frmRtv
 
         fraEdit.Enabled = True
 
+        grdReturnItems.Rows.Clear()
         For Each objReceiptDetail As clsReceptDetail In objReceipt.ReceiptDetails
             Dim rowIndex As Integer = grdReturnItems.Rows.Add()
             grdReturnItems(colSku.Index, rowIndex).Value = objReceiptDetail.RecvSKU
@@ -530,6 +531,11 @@ ErrHandler:
         If Not (objResultRtv Is Nothing) Then
             showRtv(objResultRtv)
         End If
+    End Sub
+
+    Private Sub WorksheetToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles WorksheetToolStripMenuItem.Click
+        Dim objResultRtv As clsRtvHead = fnSave("W")
+        If Not (objResultRtv Is Nothing) Then showRtv(objResultRtv)
     End Sub
 
     ''' <summary>

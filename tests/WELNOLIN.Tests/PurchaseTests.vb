@@ -245,6 +245,18 @@ Public Class PurchaseTests
         Fails("Completed RTV", Sub() objRtv.Save())
     End Sub
 
+    ' frmRtv: leaving the Receipt No box again shows the receipt's lines once.
+    <Fact>
+    Public Sub RtvFormShowsTheReceiptLinesOnce()
+        NewProduct(202202, 5, 8) : NewProduct(202203, 5, 8)
+        NewParty(2023, clsParty.ePartyType.Vendor)
+        Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2023, "C", 202202, 2, 5, 0, 202203, 1, 5, 0)
+        Using frm As New frmRtv
+            frm.subShowReceipt(objRcpt) : frm.subShowReceipt(objRcpt)
+            Assert.Equal(2, frm.grdReturnItems.RowCount)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RtvIsCancelledAndMovesOnlyBackToWorksheet()
         NewProduct(200901, 5, 8)
@@ -255,5 +267,12 @@ Public Class PurchaseTests
         Assert.Equal(3.0, StockOf(200901, 1))
         Fails("only to Worksheet", Sub() objRtv.Status = "C")
         Fails("Qty cannot be 0", Sub() objRtv.updateDetail(200901, 5, 0))
+        ' frmRtv: Action › Worksheet on the cancelled RTV.
+        Using frm As New frmRtv
+            frm.Show()
+            frm.showRtv(New clsRtvHead(objRtv.RtvNo, True))
+            frm.WorksheetToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("W", Status("rtv_head", "rtv_no", objRtv.RtvNo))
     End Sub
 End Class
