@@ -493,7 +493,7 @@ Public Class mdiMain
 
     Private Sub TransfersToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransfersToolStripMenuItem.Click
         frmTransfer.MdiParent = Me
-        frmTransfer.Show()
+        frmTransfer.showForm()
     End Sub
 
     Private Sub TransformSKUToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransformSKUToolStripMenuItem.Click

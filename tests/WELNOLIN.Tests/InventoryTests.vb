@@ -252,4 +252,15 @@ Public Class InventoryTests
         Assert.Equal("W", DbFixture.Scalar("select status from transfer_head where transfer_no = " & intNo))
         Assert.Equal("", Moves(301001, 1))
     End Sub
+
+    ' Inventory › Transfers opens a new transfer with no action on (Cancel wrote a broken row).
+    <Fact>
+    Public Sub TransferOpenedFromTheMenuOffersNoAction()
+        Dim objMain As Form = Global.WELNOLIN.My.MyProject.Forms.mdiMain
+        objMain.Show()
+        Raise(objMain, "TransfersToolStripMenuItem_Click")
+        Dim frm As frmTransfer = Global.WELNOLIN.My.MyProject.Forms.frmTransfer
+        Assert.False(frm.WorksheetToolStripMenuItem.Enabled Or frm.ExecuteToolStripMenuItem.Enabled Or frm.CancelToolStripMenuItem.Enabled)
+        frm.Close() : objMain.Hide()
+    End Sub
 End Class
