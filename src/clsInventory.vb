@@ -269,11 +269,11 @@ Public Class clsInventory
         If v_dblOrigQty > v_dblActualQty Then
             ' shrinkage because available more than physically.
             PostLimbo(v_dblOrigQty - v_dblActualQty, 3, v_intCycleId)
-            PostTransaction(v_dblOrigQty, v_dblActualQty, 3, 12)
+            PostTransaction(v_dblOrigQty, v_dblActualQty, 3, 12, v_intCycleId)
         Else
             ' positive adjustment because available less than physically.
             PostLimbo(v_dblActualQty - v_dblOrigQty, 4, v_intCycleId)
-            PostTransaction(v_dblOrigQty, v_dblActualQty, 4, 12)
+            PostTransaction(v_dblOrigQty, v_dblActualQty, 4, 12, v_intCycleId)
         End If
 
         ' The delta is taken from the passed quantities, not from avail_qty. The stored row moves

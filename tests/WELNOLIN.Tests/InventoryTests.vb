@@ -104,7 +104,7 @@ Public Class InventoryTests
         Assert.Equal(10.0, StockOf(300101, 1))
     End Sub
 
-    ' I3: Complete Count moves each SKU by its counted difference (reason 12) and books the value
+    ' I3: Complete Count moves each SKU by its counted difference (reason 12, ref the count) and books the value
     ' of the net difference: -2 x 5.00 + 3 x 1.00 = -7.00 is shrinkage (10).
     <Fact>
     Public Sub CompletingACountMovesStockByTheDifference()
@@ -117,6 +117,7 @@ Public Class InventoryTests
         Assert.Equal("10>8:3/12", Moves(300201, 1))
         Assert.Equal("4>7:4/12", Moves(300202, 1))
         Assert.Equal("10:7:1", LastPostings(1))
+        Assert.Equal(2L, CLng(DbFixture.Scalar("select count(*) from sku_tran_data where sku in (300201, 300202) and xref_no = " & objCount.CycleId)))
         Assert.Equal("C", DbFixture.Scalar("select status from cyc_head where cycle_id = " & objCount.CycleId))
     End Sub
 
