@@ -199,6 +199,18 @@ Public Class PurchaseTests
         Fails("cannot be postvoided", Sub() objRcpt.PostVoid())
     End Sub
 
+    ' Action › Complete of a cancelled receipt posts the vendor payable and the VAT as from Receiving.
+    <Fact>
+    Public Sub CancelledReceiptCompletesWithItsAccounts()
+        NewProduct(202201, 12, 20, 10)
+        NewParty(2022, clsParty.ePartyType.Vendor)
+        Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2022, "R", 202201, 1, 12, 1.2)
+        SaveReceipt(objRcpt, 0, 2022, "X", 202201, 1, 12, 1.2)
+        SaveReceipt(New clsReceipt(objRcpt.ReceiptNumber, True), 0, 2022, "C", 202201, 1, 12, 1.2)
+        Assert.Equal(13.2, CDbl(DbFixture.Scalar("select tran_amount from account_tran_data where acct_code = 5 and xref_tran_no = " & objRcpt.ReceiptNumber)), 3)
+        Assert.Equal(1.2, CDbl(DbFixture.Scalar("select sum(amount) from vat_tran_data where tran_code = 25 and ref_no = " & objRcpt.ReceiptNumber)), 3)
+    End Sub
+
     <Fact>
     Public Sub PostVoidTakesStockAndOrderBack()
         NewProduct(200701, 5, 8)
@@ -233,6 +245,18 @@ Public Class PurchaseTests
         Fails("Completed RTV", Sub() objRtv.Save())
     End Sub
 
+    ' frmRtv: leaving the Receipt No box again shows the receipt's lines once.
+    <Fact>
+    Public Sub RtvFormShowsTheReceiptLinesOnce()
+        NewProduct(202202, 5, 8) : NewProduct(202203, 5, 8)
+        NewParty(2023, clsParty.ePartyType.Vendor)
+        Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2023, "C", 202202, 2, 5, 0, 202203, 1, 5, 0)
+        Using frm As New frmRtv
+            frm.subShowReceipt(objRcpt) : frm.subShowReceipt(objRcpt)
+            Assert.Equal(2, frm.grdReturnItems.RowCount)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub RtvIsCancelledAndMovesOnlyBackToWorksheet()
         NewProduct(200901, 5, 8)
@@ -243,5 +267,12 @@ Public Class PurchaseTests
         Assert.Equal(3.0, StockOf(200901, 1))
         Fails("only to Worksheet", Sub() objRtv.Status = "C")
         Fails("Qty cannot be 0", Sub() objRtv.updateDetail(200901, 5, 0))
+        ' frmRtv: Action › Worksheet on the cancelled RTV.
+        Using frm As New frmRtv
+            frm.Show()
+            frm.showRtv(New clsRtvHead(objRtv.RtvNo, True))
+            frm.WorksheetToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal("W", Status("rtv_head", "rtv_no", objRtv.RtvNo))
     End Sub
 End Class
