@@ -568,7 +568,8 @@ ErrorHandler:
         gobjUser.Save()
         rv_global.CommitTransaction()
 
-        subClearAllFields()
+        ' Re-applying the state clears the screen and, in New, reselects a type for the next user.
+        subSetFormState(intFormState)
         cboAction.Focus()
     End Sub
 

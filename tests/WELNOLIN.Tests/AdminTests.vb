@@ -235,13 +235,29 @@ Public Class AdminTests
             frm.cboAction.SelectedItem = "New"
             frm.cboUserType.SelectedItem = "Clerk"
             frm.txtUserId.Text = "adm9002"
-            GetType(frmUserEdit).GetMethod("txtUserId_LostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
-                .Invoke(frm, New Object() {frm.txtUserId, EventArgs.Empty})
+            LeaveBox(frm.txtUserId)
             frm.cboAction.SelectedItem = "View"
             Assert.Equal(-1, frm.cboUserType.SelectedIndex)
         Finally
             frm.Close()
         End Try
+    End Sub
+
+    ' frmUserEdit New: once a user is saved, the next id is taken up and saved in the same window.
+    <Fact>
+    Public Sub AD4_UserScreenSavesNewUsersOneAfterAnother()
+        Using frm As New frmUserEdit
+            frm.Show()
+            frm.cboAction.SelectedItem = "New"
+            For Each strId As String In {"adm9003", "adm9004"}
+                frm.txtUserId.Text = strId
+                LeaveBox(frm.txtUserId)
+                frm.txtUserName.Text = strId
+                frm.txtNewPassword.Text = "pw" : frm.txtConfirmPasswd.Text = "pw"
+                frm.cmdSave.PerformClick()
+                Assert.True(rvDbFunct.isUserExists(strId))
+            Next
+        End Using
     End Sub
 
     ' RP8: Reports › Excel Reports shows only while <program folder>\iRetailReports.xls exists, and

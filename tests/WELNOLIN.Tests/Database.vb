@@ -62,6 +62,12 @@ Public Module TestData
         objInv.Save()
     End Sub
 
+    ' Leaving a box: its LostFocus handlers run as when the user tabs away.
+    Public Sub LeaveBox(ByVal objBox As Control)
+        GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(objBox, New Object() {EventArgs.Empty})
+    End Sub
+
     Public Function StockOf(ByVal intSku As Integer, ByVal intWh As Integer) As Double
         Return CDbl(DbFixture.Scalar("select avail_qty from inventory where sku = " & intSku & " and wh_id = " & intWh))
     End Function
