@@ -381,9 +381,12 @@ ErrorHandler:
             .Mobile = Trim(txtMobileNo.Text)
             .eMailId = Trim(txtEmailId.Text)
 
-            ' Credit is set only for a customer with the box ticked.
+            ' Credit is set only for a customer with the box ticked; otherwise a credit party becomes
+            ' non-credit (the general customer keeps its own type).
             If octemp.Type = clsParty.ePartyType.Customer And chkCreditFlag.Checked Then
                 octemp.CreditType = clsParty.eCreditType.Credit
+            ElseIf octemp.CreditType = clsParty.eCreditType.Credit Then
+                octemp.CreditType = clsParty.eCreditType.NonCredit
             End If
 
             .VatRegistrationNo = Trim(txtVatRegNo.Text)

@@ -135,6 +135,23 @@ Public Class MastersTests
         Assert.Null(fnSearchParty(-256, "", "510510", -256, clsParty.ePartyType.Customer))
     End Sub
 
+    ' frmPartyMaster Edit: unticking Credit saves the customer as non-credit.
+    <Fact>
+    Public Sub M5_PartyCreditUntickedIsSaved()
+        NewParty(5103, clsParty.ePartyType.Customer, eCredit:=clsParty.eCreditType.Credit)
+        Using objForm As New frmPartyMaster()
+            objForm.Show()
+            objForm.cboAction.SelectedItem = "Edit"
+            objForm.txtPartyId.Text = "5103"
+            LeaveBox(objForm.txtPartyId)
+            Assert.True(objForm.chkCreditFlag.Checked)
+            objForm.txtAddLine1.Text = "1 Main Rd"
+            objForm.chkCreditFlag.Checked = False
+            objForm.cmdSave.PerformClick()
+        End Using
+        Assert.Equal(clsParty.eCreditType.NonCredit, New clsParty(5103).CreditType)
+    End Sub
+
     <Fact>
     Public Sub M6_RegisterWithPrintersAndFormOpens()
         ' The form opens in View (read-only, lookup on); New opens the fields and turns the lookup off.
