@@ -271,6 +271,7 @@ L0:
         End If
 
         errMesg = fnValidateDept(txtDeptNo.Text, v_dept, False, False)
+        If errMesg <> "" Then mesg = mesg + vbNewLine + errMesg
         If Trim$(cboUOM.Text) = "" Then
             mesg = mesg + vbNewLine + "Unit is mandatory"
         End If
