@@ -66,6 +66,9 @@ Public Class frmRegisterMaster
 
     Private Sub subSetFormState(ByVal v_intState As eFormState)
         Dim intOldState As eFormState = intFormState
+        ' The state is stored first, so the register type change and the printing pane see the
+        ' new state.
+        intFormState = v_intState
 
         Select Case v_intState
             ' new mode
@@ -75,6 +78,8 @@ Public Class frmRegisterMaster
                 txtCurBal.Enabled = True
 
                 cboRegisterType.SelectedIndex = 0
+                ' A type already at POS raises no change, so the pane is set here.
+                subSetPrintingPane()
 
                 subClearAllFields()
 
@@ -104,10 +109,6 @@ Public Class frmRegisterMaster
                 subClearAllFields()
 
         End Select
-
-        ' The state is stored last. Handlers raised during the switch, such as the register type
-        ' change, still see the previous state.
-        intFormState = v_intState
     End Sub
 
     Private Sub subEnableDisableControls(ByVal v_blnEnableFlag As Boolean)

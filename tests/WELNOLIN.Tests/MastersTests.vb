@@ -161,7 +161,7 @@ Public Class MastersTests
             Assert.False(objForm.txtRegisterDesc.Enabled)
             Assert.True(objForm.cmdRegisterLu.Enabled)
             objForm.cboAction.SelectedItem = "New"
-            Assert.True(objForm.txtRegisterDesc.Enabled)
+            Assert.True(objForm.txtRegisterDesc.Enabled And objForm.fraPrinting.Enabled)   ' a POS by default
             Assert.False(objForm.cmdRegisterLu.Enabled)
             objForm.Close()
         End Using
