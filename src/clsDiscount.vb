@@ -247,5 +247,6 @@ Public Class clsDiscount
     End Function
 
     Sub Delete()
+        modCommon.execCmd("delete from discount where discount_id = " & intDiscountId)
     End Sub
 End Class

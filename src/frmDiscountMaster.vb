@@ -111,6 +111,8 @@ L0:
             Case eFormState.statDelete
                 cmdDiscountLu.Enabled = True
                 Call subEnableDisableControls(False)
+                ' Save stays active to confirm the delete.
+                cmdSave.Enabled = True
         End Select
         intFormState = v_intFormState
     End Sub

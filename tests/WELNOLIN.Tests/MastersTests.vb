@@ -230,7 +230,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M8_DiscountNewEditWithTypedId()
+    Public Sub M8_DiscountNewEditDeleteWithTypedId()
         Dim objDisc As New clsDiscount()
         objDisc.DiscountId = 5101
         objDisc.Description = "Staff 10"
@@ -247,6 +247,16 @@ Public Class MastersTests
         objEdit.Save()
         Assert.Equal(12.0, New clsDiscount(5101).DiscountPercent)
         Assert.Equal(12.0, New clsDiscount(5101).getDiscountGain(100))
+
+        ' Delete: the discount is picked and Save removes it.
+        Using objForm As New frmDiscountMaster()
+            objForm.Show()
+            objForm.cboAction.SelectedItem = "Delete"
+            objForm.txtDiscountId.Text = "5101"
+            LeaveBox(objForm.txtDiscountId)
+            objForm.cmdSave.PerformClick()
+        End Using
+        Assert.False(rvDbFunct.isDiscountExists(5101))
     End Sub
 
     <Fact>
