@@ -82,11 +82,13 @@ Public Class frmPurgeAll
             execCmd("delete from discount;")
         End If
 
-        ' Inventory and aliases go before products, matching the child-before-parent order above.
+        ' Inventory and aliases go before products and products before departments, matching the
+        ' child-before-parent order above.
         If chkItems.Checked Then
             execCmd("delete from inventory;")
             execCmd("delete from sku_alias;")
             execCmd("delete from product;")
+            execCmd("delete from department;")
 
         End If
 
