@@ -184,7 +184,7 @@ Public Class clsProfitLossAccount
                     " select " & intMonthNo & ", " & intWh & ", acct_code, sum(tran_amount) " & _
                     " from account_tran_data " & _
                     " where tran_date between '" & formatDate(dtMthStart) & "'" & _
-                    " and '" & formatDate(dtMthEnd.AddDays(1)) & "'" & _
+                    " and '" & formatDate(dtMthEnd) & "'" & _
                     " and post_voided = 0" & _
                     " and wh = " & intWh & _
                     " group by acct_code"

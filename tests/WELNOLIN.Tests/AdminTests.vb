@@ -357,6 +357,14 @@ Public Class AdminTests
         Assert.Equal("Profit and Loss report doesnt exist.", ex.Message)
     End Sub
 
+    ' AD5: a month ending yesterday holds none of today's postings.
+    <Fact>
+    Public Sub AD5_MonthHoldsOnlyItsOwnDays()
+        Assert.True(ClosedDay(), sys_last_error)
+        clsProfitLossAccount.runMonthEndProfitLossAccount(190002, 9001, Today.AddDays(-1), Today.AddDays(-1), "Yesterday")
+        Assert.Equal(0L, CLng(DbFixture.Scalar("select count(*) from profit_loss_account where month_no = 190002")))
+    End Sub
+
     ' RP4: the expense report's columns come from account 100's guide and its rows from the
     ' expenses of the party and dates, with the guide values in the saved XML.
     <Fact>
