@@ -135,6 +135,23 @@ Public Class MastersTests
         Assert.Null(fnSearchParty(-256, "", "510510", -256, clsParty.ePartyType.Customer))
     End Sub
 
+    ' frmPartyMaster Edit: unticking Credit saves the customer as non-credit.
+    <Fact>
+    Public Sub M5_PartyCreditUntickedIsSaved()
+        NewParty(5103, clsParty.ePartyType.Customer, eCredit:=clsParty.eCreditType.Credit)
+        Using objForm As New frmPartyMaster()
+            objForm.Show()
+            objForm.cboAction.SelectedItem = "Edit"
+            objForm.txtPartyId.Text = "5103"
+            LeaveBox(objForm.txtPartyId)
+            Assert.True(objForm.chkCreditFlag.Checked)
+            objForm.txtAddLine1.Text = "1 Main Rd"
+            objForm.chkCreditFlag.Checked = False
+            objForm.cmdSave.PerformClick()
+        End Using
+        Assert.Equal(clsParty.eCreditType.NonCredit, New clsParty(5103).CreditType)
+    End Sub
+
     <Fact>
     Public Sub M6_RegisterWithPrintersAndFormOpens()
         ' The form opens in View (read-only, lookup on); New opens the fields and turns the lookup off.
@@ -144,7 +161,7 @@ Public Class MastersTests
             Assert.False(objForm.txtRegisterDesc.Enabled)
             Assert.True(objForm.cmdRegisterLu.Enabled)
             objForm.cboAction.SelectedItem = "New"
-            Assert.True(objForm.txtRegisterDesc.Enabled)
+            Assert.True(objForm.txtRegisterDesc.Enabled And objForm.fraPrinting.Enabled)   ' a POS by default
             Assert.False(objForm.cmdRegisterLu.Enabled)
             objForm.Close()
         End Using
@@ -213,7 +230,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M8_DiscountNewEditWithTypedId()
+    Public Sub M8_DiscountNewEditDeleteWithTypedId()
         Dim objDisc As New clsDiscount()
         objDisc.DiscountId = 5101
         objDisc.Description = "Staff 10"
@@ -230,6 +247,16 @@ Public Class MastersTests
         objEdit.Save()
         Assert.Equal(12.0, New clsDiscount(5101).DiscountPercent)
         Assert.Equal(12.0, New clsDiscount(5101).getDiscountGain(100))
+
+        ' Delete: the discount is picked and Save removes it.
+        Using objForm As New frmDiscountMaster()
+            objForm.Show()
+            objForm.cboAction.SelectedItem = "Delete"
+            objForm.txtDiscountId.Text = "5101"
+            LeaveBox(objForm.txtDiscountId)
+            objForm.cmdSave.PerformClick()
+        End Using
+        Assert.False(rvDbFunct.isDiscountExists(5101))
     End Sub
 
     <Fact>
