@@ -107,7 +107,8 @@ Public Class clsDiscountLineItem
             Case "RetailPrice" : Return ""
             Case "sellingPrice" : Return ""
             Case "qty" : Return ""
-            Case "amount" : Return DiscountAmount
+            ' Printed as negative because it reduces the bill.
+            Case "amount" : Return -DiscountAmount
             Case Else
                 PrintingGetValue = Nothing
                 rvErrorHandler(20001, "Invalid Property")

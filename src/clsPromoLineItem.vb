@@ -182,8 +182,9 @@ Public Class clsPromoLineItem
         Select Case elementName
             Case "PromoId" : Return PromoId
             Case "PromoDesc" : Return Description
-            ' Printed as negative because it reduces the bill.
-            Case "Amount" : Return -PromoAmount
+            ' Printed as negative because it reduces the bill; a promotion a return gives back adds
+            ' to it.
+            Case "Amount" : Return If(isNegatingPromtion, PromoAmount, -PromoAmount)
             Case Else
                 PrintingGetValue = Nothing
                 rvErrorHandler(20001, "Invalid property")

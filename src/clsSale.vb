@@ -1164,7 +1164,7 @@ Public Class clsSale
                 If Me.printLineItemPromoIndex = 0 Then
                     rvErrorHandler(20001, "No Promotion LineItem in context")
                 End If
-                Dim objLi As clsPromoLineItem = colPromoLineItems.Item(Me.printLineItemPromoIndex)
+                Dim objLi As clsPromoLineItem = Me.PrintingPromoLines.Item(Me.printLineItemPromoIndex)
                 Return objLi.PrintingGetValue(elementName.Substring(("lineItemPromo").Length + 1))
             Case "lineItemDiscount"
                 If Me.printLineItemDiscountIndex = 0 Then
@@ -1198,8 +1198,8 @@ Public Class clsSale
                 Me.printLineItemPromoIndex += 1
                 ' Scans forward from the next promotion line for one whose parent is the current
                 ' sale line, by reference. At the end the cursor returns to 0.
-                For i As Integer = Me.printLineItemPromoIndex To Me.colPromoLineItems.Count
-                    Dim objPromoli As clsPromoLineItem = Me.colPromoLineItems.Item(i)
+                For i As Integer = Me.printLineItemPromoIndex To Me.PrintingPromoLines.Count
+                    Dim objPromoli As clsPromoLineItem = Me.PrintingPromoLines.Item(i)
                     If Object.ReferenceEquals(objPromoli.ParentLineItem, Me.colSaleReturnLineItems(Me.printLineItemSalesIndex)) Then
                         Me.printLineItemPromoIndex = i
                         Return True
@@ -1208,13 +1208,23 @@ Public Class clsSale
                 Me.printLineItemPromoIndex = 0
                 Return False
             Case "lineItemDiscount"
-                If Me.printLineItemDiscountIndex < Me.colDiscountLineItems.Count Then
+                ' Range and Preferred discounts print after the sub total, so only the discounts
+                ' taken off in it are walked.
+                Do While Me.printLineItemDiscountIndex < Me.colDiscountLineItems.Count
                     Me.printLineItemDiscountIndex += 1
-                    Return True
-                Else
-                    Return False
-                End If
+                    If Me.colDiscountLineItems.Item(Me.printLineItemDiscountIndex).FilterBitmap = eFilters.UserVisible Then Return True
+                Loop
+                Return False
         End Select
+    End Function
+
+    ''' <summary>
+    ''' The promotion lines of the current sale line: a return line's are the promotions it gives
+    ''' back.
+    ''' </summary>
+    Private Function PrintingPromoLines() As Collection
+        If Me.colSaleReturnLineItems.Item(Me.printLineItemSalesIndex).ItemType = eLineItemType.Returns Then Return Me.colNegatingPromo
+        Return Me.colPromoLineItems
     End Function
 
     ''' <summary>

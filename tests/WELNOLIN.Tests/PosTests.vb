@@ -161,6 +161,8 @@ Public Class PosTests
         Assert.Equal(1.0, Q("select count(*) from lineitem_promo where isreturn = 1 and bill_no = " & objReturn.BillNo))
         Assert.Equal(0.0, Q("select sum(pend_amount) from account_tran_data where xref_tran_no = " & objReturn.BillNo & " and acct_code in (3, 4)"), 3)
         Assert.Equal(-5.25, New clsSale(objReturn.BillNo).BillAmount(), 3)
+        ' The printed return lists the promotion it gives back, adding to the refund's total.
+        Assert.Contains("Third at half 1201".PadRight(31) & "     5.00", New clsPrintEngine(clsPrintEngine.ePrintId.SalesBill, New clsSale(objReturn.BillNo)).getFormattedData())
     End Sub
 
     ' P6, P8: Last Bill walks back through this POS's bills; the bill layout prints for the POS's
@@ -180,6 +182,26 @@ Public Class PosTests
         Assert.Contains("Bill No: " & objSecond.BillNo, strBill)
         Assert.Contains("Item 100301", strBill)
         Assert.Contains(objPrinter.PrinterName, System.Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String)())
+    End Sub
+
+    ' P1, P3: the printed bill lists each discount taken off in its sub total as a negative line; a
+    ' Range discount prints after the sub total only.
+    <Fact>
+    Public Sub PrintedBillListsTheDiscountsOfItsSubTotal()
+        Item(100351, 50, 0)
+        Item(100352, 80, 0)
+        Dim objSku As New clsProduct(100352)
+        objSku.DiscountBitmap = 11
+        objSku.Save()
+        NewDiscount(1351, clsDiscount.eDiscountType.Employee, 0, 10, 1351)
+        Dim objSale As clsSale = NewSale(100351, 50, 1, 100352, 80, 1)
+        ApplyDiscounts(objSale, 1351)
+        objSale.ApplyDiscount(NewDiscount(1352, clsDiscount.eDiscountType.Range, 5, 0, 1352))
+
+        Dim strBill As String = New clsPrintEngine(clsPrintEngine.ePrintId.SalesBill, objSale).getFormattedData()
+        Assert.Contains("    80.00" & vbCrLf & "Discount 1351".PadRight(31) & "   -13.00" & vbCrLf & "---", strBill)
+        Assert.Contains("Sub Total".PadRight(31) & "   117.00", strBill)
+        Assert.DoesNotContain("Discount 1352", strBill)
     End Sub
 
     ' P7: the void restores stock and the register, and a second void is refused.
