@@ -587,7 +587,7 @@ Err_Handler:
     Private Sub subPageSetup()
         Dim obj As New clsCustomProperties(My.Settings.PosPageSettings)
         Dim intValue As Integer
-        Dim intTemp As Integer
+        Dim intTemp As String
 
         ' Margins are in hundredths of an inch. The defaults are 25 for left and right and 50 for
         ' top and bottom.

@@ -204,6 +204,22 @@ Public Class PosTests
         Assert.DoesNotContain("Discount 1352", strBill)
     End Sub
 
+    ' P8 Page Setup: a margin set there applies; one not set takes its default (25 at the sides, 50
+    ' at top and bottom).
+    <Fact>
+    Public Sub BillMarginsNotSetTakeTheDefaults()
+        Dim objSet As Global.WELNOLIN.Settings = Global.WELNOLIN.Settings.Default
+        Dim strKept As String = objSet.PosPageSettings
+        objSet.PosPageSettings = "Left=30"
+        Using frm As New frmPOS
+            GetType(frmPOS).GetMethod("subPageSetup", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, Nothing)
+            objSet.PosPageSettings = strKept
+            With frm.pdBill.DefaultPageSettings.Margins
+                Assert.Equal({30, 25, 50, 50}, {.Left, .Right, .Top, .Bottom})
+            End With
+        End Using
+    End Sub
+
     ' P7: the void restores stock and the register, and a second void is refused.
     <Fact>
     Public Sub PostVoidRestoresStockAndRegisterOnce()
