@@ -509,8 +509,9 @@ On Error GoTo Err_Handler
             ' A clone is stored, so the dialog's settings object is not the one pdBill holds.
             pdBill.PrinterSettings = CType(pDialog.PrinterSettings.Clone, PrinterSettings)
             fs = getSettingsFile(IO.FileMode.Create)
-            ' FileMode.Create replaces any earlier saved settings.
-            bf.Serialize(fs, pDialog.PrinterSettings)
+            ' FileMode.Create replaces any earlier saved settings. Only the printer's name is kept:
+            ' Mono cannot serialise the whole PrinterSettings.
+            bf.Serialize(fs, pDialog.PrinterSettings.PrinterName)
             fs.Close()
         End If
         Exit Sub
@@ -529,7 +530,7 @@ On Error GoTo Err_Handler
         bf.Binder = New PrinterSettingsBinder
 
         fs = getSettingsFile(IO.FileMode.Open)
-        pdBill.PrinterSettings = CType(bf.Deserialize(fs), PrinterSettings)
+        pdBill.PrinterSettings.PrinterName = CStr(bf.Deserialize(fs))
         fs.Close()
         Exit Sub
 
