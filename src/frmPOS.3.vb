@@ -355,10 +355,7 @@ Partial Public Class frmPOS
     End Sub
 
     Private Sub subOpenLastBill()
-        Dim strMesg As String = ""
-        Dim objSale As clsSale
-        Dim strResult As String
-
+        subShowPrevBill()
     End Sub
     Private Sub subSalesClick()
         subSetMode(ePosAction.Sales)

@@ -182,6 +182,12 @@ Public Class PosTests
         Assert.Contains("Bill No: " & objSecond.BillNo, strBill)
         Assert.Contains("Item 100301", strBill)
         Assert.Contains(objPrinter.PrinterName, System.Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String)())
+        ' The context menu's Last Bill shows the last bill as the button does.
+        Using frm As New frmPOS
+            frm.Show()
+            frm.LastBillToolStripMenuItem.PerformClick()
+            Assert.Equal(CStr(objSecond.BillNo), frm.txtBillNo.Text)
+        End Using
     End Sub
 
     ' P1, P3: the printed bill lists each discount taken off in its sub total as a negative line; a
