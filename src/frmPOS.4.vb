@@ -509,8 +509,9 @@ On Error GoTo Err_Handler
             ' A clone is stored, so the dialog's settings object is not the one pdBill holds.
             pdBill.PrinterSettings = CType(pDialog.PrinterSettings.Clone, PrinterSettings)
             fs = getSettingsFile(IO.FileMode.Create)
-            ' FileMode.Create replaces any earlier saved settings.
-            bf.Serialize(fs, pDialog.PrinterSettings)
+            ' FileMode.Create replaces any earlier saved settings. Only the printer's name is kept:
+            ' Mono cannot serialise the whole PrinterSettings.
+            bf.Serialize(fs, pDialog.PrinterSettings.PrinterName)
             fs.Close()
         End If
         Exit Sub
@@ -529,7 +530,7 @@ On Error GoTo Err_Handler
         bf.Binder = New PrinterSettingsBinder
 
         fs = getSettingsFile(IO.FileMode.Open)
-        pdBill.PrinterSettings = CType(bf.Deserialize(fs), PrinterSettings)
+        pdBill.PrinterSettings.PrinterName = CStr(bf.Deserialize(fs))
         fs.Close()
         Exit Sub
 
@@ -587,7 +588,7 @@ Err_Handler:
     Private Sub subPageSetup()
         Dim obj As New clsCustomProperties(My.Settings.PosPageSettings)
         Dim intValue As Integer
-        Dim intTemp As Integer
+        Dim intTemp As String
 
         ' Margins are in hundredths of an inch. The defaults are 25 for left and right and 50 for
         ' top and bottom.
