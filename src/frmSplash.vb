@@ -29,8 +29,9 @@ Public NotInheritable Class frmSplash
                     Me.Visible = False
                     frmSetup.ShowDialog()
                     If clsSetup.getObject().isDsnSetup = False Then
-                        ' Returning here leaves the timer off and the form hidden, so no later
-                        ' step runs.
+                        ' Leaving the wizard ends the program: the hidden splash would keep it
+                        ' running.
+                        Application.Exit()
                         Return
                     Else
                         Me.Visible = True
