@@ -168,6 +168,9 @@ Public Class mdiMain
         'Log User Off
         rv_global.LogoutUser()
 
+        ' A sale window popped out of this window is not its child and would keep the program
+        ' running: closing the main window ends the program.
+        Application.Exit()
     End Sub
 
     ''' <summary>
