@@ -720,6 +720,7 @@ Partial Class mdiMain
         Me.Controls.Add(Me.ssInfo)
         Me.Controls.Add(Me.MenuStrip)
         Me.IsMdiContainer = True
+        Me.MainMenuStrip = Me.MenuStrip
         Me.Name = "mdiMain"
         Me.hpMain.SetShowHelp(Me, True)
         Me.Text = "iRetail - Complete Retailing Solution by Evvazo Infotech"

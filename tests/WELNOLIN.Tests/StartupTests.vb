@@ -207,7 +207,7 @@ Public Class StartupTests
         End Try
     End Sub
 
-    ' W1, W2 and H1 (no help file next to the program, so F1 help is off and the menu shows the
+    ' W1, W2, W3 and H1 (no help file next to the program, so F1 help is off and the menu shows the
     ' code's message).
     <Fact>
     Public Sub W1_W2_H1_WindowsAndHelp()
@@ -218,6 +218,11 @@ Public Class StartupTests
             Dim frmA As New frmChangePassword, frmB As New frmChangePassword
             frmA.MdiParent = objMain : frmA.Show()
             frmB.MdiParent = objMain : frmB.Show()
+            ' W3: the Windows menu lists both; choosing the unchecked one brings it to the front.
+            Dim lstWin = objMain.WindowsMenu.DropDownItems.OfType(Of ToolStripMenuItem).Where(Function(i) i.Text.EndsWith(frmA.Text)).ToList
+            Assert.Equal(2, lstWin.Count)
+            lstWin.First(Function(i) Not i.Checked).PerformClick()
+            Assert.Same(frmA, objMain.ActiveMdiChild)
             objMain.TileVerticalToolStripMenuItem.PerformClick()
             Assert.Equal(frmA.Top, frmB.Top)
             Assert.NotEqual(frmA.Left, frmB.Left)
