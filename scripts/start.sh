@@ -24,6 +24,8 @@ ln -sf "$PWD/stubs/setup/postgresql-8.3.5-2-windows.exe" "$PWD/stubs/setup/psqlo
 export PATH="$PWD/stubs/setup:$PATH" APPDATA=${APPDATA:-$HOME/.config}
 mkdir -p "$APPDATA/postgresql"
 export MONO_IOMAP=all
+# Help > Contents and Index: Mono's Help.ShowHelp runs $MONO_HELP_VIEWER "<help file>".
+export MONO_HELP_VIEWER=xchm
 # Report Print Text opens its file with notepad.exe: the stand-in in stubs/notepad.
 export PATH="$PWD/stubs/notepad:$PATH"
 cd "$OUT"

@@ -678,7 +678,8 @@ Public Class mdiMain
             mesgHandler("Help file doesn't exist at " & hpMain.HelpNamespace & vbCrLf & _
                          "Point the system parameter to the right help file.", eMesgType.Blocking)
         Else
-            Help.ShowHelpIndex(Me, hpMain.HelpNamespace)
+            ' Mono's ShowHelpIndex does nothing; the viewer shows the index beside the contents.
+            Help.ShowHelp(Me, hpMain.HelpNamespace)
         End If
     End Sub
 

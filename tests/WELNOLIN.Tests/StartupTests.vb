@@ -207,14 +207,13 @@ Public Class StartupTests
         End Try
     End Sub
 
-    ' W1, W2, W3 and H1 (no help file next to the program, so F1 help is off and the menu shows the
-    ' code's message).
+    ' W1, W2, W3 and H1 (the build puts the help file that Load names next to the program).
     <Fact>
     Public Sub W1_W2_H1_WindowsAndHelp()
         Dim objMain As mdiMain = NewMain()
         Try
-            Assert.False(IO.File.Exists(objMain.hpMain.HelpNamespace))
-            Assert.False(objMain.hpMain.GetShowHelp(objMain))
+            Dim strHelp As String = IO.Path.GetFileName(objMain.hpMain.HelpNamespace.Replace("\", "/"))
+            Assert.True(IO.File.Exists(IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(mdiMain).Assembly.CodeBase).LocalPath), strHelp)))
             Dim frmA As New frmChangePassword, frmB As New frmChangePassword
             frmA.MdiParent = objMain : frmA.Show()
             frmB.MdiParent = objMain : frmB.Show()
