@@ -207,17 +207,21 @@ Public Class StartupTests
         End Try
     End Sub
 
-    ' W1, W2 and H1 (no help file next to the program, so F1 help is off and the menu shows the
-    ' code's message).
+    ' W1, W2, W3 and H1 (the build puts the help file that Load names next to the program).
     <Fact>
     Public Sub W1_W2_H1_WindowsAndHelp()
         Dim objMain As mdiMain = NewMain()
         Try
-            Assert.False(IO.File.Exists(objMain.hpMain.HelpNamespace))
-            Assert.False(objMain.hpMain.GetShowHelp(objMain))
+            Dim strHelp As String = IO.Path.GetFileName(objMain.hpMain.HelpNamespace.Replace("\", "/"))
+            Assert.True(IO.File.Exists(IO.Path.Combine(IO.Path.GetDirectoryName(New Uri(GetType(mdiMain).Assembly.CodeBase).LocalPath), strHelp)))
             Dim frmA As New frmChangePassword, frmB As New frmChangePassword
             frmA.MdiParent = objMain : frmA.Show()
             frmB.MdiParent = objMain : frmB.Show()
+            ' W3: the Windows menu lists both; choosing the unchecked one brings it to the front.
+            Dim lstWin = objMain.WindowsMenu.DropDownItems.OfType(Of ToolStripMenuItem).Where(Function(i) i.Text.EndsWith(frmA.Text)).ToList
+            Assert.Equal(2, lstWin.Count)
+            lstWin.First(Function(i) Not i.Checked).PerformClick()
+            Assert.Same(frmA, objMain.ActiveMdiChild)
             objMain.TileVerticalToolStripMenuItem.PerformClick()
             Assert.Equal(frmA.Top, frmB.Top)
             Assert.NotEqual(frmA.Left, frmB.Left)
