@@ -247,6 +247,9 @@ Public Class clsDiscount
     End Function
 
     Sub Delete()
-        modCommon.execCmd("delete from discount where discount_id = " & intDiscountId)
+        Dim objCmd As New ADODB.Command
+        objCmd.ActiveConnection = rv_global.DbConnection
+        objCmd.CommandText = "delete from discount where discount_id = ?"
+        objCmd.Execute(0, New Object() {intDiscountId})
     End Sub
 End Class

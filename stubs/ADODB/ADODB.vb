@@ -58,8 +58,12 @@ Namespace ADODB
         Public ActiveConnection As Connection
         Public CommandText As String
 
-        Public Sub Execute(ByRef RecordsAffected As Integer)
+        ' Parameters: the values of the command text's ? markers, in order, as ADO's Execute takes them.
+        Public Sub Execute(ByRef RecordsAffected As Integer, Optional ByVal Parameters As Object() = Nothing)
             Using objCmd As OdbcCommand = ActiveConnection.NewCommand(CommandText)
+                For Each objValue As Object In If(Parameters, New Object() {})
+                    objCmd.Parameters.AddWithValue("?", objValue)
+                Next
                 RecordsAffected = objCmd.ExecuteNonQuery()
             End Using
         End Sub
