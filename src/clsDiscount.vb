@@ -247,9 +247,6 @@ Public Class clsDiscount
     End Function
 
     Sub Delete()
-        Dim objCmd As New ADODB.Command
-        objCmd.ActiveConnection = rv_global.DbConnection
-        objCmd.CommandText = "delete from discount where discount_id = ?"
-        objCmd.Execute(0, New Object() {intDiscountId})
+        modCommon.execCmd("delete from discount where discount_id = ?", intDiscountId)
     End Sub
 End Class

@@ -777,14 +777,14 @@ l_exit:
         rvDebug("Recordset open successful.", eDebugLevel.Exhaustive)
         Return cur_rs
     End Function
-    Public Function execCmd(ByVal strSql As String) As Integer
+    Public Function execCmd(ByVal strSql As String, ByVal ParamArray values() As Object) As Integer
         Dim rowsAffected As Integer = Nothing
         Dim execCommand As New ADODB.Command
         rvDebug(strSql, eDebugLevel.Detailed)
         execCommand.ActiveConnection = rv_global.DbConnection
         execCommand.CommandText = strSql
-        ' Execute fills rowsAffected by reference.
-        execCommand.Execute(rowsAffected)
+        ' Execute fills rowsAffected by reference; values are those of the ? markers in strSql.
+        execCommand.Execute(rowsAffected, values)
 
         rvDebug("DML successful and " & rowsAffected & " rows got affected.", eDebugLevel.Exhaustive)
         Return rowsAffected
