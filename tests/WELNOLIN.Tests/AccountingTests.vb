@@ -66,10 +66,9 @@ Public Class AccountingTests
         OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400102, 610)
         Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Using frm As New frmAcctPayable
-            Dim Raise = Sub(strName As String) GetType(frmAcctPayable).GetMethod(strName, flags).Invoke(frm, {frm, EventArgs.Empty})
-            Raise("frmAcctPayable_Load")
-            frm.txtPaid.Text = "100" : Raise("txtPaid_LostFocus")
-            frm.txtPaid.Text = "1500" : Raise("txtPaid_LostFocus")
+            Raise(frm, "frmAcctPayable_Load")
+            frm.txtPaid.Text = "100" : LeaveBox(frm.txtPaid)
+            frm.txtPaid.Text = "1500" : LeaveBox(frm.txtPaid)
             frm.txtChange.Text = ""
             GetType(frmAcctPayable).GetField("gobjParty", flags).SetValue(frm, objVendor)
             GetType(frmAcctPayable).GetMethod("subSave", flags).Invoke(frm, Nothing)

@@ -62,6 +62,11 @@ Public Module TestData
         objInv.Save()
     End Sub
 
+    ' A private event handler of a form, run as its control's event runs it.
+    Public Sub Raise(ByVal frm As Form, ByVal strHandler As String)
+        frm.GetType().GetMethod(strHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
+    End Sub
+
     ' Leaving a box: its LostFocus handlers run as when the user tabs away.
     Public Sub LeaveBox(ByVal objBox As Control)
         GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' Inventory and transfers: cycle counts, inventory counting, SKU transforms, barcode labels and
 ' warehouse transfers through clsCycleCount, clsInventory, clsSkuTransform, clsTransfer (and the
 ' forms frmCycleCount and frmLabel), called as the inventory forms call them. SKUs 3xxxxx.
@@ -16,11 +14,6 @@ Public Class InventoryTests
         Return CStr(DbFixture.Scalar("select string_agg(acct_code || ':' || tran_amount || ':' || wh, ' ' order by acct_tran_no) " & _
             "from (select * from account_tran_data order by acct_tran_no desc limit " & n & ") a"))
     End Function
-
-    ' A private event handler of a form, run as its control's event runs it.
-    Private Shared Sub Raise(ByVal frm As Form, ByVal strHandler As String)
-        frm.GetType().GetMethod(strHandler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
-    End Sub
 
     ' frmCycleCount.fnSave: the count (new, or reloaded by id), its rows (sku, system, actual), status, Save.
     Private Shared Function SaveCount(ByVal intId As Integer, ByVal strStatus As String, ByVal ParamArray rows() As Double) As clsCycleCount
