@@ -175,26 +175,28 @@ Public Class clsRtvHead
             execCmd(sqlst)
 
 
-            'Updating Objects
+            'Updating Objects: only the lines kept count; those startUpdateAll left flagged are deleted
             Dim TotalAmt As Double
             TotalAmt = 0
             For Each objRtvDetail In colRtvDetails
-                TotalAmt = TotalAmt + objRtvDetail.TotalAmount
+                If Not objRtvDetail.CustomProperties.toBeDeleted Then TotalAmt = TotalAmt + objRtvDetail.TotalAmount
             Next
             Dim TotalVat As Double
             TotalVat = 0
             For Each objRtvDetail In colRtvDetails
-                TotalVat = TotalVat + objRtvDetail.EstimatedVat
+                If Not objRtvDetail.CustomProperties.toBeDeleted Then TotalVat = TotalVat + objRtvDetail.EstimatedVat
             Next
 
-            ' Details are written, and their shares assigned, only when the lines total more than
-            ' about one cent.
-            If TotalAmt > 0.00999 Then
-                For Each objRtvDetail In colRtvDetails
+            ' Kept details are written, and their shares assigned, only when they total more than
+            ' about one cent; the flagged ones are deleted either way.
+            For Each objRtvDetail In colRtvDetails
+                If objRtvDetail.CustomProperties.toBeDeleted Then
+                    objRtvDetail.Save()
+                ElseIf TotalAmt > 0.00999 Then
                     If TotalVat <> 0 Then
                         ' VAT is split in proportion to each line's estimated VAT. For example,
                         ' with estimates of 30 and 10 and VatAmt 44, the lines get 33 and 11.
-                        objRtvDetail.VatAmount = objRtvDetail.EstimatedVat * VatAmt / Me.EstimatedVat
+                        objRtvDetail.VatAmount = objRtvDetail.EstimatedVat * VatAmt / TotalVat
                     Else
                         objRtvDetail.VatAmount = 0
                     End If
@@ -202,8 +204,8 @@ Public Class clsRtvHead
                     ' of 300 and 100, the lines get 15 and 5.
                     objRtvDetail.MiscAmount = MiscAmt * objRtvDetail.TotalAmount / TotalAmt
                     objRtvDetail.Save()
-                Next
-            End If
+                End If
+            Next
 
             ' Postings happen on every save whose status is "C". Saving again is blocked
             ' afterwards by the strOrigStatus check.

@@ -171,6 +171,9 @@ Public Class frmRtv
 
         ElseIf (objReceipt.ReceiptNumber <> gobjReceipt.ReceiptNumber) Then
             gobjReceipt = objReceipt
+        Else
+            ' The receipt already shown keeps its lines and the quantities entered.
+            Exit Sub
         End If
 
         subShowReceipt(objReceipt)

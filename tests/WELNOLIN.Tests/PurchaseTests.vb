@@ -245,16 +245,33 @@ Public Class PurchaseTests
         Fails("Completed RTV", Sub() objRtv.Save())
     End Sub
 
-    ' frmRtv: leaving the Receipt No box again shows the receipt's lines once.
+    ' frmRtv: leaving the Receipt No box again keeps the receipt's lines once, with the quantities
+    ' entered, also on a saved RTV; a line dropped before Complete is deleted, moves no stock and
+    ' is not credited to the vendor.
     <Fact>
-    Public Sub RtvFormShowsTheReceiptLinesOnce()
+    Public Sub RtvFormKeepsItsLinesAndCompletesOnlyThoseKept()
         NewProduct(202202, 5, 8) : NewProduct(202203, 5, 8)
         NewParty(2023, clsParty.ePartyType.Vendor)
         Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2023, "C", 202202, 2, 5, 0, 202203, 1, 5, 0)
         Using frm As New frmRtv
-            frm.subShowReceipt(objRcpt) : frm.subShowReceipt(objRcpt)
+            frm.Show()
+            frm.txtReceiptNo.Text = CStr(objRcpt.ReceiptNumber) : LeaveBox(frm.txtReceiptNo)
+            frm.grdReturnItems(frm.colReturnQty.Index, 0).Value = 1 : frm.grdReturnItems(frm.colReturnQty.Index, 1).Value = 1
+            LeaveBox(frm.txtReceiptNo)
             Assert.Equal(2, frm.grdReturnItems.RowCount)
+            frm.txtVAT.Text = "0.50"
+            Raise(frm, "cmdSave_Click")
+            LeaveBox(frm.txtReceiptNo)
+            Assert.Equal("1:1", frm.grdReturnItems(frm.colReturnQty.Index, 0).Value & ":" & frm.grdReturnItems(frm.colReturnQty.Index, 1).Value)
+            frm.grdReturnItems(frm.colReturnQty.Index, 1).Value = 0
+            frm.CompletedToolStripMenuItem.PerformClick()
+            Dim intRtv As Integer = CInt(frm.txtRtvNo.Text)
+            Assert.Equal("C", Status("rtv_head", "rtv_no", intRtv))
+            Assert.Equal("202202", CStr(DbFixture.Scalar("select string_agg(sku::text, ' ') from rtv_detail where rtv_no = " & intRtv)))
+            Assert.Equal(5.5, CDbl(DbFixture.Scalar("select tran_amount from account_tran_data where acct_code = 7 and xref_tran_no = " & intRtv)), 3)
         End Using
+        Assert.Equal(1.0, StockOf(202202, 1))
+        Assert.Equal(1.0, StockOf(202203, 1))
     End Sub
 
     <Fact>
