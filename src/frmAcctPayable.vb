@@ -222,9 +222,11 @@ L0:
 
         If IsNumeric(txtPaid.Text) Then
             ' Change is written only when paid exceeds due, e.g. paid 50.00 against due 35.50
-            ' gives 14.50.
+            ' gives 14.50; otherwise no change is left.
             If (CDbl(Val(txtPaid.Text)) > curDue) Then
                 txtChange.Text = Format((CDbl(Val(txtPaid.Text)) - curDue), CURRENCY_FORMAT)
+            Else
+                txtChange.Text = ""
             End If
         End If
     End Sub

@@ -464,6 +464,11 @@ ErrorHandler:
         frmError.showForm()
     End Sub
 
+    Private Sub CancelCountToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelCountToolStripMenuItem.Click
+        ' A cancelled count moves no stock and, as a completed one, is locked (fnSave shows its errors).
+        If fnSave(clsCycleCount.statusCancelled) Then subEnableDisableControls(False)
+    End Sub
+
     Private Sub subEnableDisableControls(ByVal isEnabled As Boolean)
         txtDescription.Enabled = isEnabled
         txtStartDate.Enabled = isEnabled

@@ -99,8 +99,8 @@ Partial Public Class frmPOS
             gcolTenders = New Collection
         End If
 
-        ' For a bill of zero or less, the amount shown is the size of the first tender, with its
-        ' sign dropped.
+        ' A bill of zero or less has no paid amount of its own; the return amount shown is the size
+        ' of the first tender, with its sign dropped.
         If objSale.BillAmount > 0 Then
             subRefreshPaidAmount()
             If objSale.TenderReturn Is Nothing Then
@@ -109,6 +109,7 @@ Partial Public Class frmPOS
                 txtReturnAmt.Text = Format$(objSale.TenderReturn.Amount, CURRENCY_FORMAT)
             End If
         Else
+            txtPaidAmt.Text = Format$(0, CURRENCY_FORMAT)
             If objSale.Tenders.Count = 0 Then
                 txtReturnAmt.Text = Format$(0, CURRENCY_FORMAT)
             Else

@@ -8,8 +8,8 @@ Public Class frmProfitLossAccount
 
         Dim dtMonthStart As Date = Today.AddDays(-14) ' Two weeks back
         Dim dtLastMonth As Date = dtMonthStart.Date.AddDays(-dtMonthStart.Day + 1) ' First day of that month
-        ' Going back Today.Day days gives the last day of the previous month.
-        Dim dtMonthEnd As Date = Today.Date.AddDays(0 - Today.Day)
+        ' The last day of that month (on or before the 14th, the previous month's last day).
+        Dim dtMonthEnd As Date = dtLastMonth.AddMonths(1).AddDays(-1)
 
         txtWarehouse.Text = rv_global.CurWhId
         ' Month number is the year followed by the month padded to two digits, so month 3 gives

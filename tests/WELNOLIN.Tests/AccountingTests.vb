@@ -58,23 +58,25 @@ Public Class AccountingTests
         Assert.Equal(-130.0, CDbl(DbFixture.Scalar("select tran_amount from register_tran_data where reg_tran_code = 12 and acct_tran_no = " & objPay.AcctTranNo)))
     End Sub
 
-    ' A1: Paid typed, then corrected, on frmAcctPayable: the corrected amount is the cash tender posted.
+    ' A1: Paid typed, then corrected, on frmAcctPayable: the corrected amount is the cash tender
+    ' posted, and the change worked out for a Paid over Due goes once Paid no longer exceeds it.
     <Fact>
     Public Sub PayablePostsCorrectedPaidAmount()
-        Dim objVendor As clsParty = NewParty(400102, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
+        NewParty(400102, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
         OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400102, 1250)
         OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400102, 610)
-        Dim flags As Reflection.BindingFlags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
         Using frm As New frmAcctPayable
             Raise(frm, "frmAcctPayable_Load")
+            frm.txtPartyId.Text = "400102" : Raise(frm, "cmdSearch_Click")
             frm.txtPaid.Text = "100" : LeaveBox(frm.txtPaid)
+            frm.txtPaid.Text = "2000" : LeaveBox(frm.txtPaid)
+            Assert.Equal("140.00", frm.txtChange.Text)
             frm.txtPaid.Text = "1500" : LeaveBox(frm.txtPaid)
-            frm.txtChange.Text = ""
-            GetType(frmAcctPayable).GetField("gobjParty", flags).SetValue(frm, objVendor)
-            GetType(frmAcctPayable).GetMethod("subSave", flags).Invoke(frm, Nothing)
+            Assert.Equal("", frm.txtChange.Text)
+            Raise(frm, "cmdOk_Click")
         End Using
-        Assert.Equal(-1500.0, CDbl(DbFixture.Scalar("select r.tran_amount from register_tran_data r join account_tran_data a " & _
-            "on a.acct_tran_no = r.acct_tran_no where a.acct_code = 12 and a.party_id = 400102")))
+        Assert.Equal("1500:-1500", DbFixture.Scalar("select string_agg(a.tran_amount || ':' || r.tran_amount, ' ') from register_tran_data r " & _
+            "join account_tran_data a on a.acct_tran_no = r.acct_tran_no where a.acct_code = 12 and a.party_id = 400102"))
     End Sub
 
     ' A2: frmAcctReceivable with nothing ticked: the oldest debit is paid first; the change goes

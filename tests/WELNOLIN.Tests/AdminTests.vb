@@ -357,12 +357,18 @@ Public Class AdminTests
         Assert.Equal("Profit and Loss report doesnt exist.", ex.Message)
     End Sub
 
-    ' AD5: a month ending yesterday holds none of today's postings.
+    ' AD5: a month ending yesterday holds none of today's postings; the job's screen proposes the
+    ' whole month of two weeks back.
     <Fact>
     Public Sub AD5_MonthHoldsOnlyItsOwnDays()
         Assert.True(ClosedDay(), sys_last_error)
         clsProfitLossAccount.runMonthEndProfitLossAccount(190002, 9001, Today.AddDays(-1), Today.AddDays(-1), "Yesterday")
         Assert.Equal(0L, CLng(DbFixture.Scalar("select count(*) from profit_loss_account where month_no = 190002")))
+        Dim dtFirst As Date = Today.AddDays(-14).AddDays(1 - Today.AddDays(-14).Day)
+        Using frm As New frmProfitLossAccount
+            frm.Show()
+            Assert.Equal(displayDate(dtFirst) & "-" & displayDate(dtFirst.AddMonths(1).AddDays(-1)), frm.txtMonthStartDt.Text & "-" & frm.txtMonthEndDt.Text)
+        End Using
     End Sub
 
     ' RP4: the expense report's columns come from account 100's guide and its rows from the

@@ -78,9 +78,9 @@ Public Class InventoryTests
 
     ' I1/I2: Save on a new count in frmCycleCount (filled as showForm fills it; not as an MDI child
     ' here) stores it In Progress, and the saved count can then be printed (Action › Print
-    ' Worksheet needs a numeric Cycle Id).
+    ' Worksheet needs a numeric Cycle Id); Cancel Count then cancels it, moves no stock and locks it.
     <Fact>
-    Public Sub CycleCountSavedFromTheFormCanBePrinted()
+    Public Sub CycleCountSavedFromTheFormCanBePrintedAndCancelled()
         NewProduct(300101, 2, 3) : NewStock(300101, 1, 10)
         Dim frm As New frmCycleCount
         frm.Show()
@@ -91,9 +91,12 @@ Public Class InventoryTests
         Raise(frm, "cmdSave_Click")
         Dim intId As Integer = CInt(frm.txtCycleId.Text)
         Assert.True(frm.PrintWorksheetToolStripMenuItem.Enabled)
-        frm.Close()
         Assert.Equal("P", DbFixture.Scalar("select status from cyc_head where cycle_id = " & intId))
         Assert.Equal("10>8", DbFixture.Scalar("select orig_qty || '>' || actual_qty from cyc_detail where cycle_id = " & intId))
+        frm.CancelCountToolStripMenuItem.PerformClick()
+        Assert.False(frm.CancelCountToolStripMenuItem.Enabled Or frm.CompleteCountToolStripMenuItem.Enabled Or frm.cmdSave.Enabled)
+        frm.Close()
+        Assert.Equal("X", DbFixture.Scalar("select status from cyc_head where cycle_id = " & intId))
         Assert.Equal(10.0, StockOf(300101, 1))
     End Sub
 

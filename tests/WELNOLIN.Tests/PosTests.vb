@@ -165,12 +165,15 @@ Public Class PosTests
         Assert.Contains("Third at half 1201".PadRight(31) & "     5.00", New clsPrintEngine(clsPrintEngine.ePrintId.SalesBill, New clsSale(objReturn.BillNo)).getFormattedData())
     End Sub
 
-    ' P6, P8: Last Bill walks back through this POS's bills; the bill layout prints for the POS's
-    ' bill printer, which is an installed printer.
+    ' P6, P8: Last Bill walks back through this POS's bills (a return shows no paid amount of its
+    ' own); the bill layout prints for the POS's bill printer, which is an installed printer.
     <Fact>
     Public Sub LastBillStepsBackAndPrintsOnTheBillPrinter()
         Item(100301, 10, 0)
-        Dim objFirst As clsSale = Settle(NewSale(100301, 10, 1), Cash(10))
+        Dim objFirst As New clsSale()
+        objFirst.CustomerId = 0
+        objFirst.AddReturnLineItem(100301, 10, 1)
+        Settle(objFirst, New Collection, 10)
         Dim objSecond As clsSale = Settle(NewSale(100301, 10, 2), Cash(20))
 
         Dim objLast As clsSale = clsSale.getPreviousBill(0)
@@ -187,6 +190,10 @@ Public Class PosTests
             frm.Show()
             frm.LastBillToolStripMenuItem.PerformClick()
             Assert.Equal(CStr(objSecond.BillNo), frm.txtBillNo.Text)
+            Assert.Equal("20.00", frm.txtPaidAmt.Text)
+            frm.cmdLastBill.PerformClick()
+            Assert.Equal(CStr(objFirst.BillNo), frm.txtBillNo.Text)
+            Assert.Equal("0.00", frm.txtPaidAmt.Text)
         End Using
     End Sub
 
