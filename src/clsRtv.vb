@@ -175,17 +175,9 @@ Public Class clsRtvHead
             execCmd(sqlst)
 
 
-            'Updating Objects: only the lines kept count; those startUpdateAll left flagged are deleted
-            Dim TotalAmt As Double
-            TotalAmt = 0
-            For Each objRtvDetail In colRtvDetails
-                If Not objRtvDetail.CustomProperties.toBeDeleted Then TotalAmt = TotalAmt + objRtvDetail.TotalAmount
-            Next
-            Dim TotalVat As Double
-            TotalVat = 0
-            For Each objRtvDetail In colRtvDetails
-                If Not objRtvDetail.CustomProperties.toBeDeleted Then TotalVat = TotalVat + objRtvDetail.EstimatedVat
-            Next
+            'Updating Objects: the totals count only the lines kept
+            Dim TotalAmt As Double = SubTotal
+            Dim TotalVat As Double = EstimatedVat
 
             ' Kept details are written, and their shares assigned, only when they total more than
             ' about one cent; the flagged ones are deleted either way.
@@ -324,8 +316,9 @@ Public Class clsRtvHead
             Dim db As Double
             Dim clsDetail As clsRtvDetail
             db = 0
+            ' Lines that startUpdateAll left flagged are deleted by Save and count for nothing.
             For Each clsDetail In colRtvDetails
-                db += clsDetail.TotalAmount
+                If Not clsDetail.CustomProperties.toBeDeleted Then db += clsDetail.TotalAmount
             Next
             SubTotal = db
         End Get
@@ -343,7 +336,7 @@ Public Class clsRtvHead
             Dim result As Double
             Dim clsDetail As clsRtvDetail
             For Each clsDetail In colRtvDetails
-                result = result + clsDetail.EstimatedVat
+                If Not clsDetail.CustomProperties.toBeDeleted Then result = result + clsDetail.EstimatedVat
             Next
             Return result
         End Get
