@@ -156,6 +156,7 @@ Public Class AccountMaster
         cbnr = getRs(strSql, False)
 
         If cbnr.EOF Then
+            cbnr.Close()
             Call WELNOLIN.rvErrorHandler(20001, "Invalid Account Code / Entry Guide code")
         End If
         acct_code = v_AccountCode
