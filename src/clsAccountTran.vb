@@ -85,8 +85,8 @@ Public Class clsAccountTran
 
     Public ReadOnly Property isClosed() As Boolean
         Get
-            ' Exact zero test, whereas knock-off already ignores residues under 0.00999.
-            If pend_amount = 0 Then
+            ' Residues under 0.00999 count as settled, as in knock-off.
+            If pend_amount < 0.00999 Then
                 Return True
             Else
                 Return False
@@ -137,8 +137,11 @@ Public Class clsAccountTran
                 Call rvErrorHandler(20001, "Tenders can be used only for Monitory type of transactions. Use TranAmount property.")
             End If
 
-            ' Replacing tenders resets the pending amount to the full recalculated amount,
-            ' dropping any earlier knock-off state on this object.
+            If objectStatus <> modCommon.eObjStatus.StatusNew Then
+                Call WELNOLIN.rvErrorHandler(20001, "Tenders cannot be changed for existing transactions")
+            End If
+
+            ' Only a new entry takes tenders; its pending amount is the full recalculated amount.
             colTenders = newColl
             Call subRecalculateTranAmt()
             pend_amount = tran_amount
@@ -156,6 +159,10 @@ Public Class clsAccountTran
 
             If newTender.TenderType <> clsTender.eTenderType.CashReturn Then
                 Call WELNOLIN.rvErrorHandler(20001, "This can only be Cash Return")
+            End If
+
+            If objectStatus <> modCommon.eObjStatus.StatusNew Then
+                Call WELNOLIN.rvErrorHandler(20001, "Tender change cannot be changed for existing transactions")
             End If
 
             objTenderChange = newTender
@@ -215,6 +222,7 @@ Public Class clsAccountTran
                         "where acct_tran_no = " & v_acct_tran_no
         rsTmp = getRs(strSql, False)
         If rsTmp.EOF Then
+            rsTmp.Close()
             Call WELNOLIN.rvErrorHandler(20001, "Invalid Account Transaction; Transaction doesnt exist")
         End If
         acct_tran_no = v_acct_tran_no
@@ -324,14 +332,18 @@ Public Class clsAccountTran
                 objTenderChange.Save(tran_type, CType(ObjAcct.AcctCode, AccountMaster.eAcctCodes))
             End If
 
+            objectStatus = modCommon.eObjStatus.StatusOriginal
         Else
-            ' Existing entries only rewrite the guide text, and only when it is non-empty.
+            ' Existing entries only rewrite the guide text, and only when it is non-empty; an entry
+            ' without a guide row gets one.
             If eg_tran_details <> "" Then
                 strTmp = "update eg_account_detail" & _
                          " set tran_details = '" & DBS(eg_tran_details) & "' " & _
                          " where acct_tran_no = " & acct_tran_no
 
-                Call execCmd(strTmp)
+                If execCmd(strTmp) = 0 Then
+                    Call execCmd("insert into eg_account_detail (acct_tran_no, tran_details) values (?, ?)", acct_tran_no, eg_tran_details)
+                End If
             End If
 
         End If
@@ -406,10 +418,10 @@ Public Class clsAccountTran
             cbnr = getRs(strSql, False)
 
             ' Knock-off: this entry's pending amount is used up against the opposite entries in
-            ' the order the query returns them, and the loop stops once it reaches zero. With 100
+            ' the order the query returns them, and the loop stops once it is under 0.00999. With 100
             ' pending and open entries of 30 and 90, the first drops to 0 (allocating 30, leaving
             ' 70) and the second drops to 20 (allocating 70, leaving 0).
-            Do While ((cbnr.EOF = False) And (pend_amount > 0))
+            Do While ((cbnr.EOF = False) And (pend_amount > 0.00999))
                 lng_acct_tran_no = CLng(cbnr.Fields(0).Value)
                 dbl_pend_amount = CDbl(cbnr.Fields(1).Value)
                 ' This entry still has more than the opposite entry: close that one fully and
@@ -491,6 +503,7 @@ Public Class clsAccountTran
                        " set post_voided = " & BoolToDb(True) & _
                        " where acct_tran_no = " & acct_tran_no
             Call execCmd(strTmp)
+            isPostVoided = True
 
             If Not colTenders Is Nothing Then
                 For Each objTender In colTenders
