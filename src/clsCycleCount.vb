@@ -117,6 +117,7 @@ Public Class clsCycleCount
             colCycDetails.Add(objCycleDetail, CStr(objCycleDetail.Sku))
             rs.MoveNext()
         End While
+        rs.Close()
         ' Loaded headers are updated, not inserted, on Save.
         objectStatus = eObjStatus.StatusOriginal
 
@@ -373,7 +374,7 @@ Public Class clsCycleDetail
         End If
 
         ' Stock is adjusted on every Save made while the parent is Completed.
-        If objParent.Status = clsCycleCount.statusCompleted Then
+        If objParent.Status = clsCycleCount.statusCompleted AndAlso CustomProperties.toBeDeleted = False Then
             objInv = New clsInventory(intSku, objParent.Wh)
             objInv.CycleCount(dblOriginalQty, dblActualQty, objParent.CycleId)
         End If
