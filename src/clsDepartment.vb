@@ -32,6 +32,7 @@ Public Class clsDepartment
 
         rsTemp = modCommon.getRs(strGetDeptDetail, False)
         If rsTemp.EOF = True Then
+            rsTemp.Close()
             Call modCommon.rvErrorHandler(20001, "Invalid Party : " & v_intDept)
             Exit Sub
         End If
