@@ -49,6 +49,7 @@ Public Class clsDiscount
 
         rsTemp = modCommon.getRs(strSelect, False)
         If rsTemp.EOF = True Then
+            rsTemp.Close()
             Call modCommon.rvErrorHandler(20001, "Discount ID Doesnt Exist")
             Exit Sub
         Else
@@ -63,6 +64,7 @@ Public Class clsDiscount
             intDiscountType = rsTemp(7).Value
             Priority = rsTemp(8).Value
             isEnabled = modCommon.DbToBool(rsTemp(9).Value)
+            rsTemp.Close()
 
             objectStatus = modCommon.eObjStatus.StatusOriginal
         End If
@@ -156,10 +158,13 @@ Public Class clsDiscount
 
         dblAmountToBeConsidered = v_dblAmount
 
-        ' Only the upper bracket bound caps the amount. An amount below ApplBracketStart is used
-        ' as it is, which makes the percentage part negative.
+        ' The amount is held inside the bracket. An amount below ApplBracketStart is raised to
+        ' it, so the percentage part is never negative.
         If (v_dblAmount > ApplBracketEnd) Then
             dblAmountToBeConsidered = ApplBracketEnd
+        End If
+        If (v_dblAmount < ApplBracketStart) Then
+            dblAmountToBeConsidered = ApplBracketStart
         End If
 
         If (intDiscountType = eDiscountType.Preferred) Then
