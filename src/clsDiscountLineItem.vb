@@ -45,6 +45,7 @@ Public Class clsDiscountLineItem
         rsResultSet = getRs(strSql, False)
 
         If rsResultSet.EOF Then
+            rsResultSet.Close()
             rvErrorHandler(20001, "Discount Lineitem not found for bill " & objSale.BillNo)
         End If
 
@@ -59,6 +60,7 @@ Public Class clsDiscountLineItem
         FixedAmount = rsResultSet.Fields("fixed_amount").Value
         DiscountPercent = rsResultSet.Fields("discount_percent").Value
         DiscountAmount = rsResultSet.Fields("discount_amount").Value
+        rsResultSet.Close()
 
         ' The filter is not stored but derived from the type: Preferred and Range discounts count
         ' as system-generated, and all others as user-visible.
@@ -87,6 +89,8 @@ Public Class clsDiscountLineItem
             FixedAmount & ", " & DiscountPercent & ", " & DiscountAmount & ") "
 
             execCmd(strSql)
+            objectStatus = eObjStatus.StatusOriginal
+            Save = True
         End If
 
     End Function
