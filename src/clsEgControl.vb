@@ -185,7 +185,7 @@ Public Class clsEgControl
         End If
 
         ' Check for numeric
-        If ControlType = enumControlType.ctlNumTextBox And IsNumeric(strValue) = False Then
+        If ControlType = enumControlType.ctlNumTextBox And Trim(strValue) <> "" And IsNumeric(strValue) = False Then
             strMsg = LongDesc & " must be numeric"
             If v_blnSetFocus = True Then
                 objControl.Focus()
