@@ -83,6 +83,8 @@ Public Class clsEgReport
             rsTemp.MoveNext()
         Loop
 
+        rsTemp.Close()
+
         Return colEgReports
 
 
