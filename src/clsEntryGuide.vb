@@ -42,14 +42,14 @@ Public Class clsEntryGuide
 
         Dim i As Integer
         For i = colControls.Count To 1 Step -1
-            frmEntryGuide.fraOthers.Controls.Remove(colControls(i).objLabel)
-            frmEntryGuide.fraOthers.Controls.Remove(colControls(i).objControl)
+            objFrmEntryGuide.fraOthers.Controls.Remove(colControls(i).objLabel)
+            objFrmEntryGuide.fraOthers.Controls.Remove(colControls(i).objControl)
             colControls.Remove(i)
         Next
-        frmEntryGuide.Width = EG_FORM_WIDTH
-        frmEntryGuide.Height = EG_FORM_HEIGHT
-        frmEntryGuide.Text = "Entry Guide - Account Details Form"
-        frmEntryGuide.fraOthers.Height = 50
+        objFrmEntryGuide.Width = EG_FORM_WIDTH
+        objFrmEntryGuide.Height = EG_FORM_HEIGHT
+        objFrmEntryGuide.Text = "Entry Guide - Account Details Form"
+        objFrmEntryGuide.fraOthers.Height = 50
         isControlsVisible = False
     End Sub
 
