@@ -443,7 +443,7 @@ L0:
 
         ' The title sits on row 2, near the middle of the data columns. With 10 columns, CInt(5) -
         ' 1 gives column 4, and the merge spans that cell and the 3 to its right.
-        Dim strTitleColumn As String = objWorksheet.Cells(2, CInt(colReportColumns.Count / 2) - 1).Address
+        Dim strTitleColumn As String = objWorksheet.Cells(2, Math.Max(CInt(colReportColumns.Count / 2) - 1, 1)).Address
 
         '   fromat the title
         With objWorksheet.Range(objWorksheet.Range(strTitleColumn), objWorksheet.Range(strTitleColumn).Offset(0, 3))
@@ -586,19 +586,21 @@ L0:
         ExportToXML = XML_EXPORT_PATH & strTagName & xEventCache.ProcessId & ".xml"
 
         Dim objXmlWriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(ExportToXML)
+        Try
+            '   start of the xml
+            objXmlWriter.WriteStartElement("ReportData")
 
-        '   start of the xml
-        objXmlWriter.WriteStartElement("ReportData")
+            '   write the header
+            subWriteHeaderXML(objXmlWriter)
 
-        '   write the header
-        subWriteHeaderXML(objXmlWriter)
+            '   write the data
+            subWriteDataXML(objXmlWriter)
 
-        '   write the data
-        subWriteDataXML(objXmlWriter)
-
-        objXmlWriter.WriteEndElement()
-        objXmlWriter.Flush()
-        objXmlWriter.Close()
+            objXmlWriter.WriteEndElement()
+            objXmlWriter.Flush()
+        Finally
+            objXmlWriter.Close()
+        End Try
     End Function
 
     Private Sub subWriteHeaderXML(ByVal objXmlWriter As System.Xml.XmlWriter)
@@ -663,21 +665,22 @@ L0:
         strFilename = TEXT_EXPORT_PATH & strTagName & xEventCache.ProcessId & ".txt"
 
         Dim objWriter As IO.StreamWriter = New IO.StreamWriter(strFilename)
+        Try
+            '   Show the header
+            Dim intLineNo As Integer = fnWriteHeaderText(objWriter)
 
-        '   Show the header
-        Dim intLineNo As Integer = fnWriteHeaderText(objWriter)
+            '   underline the header of the columns
+            subRowHeaderText(objWriter, intLineNo)
 
-        '   underline the header of the columns
-        subRowHeaderText(objWriter, intLineNo)
+            '   write the result
+            subWriteDataText(objWriter, intLineNo)
 
-        '   write the result
-        subWriteDataText(objWriter, intLineNo)
-
-        '   underline the result
-        subRowFooterText(objWriter, intLineNo)
-
-        '   write the report envoloping lines
-        objWriter.Close()
+            '   underline the result
+            subRowFooterText(objWriter, intLineNo)
+        Finally
+            '   write the report envoloping lines
+            objWriter.Close()
+        End Try
 
         Return strFilename
     End Function
@@ -713,6 +716,7 @@ L0:
         objStreamWriter.WriteLine()
         objStreamWriter.WriteLine()
         intLineNo = intLineNo + 2
+        Return intLineNo
     End Function
 
     '   Write the data in output file in 132 columns
