@@ -279,6 +279,7 @@ Public Class clsInventory
         ' The delta is taken from the passed quantities, not from avail_qty. The stored row moves
         ' by the difference even if it changed after v_dblOrigQty was read.
         UpdateDelta(v_dblActualQty - v_dblOrigQty)
+        Return True
     End Function
 
     Public Function Delete() As Boolean
@@ -419,8 +420,8 @@ Public Class clsInventory
 
         Else
 
-            ' The update adds to the stored avail_qty, not to the in-memory value. For a loaded
-            ' object, AvailableQty keeps the value read at load time.
+            ' The update adds to the stored avail_qty, not to the in-memory value. The in-memory
+            ' value then moves by the same delta.
             sSql = "update inventory " _
             & " set avail_qty = avail_qty + " & v_dblDelta _
             & ", last_updated_by = '" & rv_global.CurUserId _
@@ -435,6 +436,8 @@ Public Class clsInventory
             If lngRowsAffected <> 1 Then
                 rvErrorHandler(20001, "Delta Update failed. Only " & lngRowsAffected & " updated.")
             End If
+
+            avail_qty = avail_qty + v_dblDelta
 
         End If
 
