@@ -48,6 +48,7 @@ Public Class clsMasterProm
         rsTmp = getRs(strSQL, False)
 
         If rsTmp.EOF Then
+            rsTmp.Close()
             rvErrorHandler(20001, "Promotion doesnt exist")
         Else
             intPromNum = v_intPromNum
@@ -73,6 +74,7 @@ Public Class clsMasterProm
                 rsTmp = getRs(strSQL, False)
 
                 If rsTmp.EOF Then
+                    rsTmp.Close()
                     rvErrorHandler(20001, "Promotion details doesnt exist")
                     Exit Sub
                 End If
@@ -96,6 +98,7 @@ Public Class clsMasterProm
                 rsTmp = getRs(strSQL, False)
 
                 If rsTmp.EOF Then
+                    rsTmp.Close()
                     rvErrorHandler(20001, "Promotion details doesnt exist")
                     Exit Sub
                 End If
