@@ -65,7 +65,7 @@ Public Class clsOrder
             order_date = rsOrderHead.Fields(2).Value
             delivery_date = rsOrderHead.Fields(3).Value
             Order_status = rsOrderHead.Fields(4).Value
-            strComment = rsOrderHead.Fields(5).Value
+            If IsDBNull(rsOrderHead.Fields(5).Value) Then strComment = "" Else strComment = rsOrderHead.Fields(5).Value
             Order_creator = rsOrderHead.Fields(6).Value
 
             objectStatus = modCommon.eObjStatus.StatusOriginal
@@ -199,11 +199,12 @@ Public Class clsOrder
         ' them from the collection by the SKU key given at Add.
         For Each orderDetail In orderDetails
             If orderDetail.customProperties.toBeDeleted Then
-                orderDetails.Remove(orderDetail.SKU)
+                orderDetails.Remove("" & orderDetail.SKU)
             End If
         Next
         ' From now on Save issues an update instead of an insert.
         objectStatus = modCommon.eObjStatus.StatusOriginal
+        Save = True
 
     End Function
     ReadOnly Property OrderNo() As Long
