@@ -78,6 +78,7 @@ Public Class clsProduct
 
         rs = getRs(strSql, False)
         If rs.EOF Then
+            rs.Close()
             rvErrorHandler(20001, "Invalid SKU : " & v_intSku)
         Else
             SKU = v_intSku
@@ -405,6 +406,7 @@ Public Class clsProduct
 
         oldWeightedAmount = NVL(rsTmp.Fields(0).Value, 0#) + (newCost * changedQty)
         newQty = NVL(rsTmp.Fields(1).Value, 0#) + changedQty
+        rsTmp.Close()
 
         ' When the resulting quantity is about zero, sku_cost is left unchanged rather than
         ' divided by zero.
