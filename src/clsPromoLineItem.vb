@@ -56,7 +56,9 @@ Public Class clsPromoLineItem
         rsResultSet = getRs(strSql, False)
 
         If rsResultSet.EOF() Then
+            rsResultSet.Close()
             rvErrorHandler(20001, "Promo Lineitem doesnt exist")
+            Exit Sub
         End If
 
         SeqNo = v_intSeqNo
@@ -65,6 +67,7 @@ Public Class clsPromoLineItem
         intApplyCount = rsResultSet.Fields("apply_count").Value
         isReturn = rsResultSet.Fields("isReturn").Value
         dblTax = rsResultSet.Fields("tax").Value
+        rsResultSet.Close()
 
         objParent = objSaleLineItem.Parent
         objParentLineItem = objSaleLineItem
@@ -154,8 +157,13 @@ Public Class clsPromoLineItem
 
     Public Sub AddPromoGain(ByVal v_dblPromoGain As Double)
         dblPromoAmount += v_dblPromoGain
-        ' Tax is recomputed on the whole accumulated amount at the product's VAT percent.
-        dblTax = dblPromoAmount * objParentLineItem.getSku.vatPercent / 100
+        ' Tax is recomputed on the whole accumulated amount at the product's VAT percent, and stays
+        ' zero when VAT is included in the price.
+        If objParentLineItem.getSku.VatIncluded Then
+            dblTax = 0
+        Else
+            dblTax = dblPromoAmount * objParentLineItem.getSku.vatPercent / 100
+        End If
         ' ApplyCount is the divisor later used to prorate returns.
         intApplyCount += 1
     End Sub
@@ -175,6 +183,7 @@ Public Class clsPromoLineItem
             PromoAmount & ", " & dblTax & ", " & CInt(isReturn) & ", " & objParentLineItem.SeqNo & ", " & objParentLineItem.getSku.vatPercent & ") "
 
             execCmd(strSql)
+            Save = True
         End If
     End Function
 
