@@ -216,7 +216,9 @@ Public Class clsReceipt
             'Compute High Level Financials
             totalAmount = 0.0#
             For Each receiptDetail In ReceiptDetails
-                totalAmount = totalAmount + receiptDetail.TotalAmount
+                If Not receiptDetail.CustomProperties.toBeDeleted Then
+                    totalAmount = totalAmount + receiptDetail.TotalAmount
+                End If
             Next receiptDetail
 
             ' Allocate Misc and Discount to the Receipt Detail.
@@ -304,7 +306,7 @@ Public Class clsReceipt
                         objOrderDetail = objOrder.getOrderDetail(receiptDetail.RecvSKU)
                         ' SKUs that are not on the order are received without changing any order
                         ' line.
-                        If Not objOrderDetail Is Nothing Then
+                        If Not objOrderDetail Is Nothing AndAlso Not receiptDetail.CustomProperties.toBeDeleted Then
                             objOrderDetail.IncrReceivedQty(receiptDetail.ReceiptQty)
                         End If
                     Next
@@ -358,6 +360,7 @@ Public Class clsReceipt
             rcptOriginalStatus = rcptStatus
             ' The count is resynced so the next Save accepts the collection as it now stands.
             intDetailCount = ReceiptDetails.Count
+            Save = True
         End If
 
     End Function
