@@ -99,9 +99,9 @@ Public Class clsReceptDetail
         End If
         execCmd(strSql)
 
-        ' Stock, average cost and purchase VAT move only when the receipt status is "C". Under any
-        ' other status, Save only writes receipt_detail.
-        If objRecept.Status = "C" Then
+        ' Stock, average cost and purchase VAT move only when the receipt status is "C" and the line
+        ' is kept. Under any other status, or for a dropped line, Save only writes receipt_detail.
+        If objRecept.Status = "C" AndAlso Not CustomProperties.toBeDeleted Then
             ' Recv item valuation first
             If rvDbFunct.isInventoryExist(sku, objRecept.WhId) = True Then
                 objInventory = New clsInventory(sku, objRecept.WhId)
@@ -118,6 +118,7 @@ Public Class clsReceptDetail
         ' From here on the line counts as stored, so the next Save updates or deletes rather than
         ' inserting again.
         objStatus = eObjStatus.StatusOriginal
+        Return True
     End Function
 
     ''' <summary>
