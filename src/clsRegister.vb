@@ -120,7 +120,7 @@ Public Class clsRegister
             strSQL = "select wh_id from store " & _
             " where store_id = " & intStoreId
             rs = getRs(strSQL)
-            If rs.EOF Then rvErrorHandler(20001, "Invalid Register : " & intRegisterId)
+            If rs.EOF Then rvErrorHandler(20001, "Invalid Register : " & intRegisterId) : Exit Sub
             intWhId = rs.Fields(0).Value
 
             rs.Close()
@@ -480,6 +480,7 @@ Public Class clsRegister
             " where register_id = " & intRegisterId
         End If
         execCmd(strSQL)
+        objectStatus = eObjStatus.StatusOriginal
 
         If intRegisterType = eRegType.POS Then
             For Each objPrinter In colPrinters
