@@ -63,6 +63,9 @@ Public Class clsReportColumn
         Get
             Dim arrTmp() As String
             Dim objSysParam As clsSysParam
+            If strDataFormat Is Nothing Then
+                Return ""
+            End If
             arrTmp = strDataFormat.Split("("c)
             Select Case arrTmp(0).ToLower
                 Case "param"
