@@ -9,8 +9,8 @@ Public Class clsSale
     End Enum
 
     Enum eFilters
-        SystemGenerated = 1 'All Discount except Preferred and Range discount
-        UserVisible = 2 'PreferredDiscount, RangeDiscount
+        SystemGenerated = 1 'PreferredDiscount, RangeDiscount: applied to every sale, shown in their own boxes
+        UserVisible = 2 'All Discount except Preferred and Range discount: grid rows and bill lines
     End Enum
 
     Private intBillNo As Long
@@ -640,6 +640,7 @@ Public Class clsSale
         Next
 
         AddDiscountLineItem(objDiscount.DiscountId, dblDiscountGain)
+        Return dblDiscountGain
     End Function
 
     ''' <summary>
