@@ -131,10 +131,10 @@ Public Class clsSaleLineItem
         dblActualTax = objProduct.vatPercent * dblQty * ActualPrice / 100
 
         If Not objOriginalSaleLineItem Is Nothing Then
-            ' If the return price equals the original price less its discount, to within about a
-            ' cent, tax is prorated from the original line instead. For example, 3.00 charged for
+            ' If the return price equals the original price less its per-unit discount, to within
+            ' about a cent, tax is prorated from the original line instead. For example, 3.00 charged for
             ' a qty of 3, with 2 returned, gives 2.00. This matches the tax actually charged.
-            If Math.Abs(objOriginalSaleLineItem.ActualPrice - objOriginalSaleLineItem.DiscountAmount - ActualPrice) < 0.00999 Then
+            If Math.Abs(objOriginalSaleLineItem.ActualPrice - objOriginalSaleLineItem.DiscountAmount / objOriginalSaleLineItem.Qty - ActualPrice) < 0.00999 Then
                 dblActualTax = objOriginalSaleLineItem.ActualTax * dblQty / objOriginalSaleLineItem.Qty
             End If
         End If
@@ -144,7 +144,7 @@ Public Class clsSaleLineItem
         If Not objProduct.VatIncluded Then
             dblTax = objProduct.vatPercent * dblQty * ActualPrice / 100
             If Not objOriginalSaleLineItem Is Nothing Then
-                If Math.Abs(objOriginalSaleLineItem.ActualPrice - objOriginalSaleLineItem.DiscountAmount - ActualPrice) < 0.00999 Then
+                If Math.Abs(objOriginalSaleLineItem.ActualPrice - objOriginalSaleLineItem.DiscountAmount / objOriginalSaleLineItem.Qty - ActualPrice) < 0.00999 Then
                     dblTax = objOriginalSaleLineItem.Tax * dblQty / objOriginalSaleLineItem.Qty
                 End If
             End If
@@ -349,6 +349,7 @@ Public Class clsSaleLineItem
                 dblPromotionAmount & ", " & dblDiscountAmount & ", " & Tax() & ", " & ActualTax() & ", " & objProduct.vatPercent & ") "
 
             execCmd(strSql)
+            Save = True
         End If
     End Function
 
