@@ -28,6 +28,7 @@ Public Class clsSkuAlias
         intSku = rs.Fields(0).Value
         isBarcode = DbToBool(rs.Fields(1).Value)
         DefaultQty = rs.Fields(2).Value
+        rs.Close()
 
         objectStatus = eObjStatus.StatusOriginal
 
