@@ -35,15 +35,18 @@ Public Class clsSkuTransaction
                     " from sku_tran_master " & _
                     " where tran_code = " & i_tran_code
         rs = getRs(strSql, False)
-
-        ' An unknown code goes to rvErrorHandler. If that returns, every field keeps its default.
-        If rs.EOF Then
-            rvErrorHandler(20001, "Unsupported Inventory Transaction: " & i_tran_code)
-        Else
-            tran_code = i_tran_code
-            tran_desc = rs(0).Value
-            inventory_multiplier = rs(1).Value
-        End If
+        Try
+            ' An unknown code goes to rvErrorHandler. If that returns, every field keeps its default.
+            If rs.EOF Then
+                rvErrorHandler(20001, "Unsupported Inventory Transaction: " & i_tran_code)
+            Else
+                tran_code = i_tran_code
+                tran_desc = rs(0).Value
+                inventory_multiplier = rs(1).Value
+            End If
+        Finally
+            rs.Close()
+        End Try
     End Sub
     Public ReadOnly Property TranCode() As eTranCode
         Get
