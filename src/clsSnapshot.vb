@@ -53,7 +53,7 @@ Public Class clsSnapShot
             End If
         Else
 
-            objxmlWriter.WriteStartElement(objControl.Name)
+            objxmlWriter.WriteStartElement(If(objControl.Name = "", "Container", objControl.Name))
             For Each obj_Ctrl As Control In objControl.Controls
                 subWriteElements(obj_Ctrl, objXmlWriter)
             Next
