@@ -26,6 +26,7 @@ Public Class clsStore
 
         ' An unknown id goes to rvErrorHandler and leaves every field empty.
         If rs.EOF Then
+            rs.Close()
             rvErrorHandler(20001, "Invalid Store : " & v_StoreId)
         Else
             store_id = v_StoreId
@@ -42,6 +43,7 @@ Public Class clsStore
             WarehouseID = rs(8).Value
             objectStatus = eObjStatus.StatusOriginal
         End If
+        rs.Close()
     End Sub
 
     Public Sub New()
