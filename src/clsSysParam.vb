@@ -43,8 +43,8 @@ Public Class clsSysParam
 
         With objRs
             If .EOF Then
-                rvErrorHandler(ERR_INVALID, "Param ID doesnt exist")
                 .Close()
+                rvErrorHandler(ERR_INVALID, "Param ID doesnt exist")
                 Exit Sub
             End If
             Me.strParamId = v_strParamId
@@ -53,6 +53,7 @@ Public Class clsSysParam
             Me.strParamValue = CType(.Fields(1).Value, String)
             Me.intParamType = CType(.Fields(2).Value, eParamType)
             Me.blnReadOnly = DbToBool(.Fields(3).Value)
+            .Close()
         End With ' objRs
     End Sub
 
