@@ -5,6 +5,7 @@ Public Class clsTransfer
 
     Private intTransferNo As Integer
     Private strStatus As String ' W - Frame created, T - Executed, X - Cancelled
+    Private strSavedStatus As String
     Public FromWh As Integer
     Public ToWh As Integer
     Public PlannedDate As Date
@@ -49,6 +50,7 @@ Public Class clsTransfer
             PlannedDate = .Fields(2).Value
             ActualDate = .Fields(3).Value
             strStatus = .Fields(4).Value
+            strSavedStatus = strStatus
             Comment = .Fields(5).Value
 
             .Close()
@@ -67,6 +69,7 @@ Public Class clsTransfer
                 AddDetail(.Fields(0).Value)
                 .MoveNext()
             Loop
+            .Close()
             ' A loaded transfer counts as existing, so Save updates the header instead of
             ' inserting it.
             objectStatus = eObjStatus.StatusOriginal
@@ -107,6 +110,16 @@ Public Class clsTransfer
                     End If
             End Select
         End Set
+    End Property
+
+    ''' <summary>
+    ''' True while the status is T but was not T when loaded or last saved, so Save posts the
+    ''' accounts and moves the stock only once.
+    ''' </summary>
+    Friend ReadOnly Property isExecuting() As Boolean
+        Get
+            Return strStatus = "T" And strSavedStatus <> "T"
+        End Get
     End Property
 
     Public ReadOnly Property isNew() As Boolean
@@ -170,7 +183,7 @@ Public Class clsTransfer
 
         ' On execution the same total is posted twice, as clsAccountTran 20 against FromWh and 21
         ' against ToWh.
-        If strStatus = "T" Then
+        If isExecuting Then
             'Post to Accounts
             v_objAcctTran = New clsAccountTran(20)
             v_objAcctTran.PartyId = -1
@@ -189,6 +202,7 @@ Public Class clsTransfer
 
         ' Later saves update the existing rows instead of inserting.
         objectStatus = eObjStatus.StatusOriginal
+        strSavedStatus = strStatus
     End Sub
 
     ''' <summary>
