@@ -76,10 +76,11 @@ Public Class clsTransferDetail
                             " and sku = " & intSku
             End If
             execCmd(strSql)
+            objectStatus = eObjStatus.StatusOriginal
 
-            ' Stock moves only when the parent is in status T. The full Qty leaves FromWh and
-            ' enters ToWh.
-            If objParent.Status = "T" Then
+            ' Stock moves only when the parent is being executed (status T, not yet T when loaded
+            ' or last saved). The full Qty leaves FromWh and enters ToWh.
+            If objParent.isExecuting Then
                 'Update the availabale qty
                 objInvn = New clsInventory(intSku, objParent.FromWh)
                 objInvn.TransferOut(Qty, objParent.TransferNo)
