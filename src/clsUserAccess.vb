@@ -100,7 +100,7 @@ Public Class clsUserAccess
         If objParent.isNew() Then
             Call execCmd(getInsertSql())
         Else
-            intUpdated = execCmd(getUpdateSql())
+            intUpdated = execCmd(getUpdateSql(), rv_global.CurUserId, Now())
             If intUpdated < 1 Then
                 ' The screen name did not exist in the sys_access table.
                 Call execCmd(getInsertSql())
@@ -110,7 +110,9 @@ Public Class clsUserAccess
 
     Private Function getUpdateSql() As String
         Return "update sys_access " & _
-                " set access_type = " & intAccess & _
+                " set access_type = " & intAccess & "," & _
+                "     last_updated_by = ?," & _
+                "     last_update_time = ?" & _
                 " where user_id = '" & DBS(objParent.UserId) & "' " & _
                 " and screen_name = '" & DBS(strScreenName) & "'"
     End Function
