@@ -193,9 +193,9 @@ Public Class clsVatTran
                 .Year = CInt(rsData.Fields(1).Value)
                 .Month = CInt(rsData.Fields(2).Value)
 
-                .RefNo = CStr(rsData.Fields(4).Value)
+                .RefNo = Convert.ToString(rsData.Fields(4).Value)
                 .PartyId = CInt(rsData.Fields(5).Value)
-                .Narration = CStr(rsData.Fields(6).Value)
+                .Narration = Convert.ToString(rsData.Fields(6).Value)
                 ' Set directly to bypass the Amount setter, which refuses monitory transactions.
                 .dblAmount = CDbl(rsData.Fields(7).Value)
                 .TranDate = CDate(rsData.Fields(8).Value)
