@@ -30,6 +30,7 @@ Public Class clsVatTranMaster
         " where vat_tran_code = " & v_intVatTranCode
         l_rs = getRs(l_strSQL, False)
         If l_rs.EOF Then
+            l_rs.Close()
             rvErrorHandler(20001, "Vat Tran Code not found")
         End If
         VatTranCode = v_intVatTranCode
@@ -92,6 +93,7 @@ Public Class clsVatTranMaster
             l_colVatTranMasters.Add(l_objVtm, l_objVtm.VatTranCode)
             l_rs.MoveNext()
         End While
+        l_rs.Close()
         Return l_colVatTranMasters
     End Function
     ''' <summary>
