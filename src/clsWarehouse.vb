@@ -126,6 +126,7 @@ Public Class clsWarehouse
             " where wh_id = " & wh_id
         End If
         execCmd(l_strSql)
+        objectStatus = eObjStatus.StatusOriginal
 
     End Sub
 End Class
