@@ -58,6 +58,9 @@ ErrorHandler:
             subUpsertGrid(New clsProduct(objCycleDetail.Sku), objCycleDetail.OriginalQty, objCycleDetail.ActualQty, objCycleDetail.CountDate)
         Next
         subRefreshActionMenu(objCycleCount.Status)
+        If objCycleCount.Status <> "I" AndAlso objCycleCount.Status <> "P" Then
+            subEnableDisableControls(False)
+        End If
         subRefreshTotal()
         objPrevSnapshot = New clsSnapShot(Me)
         Exit Sub
