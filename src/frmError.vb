@@ -1,7 +1,7 @@
 Public Class frmError
 
     Public Sub showForm(ByVal errDesc As String)
-        txtDescription.Text = Err.Description
+        txtDescription.Text = errDesc
         rvDebug(txtDescription.Text, eDebugLevel.Minimal)
         Me.ShowDialog()
 
