@@ -26,6 +26,7 @@ ErrorHandler:
     Public Sub showLookup(ByVal v_objGenReport As clsGenReport, Optional ByVal xmlFilter As String = "")
         On Error GoTo ErrorHandler
         objGenReport = v_objGenReport
+        isLookupSelected = False
         ' A report without a lookup key is rejected before any filters or columns are built.
         If objGenReport.isLookupAlso = False Then
             rvErrorHandler(20001, "This report cannot be invoked as a lookup as we dont have any lookup key")
