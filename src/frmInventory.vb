@@ -144,7 +144,7 @@ ErrorHandler:
   Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
     On Error GoTo ErrorHandler
 
-    fnSave()
+    If Not fnSave() Then Exit Sub
     subResetForm()
     cboAction.Focus()
     cboAction.SelectedIndex = 0
@@ -238,8 +238,14 @@ ErrorHandler:
 
   Private Sub subEditInventory(ByVal v_objSku As clsProduct, ByVal v_intWh As Integer, _
                 Optional ByVal v_intReason As Integer = 11)
-    ' Values come from the stored record for this product and warehouse, not from the grid row.
-    Dim objInventory As New clsInventory(v_objSku.SkuNo, v_intWh)
+    ' Values come from the stored record for this product and warehouse, or from the grid row
+    ' when none is stored yet.
+    Dim objInventory As clsInventory = getInventoryObject(v_objSku.SkuNo, v_intWh)
+    If objInventory Is Nothing Then
+      Dim intRow As Integer = fnGetRowNum(v_intWh)
+      objInventory = New clsInventory(v_objSku.SkuNo, v_intWh, Val(grdItemLoc.Item(colMinQty.Index, intRow).Value), _
+                        Val(grdItemLoc.Item(colMaxQty.Index, intRow).Value), Val(grdItemLoc.Item(colAvailQty.Index, intRow).Value), "")
+    End If
 
     txtWhId.Text = objInventory.WH
     txtWhDesc.Text = objInventory.getWhObject.wh_name
@@ -299,7 +305,7 @@ ErrorHandler:
       grdItemLoc.CommitEdit(DataGridViewDataErrorContexts.Commit)
     Else
       'Make the clicked Row to the edit mode to update min, max and avail qty
-      If grdItemLoc.Item(colReason.Index, grdItemLoc.CurrentRow.Index).Value = "" Then
+      If CStr(grdItemLoc.Item(colReason.Index, grdItemLoc.CurrentRow.Index).Value) = "" Then
         'No previous reason existed...show as no reason value in the lookup list
         subEditInventory(gObjSku, Val(grdItemLoc.CurrentRow.Cells(colWhId.Index).Value), -1)
       Else
@@ -598,10 +604,10 @@ checkSaveStatus:
 
     ' The baseline snapshot is refreshed before commit, so closing after a successful save does
     ' not prompt again.
-    fnSave = True
     'Get the Current Snapshot as the Data entry is saved
     objPrevSnapshot = New clsSnapShot(Me)
     rv_global.CommitTransaction()
+    fnSave = True
     Exit Function
 ErrorHandler:
     ' Any failure inside the loop rolls back every row, so the locations are saved all together or
