@@ -196,6 +196,10 @@ L0:
         Dim objExcel As Object
 
         objExcel = CreateObject("excel.application")
+        objExcel.Quit()
+        If System.Runtime.InteropServices.Marshal.IsComObject(objExcel) Then
+            System.Runtime.InteropServices.Marshal.ReleaseComObject(objExcel)
+        End If
 
     End Function
 

@@ -53,6 +53,11 @@ Namespace Excel
             Return Nothing
         End Function
 
+        ' Excel closes its workbooks and ends. Unsaved changes are not kept, as with DisplayAlerts off.
+        Public Sub Quit()
+            objWorkbooks.colBooks.Clear()
+        End Sub
+
         ' What Excel would show on screen now: every sheet's values, written to its text file.
         Friend Sub Refresh()
             If Not (blnVisible AndAlso blnScreenUpdating) Then Exit Sub
