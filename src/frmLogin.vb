@@ -1,6 +1,5 @@
 Public Class frmLogin
     Private Const DEFAULT_USERID As String = "iAdmin"
-    Private Const DEFAULT_PASSWORD As String = "iRetail"
 
     Public Sub showForm()
         Me.Show()
@@ -57,14 +56,7 @@ error_handler:
         txtUserId.Text = My.Settings.defaultUser
         ' When a user name is restored, the cursor starts in the password box.
         If txtUserId.Text.Trim.Length > 0 Then
-            txtPassword.Focus()
-        End If
-        ' The password is filled in only when the stored user is the built-in default and its
-        ' password still matches.
-        If My.Settings.defaultUser = DEFAULT_USERID Then
-            If clsUser.isPasswordCorrect(DEFAULT_USERID, DEFAULT_PASSWORD) Then
-                txtPassword.Text = DEFAULT_PASSWORD
-            End If
+            Me.ActiveControl = txtPassword
         End If
         txtLocation.Text = My.Settings.defaultPos
         toolTipLocation.SetToolTip(txtLocation, "Enter the POS ID (eg: " & PREFIX_POS & "1, " & PREFIX_POS & "12 etc)")
@@ -119,7 +111,7 @@ error_handler:
                 strValidationMessage = strValidationMessage & vbCrLf & strVal
             Else
                 '---- matching already logged user
-                If objPos.CurrentUser <> "" And chkForceLogin.Checked = False And objPos.CurrentUser.ToLower <> txtUserId.Text.ToLower Then
+                If objPos.CurrentUser <> "" And chkForceLogin.Checked = False And objPos.CurrentUser.ToLower <> txtUserId.Text.Trim.ToLower Then
                     If strValidationMessage = "" Then txtLocation.Focus()
                     strValidationMessage = strValidationMessage & vbCrLf & "User : " & objPos.CurrentUser & " is already logged into this POS"
                 End If
