@@ -110,10 +110,10 @@ Partial Public Class frmPOS
             End If
         Else
             txtPaidAmt.Text = Format$(0, CURRENCY_FORMAT)
-            If objSale.Tenders.Count = 0 Then
+            If gcolTenders.Count = 0 Then
                 txtReturnAmt.Text = Format$(0, CURRENCY_FORMAT)
             Else
-                objTender = objSale.Tenders(1)
+                objTender = gcolTenders(1)
                 txtReturnAmt.Text = Format$(Math.Abs(objTender.Amount), CURRENCY_FORMAT)
             End If
         End If
