@@ -193,10 +193,12 @@ Partial Public Class frmPOS
         Else
             txtPaidAmt.Text = strOutput
             ' Change is written only when paid exceeds total by more than 0.00999; otherwise the
-            ' change field keeps its old value. Example: total 10.00, paid 15.00 gives 5.00.
+            ' change field is set to 0.00. Example: total 10.00, paid 15.00 gives 5.00.
             If Val(strOutput) - Val(txtTotalAmt.Text) > 0.00999 Then
                 txtReturnAmt.Text = Format((Val(strOutput) - _
                                                 Val(txtTotalAmt.Text)), CURRENCY_FORMAT)
+            Else
+                txtReturnAmt.Text = Format(0, CURRENCY_FORMAT)
             End If
         End If
     End Sub
@@ -808,7 +810,7 @@ ErrHandler:
     End Sub
     Private Sub subUnselectRows()
         Dim intRow As Integer
-        For intRow = 0 To grdSales.SelectedRows.Count - 1 Step +1
+        For intRow = grdSales.SelectedRows.Count - 1 To 0 Step -1
             grdSales.SelectedRows(intRow).Selected = False
         Next
     End Sub
