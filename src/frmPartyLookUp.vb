@@ -51,7 +51,7 @@ ErrorHandler:
     End Sub
 
     Private Sub frmPartyLookUp_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ' Load runs only on the first show. Later shows rely on subHideMe setting the flag.
+        ' Load runs only on the first show. ShowForm clears the flag again on every later show.
         blnOkClick = False
     End Sub
 
@@ -87,6 +87,7 @@ ErrorHandler:
         End If
 
         grdPartyLookUp.Rows.Clear()
+        blnOkClick = False
         ' ShowDialog blocks until subHideMe hides the form or Cancel closes it. The form is not
         ' disposed, so getSelectedParty can still read the grid afterwards.
         Me.ShowDialog()
