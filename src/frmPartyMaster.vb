@@ -47,14 +47,15 @@ ErrorHandler:
         If rv_global.isUserHasAccess(Me.Name, clsUserAccess.eAccessTypes.Edit) Then _
             cboAction.Items.Add(enumMasterActions.getValue(eFormState.statEdit))
 
-        ' Selecting the first allowed action raises SelectedIndexChanged, which sets the starting
-        ' form state and clears the fields.
-        cboAction.SelectedIndex = 0
-
         'Populate Party Type
         enumPartyType = rv_global.getEnumerate(clsEnumList.eEnumList.PartyType)
         cboPartyType.Items.Clear()
         cboPartyType.Items.AddRange(enumPartyType.getValueList)
+
+        ' Selecting the first allowed action raises SelectedIndexChanged, which sets the starting
+        ' form state and clears the fields.
+        cboAction.SelectedIndex = 0
+
         cboPartyType.SelectedIndex = 0
 
 
@@ -89,6 +90,10 @@ ErrorHandler:
 
     Private Sub subSetFormState(ByVal v_intState As eFormState)
 
+        ' The state is stored first, so handlers raised while switching (for example by the party
+        ' type reset) already see the new state.
+        intFormState = v_intState
+
         Select Case v_intState
 
             Case eFormState.statNew
@@ -97,6 +102,8 @@ ErrorHandler:
                 cmdPartyLu.Enabled = False
 
                 cboPartyType.SelectedIndex = 0
+                ' Raised here too, as the index may already be 0 and then no change event comes.
+                cboPartyType_SelectedIndexChanged(cboPartyType, EventArgs.Empty)
                 subClearAllFields()
 
             Case eFormState.statView
@@ -119,10 +126,6 @@ ErrorHandler:
                 subClearAllFields()
 
         End Select
-
-        ' The state is stored last, so handlers raised while switching (for example by the party
-        ' type reset) still see the previous state.
-        intFormState = v_intState
 
 
     End Sub
@@ -295,7 +298,7 @@ ErrorHandler:
     End Sub
 
     Private Function fnValidateFields() As Boolean
-        On Error Resume Next
+        On Error GoTo ErrorHandler
 
         Dim strMesg As String = ""
         Dim strValResult As String = ""
@@ -343,6 +346,10 @@ ErrorHandler:
             Return True
         End If
 
+        Exit Function
+ErrorHandler:
+        frmError.showForm()
+        Return False
     End Function
 
     Private Sub subSave()
@@ -401,8 +408,9 @@ ErrorHandler:
 
         Exit Sub
 ErrorHandler:
-        frmError.showForm()
+        Dim exSave As Exception = Err.GetException()
         rv_global.RollbackTransaction()
+        Throw exSave
     End Sub
 
     Private Sub cboPartyType_SelectedIndexChanged(ByVal sender As Object, _
