@@ -448,7 +448,7 @@ errHandler:
 
         ' Every step from here to CommitTransaction runs inside the transaction. An error raised
         ' in this routine jumps to ErrorHandler, which rolls back. The commit comes after the
-        ' save, the reload and the audit call.
+        ' save and the audit call, before the reload.
         rv_global.StartTransaction()
         'saving the header
         objOrder.Vendor = CLng(Val(txtVendorNo.Text))
@@ -492,6 +492,11 @@ errHandler:
         End If
         txtStatus.Text = objOrdStatusEnum.getValue(gObjOrder.Status)
 
+        ' CInt rounds the subtotal to a whole number using banker's rounding. For example, 1234.50
+        ' becomes 1234 and 1235.50 becomes 1236.
+        Call clsAudit.POEdit(CInt(objOrder.OrderNo), CInt(objOrder.SubTotal), objOrdStatusEnum.getValue(objOrder.Status))
+        Call rv_global.CommitTransaction()
+
         ' This reloads the screen from the saved order. formInit does not run again because of its
         ' static guard.
         showForm(gObjOrder)
@@ -499,10 +504,6 @@ errHandler:
         fnOrderSave = True
 
         objPrevSnapshot = New clsSnapShot(Me)
-        ' CInt rounds the subtotal to a whole number using banker's rounding. For example, 1234.50
-        ' becomes 1234 and 1235.50 becomes 1236.
-        Call clsAudit.POEdit(CInt(objOrder.OrderNo), CInt(objOrder.SubTotal), objOrdStatusEnum.getValue(objOrder.Status))
-        Call rv_global.CommitTransaction()
         Exit Function
 
 ErrorHandler:
@@ -865,6 +866,7 @@ errHandler:
             gintLastCharPrinted = 0
 
         End If
+        printFont.Dispose()
     End Sub
 #End Region
 
