@@ -182,6 +182,7 @@ Public Class frmPromotion
             'Populate txtThreshSkuDesc, txtPrice
             txtThreshSkuDesc.Text = objProduct.longDesc
             txtThresPrice.Text = Format(objProduct.SellingPrice, CURRENCY_FORMAT)
+            strDefaultQtyFormat = objProduct.QtyFormat
             ' Quantities use the product's own QtyFormat, not strDefaultQtyFormat.
             txtThreshBuyQty.Text = Format(objPromoThreshold.BuyQty, objProduct.QtyFormat)
             txtThreshGetQty.Text = Format(objPromoThreshold.GetQty, objProduct.QtyFormat)
@@ -222,6 +223,11 @@ Public Class frmPromotion
         txtStartDate.Text = ""
         txtEndDate.Text = ""
 
+        chkDiscountEmpl.Checked = False
+        chkDiscountOther.Checked = False
+        chkDiscountPreferred.Checked = False
+        chkDiscountRange.Checked = False
+
         txtThreshBuySku.Text = ""
         txtThreshSkuDesc.Text = ""
         txtThresPrice.Text = ""
@@ -236,6 +242,7 @@ Public Class frmPromotion
         txtMixMatchSkuDesc.Text = ""
         txtMixMatchQty.Text = ""
         txtMixMatchGetPercent.Text = ""
+        txtMixMatchPrice.Text = ""
 
     End Sub
     Private Sub grdMixMatchBuy_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdMixMatchBuy.CellClick
