@@ -68,7 +68,7 @@ Partial Class frmReplReport
         '
         'cmdFetch
         '
-        Me.cmdFetch.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.cmdFetch.DialogResult = System.Windows.Forms.DialogResult.None
         Me.cmdFetch.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.75!, System.Drawing.FontStyle.Bold)
         Me.cmdFetch.Location = New System.Drawing.Point(712, 55)
         Me.cmdFetch.Name = "cmdFetch"
