@@ -44,9 +44,8 @@ Public Class frmReplReport
                 grdReplenish.Rows.Add(objInv.SkuNo, objInv.SkuDescription, objInv.MinimumQty, objInv.onOrderQty(), objInv.AvailableQty, False, objInv.MaxQty)
             End If
         Next
-        ' This counts every item fetched, not the rows listed, so a fetch where no item is short
-        ' shows no message and leaves the grid empty.
-        If clsList.Count = 0 Then
+        ' This counts the rows listed, so a fetch where no item is short shows the message.
+        If grdReplenish.Rows.Count = 0 Then
             mesgHandler("No SKU found for replenishment", eMesgType.Informative)
             txtWh.Focus()
             txtWh.SelectAll()
