@@ -91,7 +91,12 @@ ErrHandler:
         End If
     End Sub
     Private Sub tvReports_NodeMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeNodeMouseClickEventArgs) Handles tvReports.NodeMouseDoubleClick
+        On Error GoTo ErrHandler
+
         subOpenReport()
+        Exit Sub
+ErrHandler:
+        frmError.showForm()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
