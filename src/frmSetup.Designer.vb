@@ -186,7 +186,8 @@ Partial Class frmSetup
         Me.txtDbSuperPassword.Name = "txtDbSuperPassword"
         Me.txtDbSuperPassword.Size = New System.Drawing.Size(83, 24)
         Me.txtDbSuperPassword.TabIndex = 5
-        Me.txtDbSuperPassword.Text = "postgres"
+        Me.txtDbSuperPassword.Text = ""
+        Me.txtDbSuperPassword.UseSystemPasswordChar = True
         '
         'lblDbSuperPassword
         '
