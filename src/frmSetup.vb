@@ -85,9 +85,12 @@ Public Class frmSetup
             ' dialog.
             If sMessage = "" Then txtDbPort.Focus()
             sMessage &= vbCrLf & "The database port must be numeric (suggested value: 5432)."
-        ElseIf CInt(txtDbPort.Text) < 1024 Then
+        ElseIf CDbl(txtDbPort.Text) < 1024 Then
             If sMessage = "" Then txtDbPort.Focus()
             sMessage &= vbCrLf & "The database port must be higher to 1024 (suggested value: 5432)."
+        ElseIf CDbl(txtDbPort.Text) > Integer.MaxValue Then
+            If sMessage = "" Then txtDbPort.Focus()
+            sMessage &= vbCrLf & "The database port is too large (suggested value: 5432)."
         End If
 
         If sMessage <> "" Then
@@ -207,6 +210,9 @@ Public Class frmSetup
         If Not IsNumeric(txtServerPort.Text) Then
             If sMessage = "" Then txtServerPort.Focus()
             sMessage &= vbCrLf & "Server port must be provided."
+        ElseIf Math.Abs(CDbl(txtServerPort.Text)) > Integer.MaxValue Then
+            If sMessage = "" Then txtServerPort.Focus()
+            sMessage &= vbCrLf & "Server port is too large (suggested value: 5432)."
         End If
 
         If sMessage <> "" Then
@@ -367,8 +373,7 @@ Public Class frmSetup
         Else
             fbdPath.SelectedPath = txtDbInstallPath.Text
         End If
-        fbdPath.ShowDialog()
-        If fbdPath.SelectedPath = "" Then
+        If fbdPath.ShowDialog() <> System.Windows.Forms.DialogResult.OK OrElse fbdPath.SelectedPath = "" OrElse fbdPath.SelectedPath = txtDbInstallPath.Text Then
         ElseIf fbdPath.SelectedPath <> clsSetup.DEFAULT_DATABASE_PATH Then
             ' "\Postgres" is appended to the chosen folder, e.g. D:\Apps becomes D:\Apps\Postgres.
             ' An empty selection, or one equal to the default path, leaves the text unchanged.
@@ -388,8 +393,7 @@ Public Class frmSetup
         ofdOpen.FileName = "postgresql-8.3.5-2-windows.exe"
         ofdOpen.Multiselect = False
         ofdOpen.InitialDirectory = clsSetup.IRETAIL_BASE_DIRECTORY
-        ofdOpen.ShowDialog()
-        If ofdOpen.FileName = "" Then
+        If ofdOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK OrElse ofdOpen.FileName = "" Then
         Else
             txtDbInstallablePath.Text = ofdOpen.FileName
         End If
@@ -430,8 +434,7 @@ Public Class frmSetup
         ofdOpen.FileName = "iRetail.backup"
         ofdOpen.Multiselect = False
         ofdOpen.InitialDirectory = clsSetup.IRETAIL_BASE_DIRECTORY
-        ofdOpen.ShowDialog()
-        If ofdOpen.FileName = "" Then
+        If ofdOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK OrElse ofdOpen.FileName = "" Then
         Else
             txtBackupFilePath.Text = ofdOpen.FileName
         End If
@@ -442,8 +445,7 @@ Public Class frmSetup
         ofdOpen.FileName = "psqlodbc.msi"
         ofdOpen.Multiselect = False
         ofdOpen.InitialDirectory = clsSetup.IRETAIL_BASE_DIRECTORY
-        ofdOpen.ShowDialog()
-        If ofdOpen.FileName = "" Then
+        If ofdOpen.ShowDialog() <> System.Windows.Forms.DialogResult.OK OrElse ofdOpen.FileName = "" Then
         Else
             txtOdbcInstallable.Text = ofdOpen.FileName
         End If
