@@ -22,7 +22,8 @@ Public Class frmSkuAlias
         If fnValidateSku(txtSku.Text, objSku, False, True) <> "" Then
             subClearForm()
             gobjSku = Nothing
-        Else
+            subEnableDisableControls(False)
+        ElseIf gobjSku Is Nothing OrElse gobjSku.SkuNo <> objSku.SkuNo Then
             subShowSku(objSku)
             txtAlias.Focus()
         End If
