@@ -43,7 +43,11 @@ Public Class frmSkuLookUp
                                  itemSku.RetailPrice, itemSku.SellingPrice, itemSku.UOM)
 
         Next itemSku
-        ' An empty result makes Rows(0) raise an error, which jumps to errHandler.
+        ' An empty result leaves the grid empty with OK disabled.
+        If grdSkuLookup.Rows.Count = 0 Then
+            cmdOk.Enabled = False
+            Exit Sub
+        End If
         grdSkuLookup.Rows(0).Selected = True
         grdSkuLookup.Focus()
         cmdOk.Enabled = True
@@ -67,6 +71,13 @@ errHandler:
         cmdOk.Enabled = False
         LocalizeContainer(Me)
         LocalizeGrid(grdSkuLookup)
+    End Sub
+
+    Private Sub frmSkuLookUp_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.VisibleChanged
+        ' Each new show starts with no accepted row.
+        If Me.Visible Then
+            blnOkClick = False
+        End If
     End Sub
     Public Function getSelectedSku() As clsProduct
         Dim iSku As Integer
