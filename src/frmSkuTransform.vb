@@ -206,6 +206,7 @@ Public Class frmSkuTransform
         Me.Show()
 
         intLoadMethod = eLoadMethod.LoadExisting
+        txtWarehouse.Text = objSkuXfm.Wh
         txtTransformNo.Text = objSkuXfm.TransformNo
         txtReason.Text = objSkuXfm.Reason
         txtReasonDesc.Text = objSkuXfm.ReasonDesc
@@ -293,6 +294,9 @@ L0:     frmError.showForm() : rv_global.RollbackTransaction()
         If tmpStr <> "" Then
             If v_strError = "" Then txtFromQty.Focus()
             v_strError = v_strError & vbCrLf & tmpStr
+        ElseIf Val(v_strResult) <= 0 Then
+            If v_strError = "" Then txtFromQty.Focus()
+            v_strError = v_strError & vbCrLf & lblFromQty.Text & " must be +ve"
         End If
         If grdToSku.RowCount <= 0 Then If v_strError = "" Then txtToSku.Focus()
         If grdToSku.RowCount <= 0 Then
