@@ -40,7 +40,9 @@ errHandler:
         End If
         ' Setting the index raises SelectedIndexChanged, which applies the state for that first
         ' action and clears the fields.
-        cboAction.SelectedIndex = 0
+        If cboAction.Items.Count > 0 Then
+            cboAction.SelectedIndex = 0
+        End If
         LocalizeContainer(Me)
         Exit Sub
 errHandler:
@@ -243,8 +245,9 @@ errHandler:
         rv_global.CommitTransaction()
         Exit Sub
 errHandler:
-        frmError.showForm()
+        Dim exSave As Exception = Err.GetException()
         rv_global.RollbackTransaction()
+        Throw exSave
     End Sub
 
     Private Sub cmdStoreLu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStoreLu.Click
