@@ -146,6 +146,7 @@ Public Class frmSysParam
                 If Not IsNumeric(txtValue.Text) Then
                     strMesg = "Parameter Value must be numeric. So, Original Value will be retained."
                     strValue = objCurParam.ParamValue
+                    txtValue.Text = strValue
                 Else
                     strValue = txtValue.Text.Trim
                 End If
