@@ -152,7 +152,7 @@ Public Class frmTender
                 cboTenderType.Focus()
             Case Keys.Delete
                 If grdTender.CurrentRow Is Nothing Then Exit Sub
-                grdTender.CurrentRow.Dispose()
+                grdTender.Rows.Remove(grdTender.CurrentRow)
                 grdTender.CommitEdit(DataGridViewDataErrorContexts.Commit)
                 grdTender.Refresh()
 
@@ -252,6 +252,9 @@ Public Class frmTender
     End Function
 
     Private Sub frmTender_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+        ' Delete is handled in grdTender_KeyDown. With the grid's own Delete handling left on,
+        ' one key press would remove the next row as well.
+        grdTender.AllowUserToDeleteRows = False
         cboTenderType.Focus()
     End Sub
 
