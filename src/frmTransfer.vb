@@ -121,6 +121,7 @@ Public Class frmTransfer
             grdTsfDetails.Item(colCost.Index, intRowIdx).Value = Format(dblCost, CURRENCY_FORMAT)
             ' Line total is cost times quantity, e.g. 12.50 × 4 = 50.00.
             grdTsfDetails.Item(colTotal.Index, intRowIdx).Value = Format(dblCost * v_dblTsfQty, CURRENCY_FORMAT)
+            Call subRefreshTotal()
         End If
     End Sub
 
@@ -337,7 +338,7 @@ Public Class frmTransfer
     ''' </summary>
     Private Function fnValidateForExecution() As Boolean
         Dim intRowIdx As Integer
-        Dim intQty As Integer
+        Dim intQty As Double
         Dim strMessage As String = ""
         Dim intSku As Integer
         Dim intFromWh As Integer = Val(txtFromWh.Text)
@@ -540,6 +541,9 @@ Public Class frmTransfer
         End If
 
         Dim objTransfer As clsTransfer = fnSave("W")
+        If objTransfer Is Nothing Then
+            Exit Sub
+        End If
 
         Call showForm(objTransfer)
 
@@ -555,7 +559,7 @@ Public Class frmTransfer
     Private Function fnSave(v_strStatus As String) As clsTransfer
         On Error GoTo L0
         Dim intRowIdx As Integer
-        Dim intQty As Integer
+        Dim intQty As Double
         Dim dblCost As Double
         Dim intSkuNo As Integer
         Dim objTransferDetail As clsTransferDetail
@@ -632,6 +636,9 @@ L0:
         End If
 
         Dim objTransfer As clsTransfer = fnSave("W")
+        If objTransfer Is Nothing Then
+            Exit Sub
+        End If
 
         Call showForm(objTransfer)
 
@@ -654,6 +661,9 @@ L0:
         End If
 
         objTransfer = fnSave("T")
+        If objTransfer Is Nothing Then
+            Exit Sub
+        End If
 
         Call showForm(objTransfer)
 
@@ -668,6 +678,9 @@ L0:
         Dim objTransfer As clsTransfer
 
         objTransfer = fnSave("X")
+        If objTransfer Is Nothing Then
+            Exit Sub
+        End If
 
         Call showForm(objTransfer)
 
