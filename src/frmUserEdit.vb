@@ -194,6 +194,7 @@ Public Class frmUserEdit
         txtNewPassword.Text = ""
         txtConfirmPasswd.Text = ""
 
+        gobjUser = Nothing
         subHideFormCheckBoxes()
         tvwFormList.SelectedNode = Nothing
         tvwReports.SelectedNode = Nothing
@@ -407,6 +408,9 @@ Public Class frmUserEdit
 
 
         '//End of setting GUI
+        gobjUser = Nothing
+        tvwFormList.SelectedNode = Nothing
+        tvwReports.SelectedNode = Nothing
         gobjUser = objUser
 
         subSelectFirstNode()
@@ -549,7 +553,7 @@ ErrorHandler:
 
         gobjUser.Type = enumUserTypes.getKey(cboUserType.SelectedItem)
 
-        If txtNewPassword.Text.Trim <> "" Then
+        If txtNewPassword.Text.Trim <> "" AndAlso (intFormState = eFormState.statNew OrElse txtOldPasswd.Text.Trim <> "") Then
             gobjUser.setPassword(txtNewPassword.Text)
         End If
 
