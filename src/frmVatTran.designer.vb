@@ -467,7 +467,7 @@ Partial Class frmVatTran
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.cmdTender
+        Me.CancelButton = Me.cmdCancel
         Me.ClientSize = New System.Drawing.Size(794, 576)
         Me.Controls.Add(Me.txtDueAmount)
         Me.Controls.Add(Me.lblDueAmount)
