@@ -264,6 +264,7 @@ Public Class mdiMain
 
         'Accounting->Inter Register Transfers
         InterRegisterTransfersToolStripMenuItem.Enabled = rv_global.isUserHasAccess(frmInterRegisterXfers.Name, clsUserAccess.eAccessTypes.Any)
+        InterRegisterTransfersToolStripMenuItem1.Enabled = rv_global.isUserHasAccess(frmInterRegisterXfers.Name, clsUserAccess.eAccessTypes.Any)
 
         'Accounting->Register Counting
         RegisterCountingToolStripMenuItem.Enabled = rv_global.isUserHasAccess(frmRegisterCount.Name, clsUserAccess.eAccessTypes.Any)
@@ -448,8 +449,8 @@ Public Class mdiMain
     End Sub
 
     Private Sub InterRegisterTransfersToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterRegisterTransfersToolStripMenuItem1.Click
-        ' The Masters entry opens the same form as the Accounting entry. Only the Accounting entry
-        ' is enabled by RefreshUserAccess.
+        ' The Masters entry opens the same form as the Accounting entry. Both entries get the
+        ' same access check in RefreshUserAccess.
         frmInterRegisterXfers.showForm()
     End Sub
 
