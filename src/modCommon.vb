@@ -305,6 +305,7 @@ Module modCommon
                 colPromotions.Add(objPromo, CStr(objPromo.PromNum))
                 rsProm.MoveNext()
             Loop
+            rsProm.Close()
         End Sub
 
         Public Sub RefreshAvailableDiscounts()
@@ -395,9 +396,11 @@ Module modCommon
             logFileId = FreeFile()
             ' The file is opened for Append, so earlier sessions' entries are kept. Each call
             ' takes a new FreeFile number and opens the file again.
-            strLogFile = Environ("TMP") & ProductName & ".log"
-            If strLogFile.Trim = "" Then
+            strLogFile = Environ("TMP")
+            If Trim(strLogFile) = "" Then
                 strLogFile = Application.StartupPath() & "\" & ProductName & ".log"
+            Else
+                strLogFile = IO.Path.Combine(strLogFile, ProductName & ".log")
             End If
             FileOpen(logFileId, strLogFile, OpenMode.Append, OpenAccess.Write)
 
