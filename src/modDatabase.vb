@@ -72,12 +72,13 @@ Module modDatabase
                 objOrder.FromOrderDate = ""
             End If
             objOrder.FromDeliveryDate = displayDate(rsFindOrder.Fields(3).Value)
-            objOrder.Comment = rsFindOrder.Fields(4).Value
+            objOrder.Comment = If(IsDBNull(rsFindOrder.Fields(4).Value), "", CStr(rsFindOrder.Fields(4).Value))
             objOrder.OrderStatus = objEnumOrderStatus.getValue(rsFindOrder.Fields(5).Value)
             clnFindOrder.Add(objOrder)
             rsFindOrder.MoveNext()
         Loop
         rsFindOrder.Close()
+        getOrder = True
 
     End Function
 
@@ -127,6 +128,7 @@ Module modDatabase
             rsFindAccount.MoveNext()
         Loop
         rsFindAccount.Close()
+        getAccountDetail = True
 
     End Function
 
@@ -192,7 +194,7 @@ Module modDatabase
             objReceiptFind.VendorName = rsFindReceipt.Fields(3).Value
             objReceiptFind.Wh = rsFindReceipt.Fields(4).Value
             objReceiptFind.ReceiptDate = rsFindReceipt.Fields(5).Value
-            objReceiptFind.Comment = rsFindReceipt.Fields(6).Value
+            objReceiptFind.Comment = If(IsDBNull(rsFindReceipt.Fields(6).Value), "", CStr(rsFindReceipt.Fields(6).Value))
             objReceiptFind.Status = rsFindReceipt.Fields(7).Value
 
             clnReceiptFind.Add(objReceiptFind)
