@@ -33,12 +33,19 @@ Module modLocalize
         rsMesg = getRs(strSQL, False)
 
         Do While Not rsMesg.EOF
-            objMessage = New clsMessage(rsMesg.Fields(0).Value, rsMesg.Fields(1).Value, rsMesg.Fields(2).Value, rsMesg.Fields(3).Value, rsMesg.Fields(4).Value)
+            objMessage = New clsMessage(NzValue(rsMesg.Fields(0).Value, ""), NzValue(rsMesg.Fields(1).Value, ""), NzValue(rsMesg.Fields(2).Value, 0), NzValue(rsMesg.Fields(3).Value, 0), NzValue(rsMesg.Fields(4).Value, ""))
             clnMessages.Add(objMessage)
             rsMesg.MoveNext()
         Loop
         rsMesg.Close()
     End Sub
+
+    Private Function NzValue(ByVal v_objValue As Object, ByVal v_objDefault As Object) As Object
+        If IsDBNull(v_objValue) OrElse v_objValue Is Nothing Then
+            Return v_objDefault
+        End If
+        Return v_objValue
+    End Function
 
     Public Function LocalizeID(ByVal v_strID As String, Optional ByVal v_strDesc As String = "") As String
         Dim ReturnValue As String
