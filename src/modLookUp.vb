@@ -192,9 +192,9 @@ Friend Module modLookUp
             ' 1, 3 or 5 and drops those with 2 or 4.
             If (v_intReason And v_intFilter) > 0 Then
                 fnSearchReasonCode.Add(New clsReason(rsData.Fields(0).Value))
+                v_cnt = v_cnt + 1
             End If
             rsData.MoveNext()
-            v_cnt = v_cnt + 1
         Loop
 
         rsData.Close()

@@ -283,10 +283,11 @@ Public Class MastersTests
         objEdit.Save()
         Assert.Equal("Cash short edited", New clsReason(5101).ReasonDescription)
 
-        ' L3: the reason lookup's search filters on the bitmap.
+        ' L3: the reason lookup's search filters on the bitmap; no match gives Nothing, as
+        ' frmReasonLookup expects.
         Dim colFin As Collection = fnSearchReasonCode(5101, "", clsReason.eReasonFilters.FinancialReason)
         Assert.Equal(1, colFin.Count)
-        Assert.Equal(0, fnSearchReasonCode(5101, "", clsReason.eReasonFilters.InventoryReasons).Count)
+        Assert.Null(fnSearchReasonCode(5101, "", clsReason.eReasonFilters.InventoryReasons))
     End Sub
 
     <Fact>
