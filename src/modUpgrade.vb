@@ -20,8 +20,8 @@ Err_Handler:
     End Sub
 
     Private Sub applyV_1_1(ByVal cn As ADODB.Connection)
-        ' Each failing statement is logged at Basic level and the rest still run. Err is not
-        ' cleared between statements, so one failure is logged again after every later statement.
+        ' Each failing statement is logged at Basic level and the rest still run. Err is
+        ' cleared after each logged failure, so a failure is logged once, with its own statement.
         On Error Resume Next
         Dim rsTmp As ADODB.Recordset
         Dim sSQL As String
@@ -40,6 +40,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
 
             sSQL = "CREATE TABLE audit_log(" & _
@@ -58,6 +59,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                             " (enum_id, key, sort_key, value) values ( " & 26 & ", '" & _
@@ -65,6 +67,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             ' These rows are inserted out of key order. sort_key is always key + 1, so sorting on
             ' it lists None, Minimal, Basic, Detailed, Exhaustive.
@@ -74,6 +77,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                             " (enum_id, key, sort_key, value) values ( " & 26 & ", '" & _
@@ -81,6 +85,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                             " (enum_id, key, sort_key, value) values ( " & 26 & ", '" & _
@@ -88,6 +93,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                             " (enum_id, key, sort_key, value) values ( " & 26 & ", '" & _
@@ -95,6 +101,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             ' This column must exist before the sys_param inserts below, because they name
             ' read_only.
@@ -102,6 +109,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into sys_access " & _
             " (user_id, screen_name, access_type, seq_no, " & _
@@ -112,6 +120,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into sys_access " & _
             " (user_id, screen_name, access_type, seq_no, " & _
@@ -122,6 +131,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
 
             sSQL = "insert into database_enum " & _
@@ -130,6 +140,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                         " (enum_id, key, sort_key, value) " & _
@@ -137,6 +148,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                         " (enum_id, key, sort_key, value) " & _
@@ -144,6 +156,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                         " (enum_id, key, sort_key, value) " & _
@@ -151,6 +164,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                         " (enum_id, key, sort_key, value) " & _
@@ -158,6 +172,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
             sSQL = "insert into database_enum " & _
                         " (enum_id, key, sort_key, value) " & _
@@ -165,6 +180,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
 
             'ADD A NEW PARAMETER
@@ -176,6 +192,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
 
             ' The version row is written last, so if the run stops before this line, the next
@@ -188,6 +205,7 @@ Err_Handler:
             execCmd(sSQL)
             If Err.Number <> 0 Then
                 rvDebug(Err.Number & ":" & Err.Description & vbCrLf & sSQL, eDebugLevel.Basic)
+                Err.Clear()
             End If
         End If
         rsTmp.Close()
