@@ -314,9 +314,9 @@ Module modValidation
     End Function
 
     Public Function fnValidateReasonCode(ByVal v_strReasonCode As String, ByRef objReason As clsReason, Optional ByVal OptionalField As Boolean = False, Optional ByVal DisplayMessage As Boolean = True) As String
-        ' Runtime errors in this function do not reach the caller; execution resumes at the next
-        ' statement.
-        On Error Resume Next
+        ' Runtime errors in this function do not reach the caller; they are returned as a
+        ' validation message.
+        On Error GoTo ErrHandler
 
         fnValidateReasonCode = ""
         objReason = Nothing
@@ -338,14 +338,19 @@ Module modValidation
         End If
 
         If DisplayMessage Then mesgHandler(fnValidateReasonCode, eMesgType.Informative)
+        Exit Function
+ErrHandler:
+        objReason = Nothing
+        fnValidateReasonCode = "Reason Code could not be validated"
+        If DisplayMessage Then mesgHandler(fnValidateReasonCode, eMesgType.Informative)
 
     End Function
 
 
     Public Function fnValidateRegister(ByVal v_strRegisterId As String, ByRef objRegister As clsRegister, Optional ByVal OptionalField As Boolean = False, Optional ByVal DisplayMessage As Boolean = True) As String
-        ' Runtime errors in this function do not reach the caller; execution resumes at the next
-        ' statement.
-        On Error Resume Next
+        ' Runtime errors in this function do not reach the caller; they are returned as a
+        ' validation message.
+        On Error GoTo ErrHandler
 
         fnValidateRegister = ""
         objRegister = Nothing
@@ -364,6 +369,11 @@ Module modValidation
                 fnValidateRegister = "Register ID doesnt exist"
             End If
         End If
+        If DisplayMessage Then mesgHandler(fnValidateRegister, eMesgType.Informative)
+        Exit Function
+ErrHandler:
+        objRegister = Nothing
+        fnValidateRegister = "Register ID could not be validated"
         If DisplayMessage Then mesgHandler(fnValidateRegister, eMesgType.Informative)
     End Function
 
