@@ -324,6 +324,21 @@ Public Class PosTests
         Assert.Equal(13.5, Q(strVat) - dblVat, 3)
     End Sub
 
+    ' A price that includes VAT carries no VAT on its promotion, however often the promotion applies.
+    <Fact>
+    Public Sub PromotionOnVatIncludedPriceCarriesNoVatWhenAppliedTwice()
+        Item(100711, 10, 7.5)
+        Dim objIncl As New clsProduct(100711)
+        objIncl.VatIncluded = True
+        objIncl.Save()
+        HalfPriceThird(1711, 100711)
+        Dim objSale As clsSale = NewSale(100711, 10, 6)
+        objSale.ApplyAllPromotions()
+        Assert.Equal(10.0, objSale.PromoTotal(), 3)
+        Assert.Equal(0.0, objSale.TaxAmountSales(), 3)
+        Assert.Equal(50.0, objSale.BillAmount(), 3)
+    End Sub
+
     ' The checks behind "Sku doesnt exist" and "Invalid Discount Type" at the POS.
     <Fact>
     Public Sub UnknownSkuAndRangeDiscountAreRefused()

@@ -138,6 +138,23 @@ Public Class PurchaseTests
         Assert.Equal("C", Status("order_head", "order_no", objOrder.OrderNo))
     End Sub
 
+    ' A line left out (qty 0 in frmPoRecv) when the receipt is completed is dropped: it adds
+    ' nothing to the vendor payable, the order's received quantity or the stock.
+    <Fact>
+    Public Sub CompletingAReceiptWithADroppedLinePostsOnlyTheKeptLines()
+        NewProduct(203101, 5, 8) : NewProduct(203102, 5, 8)
+        NewStock(203101, 1, 0) : NewStock(203102, 1, 0)
+        NewParty(2031, clsParty.ePartyType.Vendor)
+        Dim objOrder As clsOrder = SaveOrder(New clsOrder, 2031, "A", 203101, 10, 5, 203102, 4, 5)
+        Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, CInt(objOrder.OrderNo), 2031, "R", 203101, 6, 5, 0, 203102, 4, 5, 0)
+        SaveReceipt(objRcpt, CInt(objOrder.OrderNo), 2031, "C", 203101, 6, 5, 0)
+        Assert.Equal(6.0, StockOf(203101, 1))
+        Assert.Equal(0.0, StockOf(203102, 1))
+        Assert.Equal(0D, CDec(DbFixture.Scalar("select received_qty from order_detail where sku = 203102 and order_no = " & objOrder.OrderNo)))
+        Assert.Equal(30.0, CDbl(DbFixture.Scalar("select tran_amount from account_tran_data where acct_code = 5 and xref_tran_no = " & objRcpt.ReceiptNumber)), 3)
+        Assert.Equal(30.0, CDbl(DbFixture.Scalar("select total_amount from receipt_head where receipt_no = " & objRcpt.ReceiptNumber)), 3)
+    End Sub
+
     <Fact>
     Public Sub OrderIsCancelledAndReopened()
         NewProduct(200301, 5, 8) : NewProduct(200302, 5, 8)
