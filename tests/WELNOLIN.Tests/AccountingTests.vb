@@ -139,6 +139,10 @@ Public Class AccountingTests
         Assert.Contains("<VatInvoice>True</VatInvoice>", strXml)
         Assert.Equal(150.0, Pend(objExp))
         Assert.Equal(dblBefore - 150, Balance(101))
+        ' Choosing another account code takes the fields off this form, not off the default one.
+        objGuide.RemoveAll()
+        Assert.Equal(0, frm.fraOthers.Controls.Count)
+        Assert.Equal("Entry Guide - Account Details Form", frm.Text)
 
         ' The drill-down (showEntryGuide) loads the entry and puts the XML back into new fields.
         Dim objBack As New clsAccountTran(objExp.AcctTranNo, True)
@@ -255,5 +259,32 @@ Public Class AccountingTests
         Assert.Contains("Entry Guide details are needed", sys_last_error)
         Assert.ThrowsAny(Of Exception)(Sub() objTran.TranAmount = 5)
         Assert.Null(DbFixture.Scalar("select 1 from account_tran_data where party_id = 400901"))
+    End Sub
+
+    ' A saved entry counts as stored: saving it again inserts no second row and knocks off nothing
+    ' twice, it can be post-voided once, and guide details set on it later are stored.
+    <Fact>
+    Public Sub SavedEntryIsNotPostedTwiceAndVoidsOnce()
+        NewParty(401001, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
+        Dim r1 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 401001, 40)
+        Dim colTenders As New Collection
+        colTenders.Add(Cash(30))
+        Dim objPay As New clsAccountTran(AccountMaster.eAcctCodes.acctPayablePaid)
+        objPay.PartyId = 401001
+        objPay.Tenders = colTenders
+        objPay.Save()
+        objPay.Save()
+        Assert.Equal(1L, CLng(DbFixture.Scalar("select count(*) from account_tran_data where acct_code = 12 and party_id = 401001")))
+        Assert.Equal(10.0, Pend(r1))
+        Assert.ThrowsAny(Of Exception)(Sub() objPay.Tenders = colTenders)
+
+        objPay.PostVoid()
+        Assert.ThrowsAny(Of Exception)(Sub() objPay.PostVoid())
+        Assert.Equal(1L, CLng(DbFixture.Scalar("select count(*) from account_tran_data where xref_tran_no = " & objPay.AcctTranNo & " and party_id = 401001")))
+
+        Dim objBack As New clsAccountTran(r1.AcctTranNo, True)
+        objBack.egDetails = "<root><Note>late</Note></root>"
+        objBack.Save()
+        Assert.Equal("<root><Note>late</Note></root>", CStr(DbFixture.Scalar("select tran_details from eg_account_detail where acct_tran_no = " & r1.AcctTranNo)))
     End Sub
 End Class

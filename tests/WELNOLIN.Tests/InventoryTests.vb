@@ -117,6 +117,21 @@ Public Class InventoryTests
         Assert.Equal("C", DbFixture.Scalar("select status from cyc_head where cycle_id = " & objCount.CycleId))
     End Sub
 
+    ' A row taken out of the count before Complete Count is deleted and moves no stock; only the
+    ' kept row is moved and booked: -2 x 5.00 = -10.00 is shrinkage (10).
+    <Fact>
+    Public Sub CompletingACountLeavesARemovedRowAlone()
+        NewProduct(300211, 5, 8) : NewStock(300211, 1, 10)
+        NewProduct(300212, 1, 2) : NewStock(300212, 1, 4)
+        Dim objCount As clsCycleCount = SaveCount(0, "P", 300211, 10, 8, 300212, 4, 7)
+        SaveCount(objCount.CycleId, "C", 300211, 10, 8)
+        Assert.Equal(8.0, StockOf(300211, 1))
+        Assert.Equal(4.0, StockOf(300212, 1))
+        Assert.Equal("", Moves(300212, 1))
+        Assert.Equal("10:10:1", LastPostings(1))
+        Assert.Equal(0L, CLng(DbFixture.Scalar("select count(*) from cyc_detail where sku = 300212 and cycle_id = " & objCount.CycleId)))
+    End Sub
+
     ' A count that gains value books the gain to 9; a completed count cannot change status again.
     <Fact>
     Public Sub ACountGainingValueBooksNine()
