@@ -459,6 +459,7 @@ Partial Public Class frmPOS
             ' Reset after the last page so the next print job starts at the top of gstrBillOutput.
             v = 0
         End If
+        v_fontNormal.Dispose()
     End Sub
 
     Private Sub cmdReprintBill_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReprintBill.Click
