@@ -246,6 +246,10 @@ Public Class InventoryTests
         Assert.Equal("10>6:8/8", Moves(300901, 1))
         Assert.Equal("1>5:7/7", Moves(300901, 2))
         Assert.Equal("20:8:1 21:8:2", LastPostings(2))
+        ' Saved again once executed, it moves and posts nothing more.
+        SaveTransfer(objXfer.TransferNo, "T", 300901, 4, 2)
+        Assert.Equal("10>6:8/8", Moves(300901, 1))
+        Assert.Equal("20:8:1 21:8:2", LastPostings(2))
         objXfer = New clsTransfer(objXfer.TransferNo)
         Assert.NotEqual(CDate("01-Jan-1900"), objXfer.ActualDate)
         Assert.ThrowsAny(Of Exception)(Sub() objXfer.Status = "X")
