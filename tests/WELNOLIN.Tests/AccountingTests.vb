@@ -1,4 +1,4 @@
-' Accounting jobs (A1-A6) through the classes the accounting forms call, and the posting and
+' Accounting jobs through the classes the accounting forms call, and the posting and
 ' knock-off rules they rest on. Parties 4001xx; open items are posted as clsReceipt (acct 5) and
 ' clsSale (acct 1) post them.
 <Collection("db")>
@@ -27,7 +27,7 @@ Public Class AccountingTests
         Return New clsRegister(intRegister).CurrentBalance
     End Function
 
-    ' A1: frmAcctPayable lists the vendor's open credits, then pays with tenders; ticked rows are
+    ' frmAcctPayable lists the vendor's open credits, then pays with tenders; ticked rows are
     ' knocked off first, the rest oldest first.
     <Fact>
     Public Sub PayableKnocksOffTickedRowsThenOldest()
@@ -58,7 +58,7 @@ Public Class AccountingTests
         Assert.Equal(-130.0, CDbl(DbFixture.Scalar("select tran_amount from register_tran_data where reg_tran_code = 12 and acct_tran_no = " & objPay.AcctTranNo)))
     End Sub
 
-    ' A1: Paid typed, then corrected, on frmAcctPayable: the corrected amount is the cash tender
+    ' Paid typed, then corrected, on frmAcctPayable: the corrected amount is the cash tender
     ' posted, and the change worked out for a Paid over Due goes once Paid no longer exceeds it.
     <Fact>
     Public Sub PayablePostsCorrectedPaidAmount()
@@ -79,7 +79,7 @@ Public Class AccountingTests
             "join account_tran_data a on a.acct_tran_no = r.acct_tran_no where a.acct_code = 12 and a.party_id = 400102"))
     End Sub
 
-    ' A2: frmAcctReceivable with nothing ticked: the oldest debit is paid first; the change goes
+    ' frmAcctReceivable with nothing ticked: the oldest debit is paid first; the change goes
     ' back as a cash return, so the register gains received minus change.
     <Fact>
     Public Sub ReceivablePaysOldestFirstAndKeepsChangeOut()
@@ -106,7 +106,7 @@ Public Class AccountingTests
         Assert.Equal(10.0, objBack.TenderChange.Amount)
     End Sub
 
-    ' A3: frmEntryGuide builds the fields of account 100 from entry_guide, validates them, and
+    ' frmEntryGuide builds the fields of account 100 from entry_guide, validates them, and
     ' saves the expense with its XML details, paid in cash from the current POS.
     <Fact>
     Public Sub EntryGuideExpenseSavesXmlAndPaysFromRegister()
@@ -154,7 +154,7 @@ Public Class AccountingTests
         Assert.Equal(150.0, objBack.TranAmount)
     End Sub
 
-    ' A4: frmInterRegisterXfers moves cash between registers; the To register's opening balance
+    ' frmInterRegisterXfers moves cash between registers; the To register's opening balance
     ' is reset when asked.
     <Fact>
     Public Sub InterRegisterTransferMovesBalances()
@@ -166,7 +166,7 @@ Public Class AccountingTests
         Assert.Equal(-500.0, CDbl(DbFixture.Scalar("select tran_amount from register_tran_data where reg_tran_code = 22 and instrument_no = '4401'")))
     End Sub
 
-    ' A5: frmRegisterCount replaces the balance with the counted one; a shortage posts acct 15,
+    ' frmRegisterCount replaces the balance with the counted one; a shortage posts acct 15,
     ' an excess acct 14, each with the reason XML.
     <Fact>
     Public Sub RegisterCountPostsShortageAndExcess()
@@ -186,7 +186,7 @@ Public Class AccountingTests
         rs.Close()
     End Sub
 
-    ' A6: frmVatTran adds a VAT payment (monetary: a cash tender from fnFixTender) for the VAT
+    ' frmVatTran adds a VAT payment (monetary: a cash tender from fnFixTender) for the VAT
     ' party in the current warehouse; it is listed with its amount.
     <Fact>
     Public Sub VatPaymentIsPostedAndListed()

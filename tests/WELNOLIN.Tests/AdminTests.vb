@@ -1,4 +1,4 @@
-' Reports and administration jobs (RP4-RP8, AD1-AD5) through the classes their forms call.
+' Reports and administration jobs through the classes their forms call.
 ' Own data: warehouses/stores/POS 9001 (a sale, a receipt, a transfer out and a transform, closed
 ' today), 9002 (an expense, no stock), 9003 (nothing), 9004; SKUs 9001xx, parties 9001-9002,
 ' users adm9001-9002.
@@ -121,11 +121,11 @@ Public Class AdminTests
         End Try
     End Function
 
-    ' AD1: all 14 jobs finish and are marked in wh_date; daily_data_sku holds the day's sale,
+    ' All 14 jobs finish and are marked in wh_date; daily_data_sku holds the day's sale,
     ' receipt, transfer out, transform and closing stock, the next day's opening stock, the sales
     ' VAT is posted and the backup file is written.
     <Fact>
-    Public Sub AD1_StoreClosureRunsAllJobs()
+    Public Sub StoreClosureRunsAllJobs()
         Assert.True(ClosedDay(), sys_last_error)
         Dim objDay As New clsWhDate(9001, Today)
         Assert.Equal(16383, objDay.StoreClosureStatus)
@@ -141,7 +141,7 @@ Public Class AdminTests
     ' The opening-stock job run again after more items were stocked adds them to this
     ' warehouse's next day, whatever other warehouses hold for that day.
     <Fact>
-    Public Sub AD1_OpeningStockRerunAddsNewItems()
+    Public Sub OpeningStockRerunAddsNewItems()
         Assert.True(ClosedDay(), sys_last_error)
         NewProduct(900103, 0, 1)
         NewStock(900103, 9004, 1)
@@ -163,7 +163,7 @@ Public Class AdminTests
 
     ' The backup job: a backup program that cannot be started stops the run ("Databackup failed.").
     <Fact>
-    Public Sub AD1_BackupThatCannotStartFails()
+    Public Sub BackupThatCannotStartFails()
         NewLocation(9003)
         Dim strOld As String = rv_global.getSysParam("bkpExe").ParamValue
         SaveParam("bkpExe", "./no_such_dump")
@@ -176,10 +176,10 @@ Public Class AdminTests
         End Try
     End Sub
 
-    ' AD3: the screen lists the parameters that are not read-only; a saved value is in force after
+    ' The screen lists the parameters that are not read-only; a saved value is in force after
     ' the refresh.
     <Fact>
-    Public Sub AD3_SystemParameterIsSaved()
+    Public Sub SystemParameterIsSaved()
         Dim colShown As New List(Of String)
         For Each objParam As clsSysParam In rv_global.colSysParams
             If Not objParam.isReadOnly Then colShown.Add(objParam.ParamId)
@@ -196,10 +196,10 @@ Public Class AdminTests
         End Try
     End Sub
 
-    ' AD4: a new user made as frmUserEdit makes one (New, type Clerk, Edit ticked on PO Receiving,
+    ' A new user made as frmUserEdit makes one (New, type Clerk, Edit ticked on PO Receiving,
     ' POS access) copies the Clerk model's rights and passes frmLogin's checks.
     <Fact>
-    Public Sub AD4_NewUserCopiesModelRightsAndCanLogIn()
+    Public Sub NewUserCopiesModelRightsAndCanLogIn()
         Assert.False(rvDbFunct.isUserExists("adm9001"))
         Dim objUser As New clsUser(New clsUser("Clerk")) With {.UserId = "adm9001", .Name = "Clerk 9001", .Type = "Clerk"}
         Dim objAccess As clsUserAccess = objUser.getFormAccess("frmPoRecv")
@@ -228,7 +228,7 @@ Public Class AdminTests
     ' frmUserEdit: once a new user's id is taken up (its LostFocus), clearing the screen, as Save
     ' and every change of action do, empties the type without error.
     <Fact>
-    Public Sub AD4_UserScreenClearsAfterAnIdIsTakenUp()
+    Public Sub UserScreenClearsAfterAnIdIsTakenUp()
         Dim frm As New frmUserEdit
         frm.Show()
         Try
@@ -245,7 +245,7 @@ Public Class AdminTests
 
     ' frmUserEdit New: once a user is saved, the next id is taken up and saved in the same window.
     <Fact>
-    Public Sub AD4_UserScreenSavesNewUsersOneAfterAnother()
+    Public Sub UserScreenSavesNewUsersOneAfterAnother()
         Using frm As New frmUserEdit
             frm.Show()
             frm.cboAction.SelectedItem = "New"
@@ -260,10 +260,10 @@ Public Class AdminTests
         End Using
     End Sub
 
-    ' RP8: Reports › Excel Reports shows only while <program folder>\iRetailReports.xls exists, and
+    ' Reports › Excel Reports shows only while <program folder>\iRetailReports.xls exists, and
     ' its click opens that workbook in the Excel stand-in.
     <Fact>
-    Public Sub RP8_ExcelReportsShownWhenWorkbookExists()
+    Public Sub ExcelReportsShownWhenWorkbookExists()
         Dim strFile As String = IO.Path.Combine(clsSetup.IRETAIL_BASE_DIRECTORY, "iRetailReports.xls")
         Forms.mdiMain.RefreshUserAccess()
         Assert.False(Forms.mdiMain.ExcelReportsToolStripMenuItem.Available)
@@ -278,9 +278,9 @@ Public Class AdminTests
         End Try
     End Sub
 
-    ' RP5: the day's summary shows the sale, the receipt and the day's accounts.
+    ' The day's summary shows the sale, the receipt and the day's accounts.
     <Fact>
-    Public Sub RP5_DailySummaryShowsTheClosedDay()
+    Public Sub DailySummaryShowsTheClosedDay()
         Assert.True(ClosedDay(), sys_last_error)
         Dim objDay As New clsDailySummaryInventory(9001, Today)
         Dim objSku As clsDailySummaryInventory = objDay.SkuSummary("900101")
@@ -305,10 +305,10 @@ Public Class AdminTests
         End Try
     End Function
 
-    ' AD2 + RP6: the balance sheet of the closed day: payable to the vendor, the POS cash and the
+    ' The balance sheet of the closed day: payable to the vendor, the POS cash and the
     ' stock at cost; a warehouse without stock gets an inventory line of 0.
     <Fact>
-    Public Sub AD2_RP6_BalanceSheetOfTheDay()
+    Public Sub BalanceSheetOfTheDay()
         Assert.True(ClosedDay(), sys_last_error)
         Assert.True(RunBalanceSheet(9001, Today))
         Assert.True(RunBalanceSheet(9002, Today))
@@ -323,9 +323,9 @@ Public Class AdminTests
         Assert.Equal(1L, CLng(DbFixture.Scalar("select count(*) from daily_balance_sheet where wh = 9002 and entity_type = 3")))
     End Sub
 
-    ' AD2's checks: no run without transactions, none for a date before the last balance sheet.
+    ' The balance sheet job's checks: no run without transactions, none for a date before the last balance sheet.
     <Fact>
-    Public Sub AD2_RefusesNoTransactionsAndPastDate()
+    Public Sub BalanceSheetRefusesNoTransactionsAndPastDate()
         NewLocation(9003)
         Dim ex As Exception = Assert.ThrowsAny(Of Exception)(Function() RunBalanceSheet(9003, Today))
         Assert.Equal("You have no transaction for the run. Quit running blance sheet", ex.Message)
@@ -335,10 +335,10 @@ Public Class AdminTests
         Assert.Equal("Balance Sheet Can not be generated for past date beyond the last balance sheet", ex.Message)
     End Sub
 
-    ' AD5 + RP7: the month-end job sums the month's postings per account; the report reads them,
+    ' The month-end job sums the month's postings per account; the report reads them,
     ' and a month never run is reported as missing.
     <Fact>
-    Public Sub AD5_RP7_ProfitAndLossOfTheMonth()
+    Public Sub ProfitAndLossOfTheMonth()
         Assert.True(ClosedDay(), sys_last_error)
         Dim intMonth As Integer = Today.Year * 100 + Today.Month
         Dim dtStart As New Date(Today.Year, Today.Month, 1)
@@ -357,10 +357,10 @@ Public Class AdminTests
         Assert.Equal("Profit and Loss report doesnt exist.", ex.Message)
     End Sub
 
-    ' AD5: a month ending yesterday holds none of today's postings; the job's screen proposes the
+    ' A month ending yesterday holds none of today's postings; the job's screen proposes the
     ' whole month of two weeks back.
     <Fact>
-    Public Sub AD5_MonthHoldsOnlyItsOwnDays()
+    Public Sub MonthHoldsOnlyItsOwnDays()
         Assert.True(ClosedDay(), sys_last_error)
         clsProfitLossAccount.runMonthEndProfitLossAccount(190002, 9001, Today.AddDays(-1), Today.AddDays(-1), "Yesterday")
         Assert.Equal(0L, CLng(DbFixture.Scalar("select count(*) from profit_loss_account where month_no = 190002")))
@@ -371,10 +371,10 @@ Public Class AdminTests
         End Using
     End Sub
 
-    ' RP4: the expense report's columns come from account 100's guide and its rows from the
+    ' The expense report's columns come from account 100's guide and its rows from the
     ' expenses of the party and dates, with the guide values in the saved XML.
     <Fact>
-    Public Sub RP4_ExpenseReportListsTheExpense()
+    Public Sub ExpenseReportListsTheExpense()
         Assert.True(ClosedDay(), sys_last_error)
         Dim objGuide As New clsEntryGuide(100)
         Assert.True(objGuide.colControls.Contains("ExpenseType"))

@@ -76,7 +76,7 @@ Public Class InventoryTests
         rv_global.CommitTransaction()
     End Sub
 
-    ' I1/I2: Save on a new count in frmCycleCount (filled as showForm fills it; not as an MDI child
+    ' Save on a new count in frmCycleCount (filled as showForm fills it; not as an MDI child
     ' here) stores it In Progress, and the saved count can then be printed (Action › Print
     ' Worksheet needs a numeric Cycle Id); Cancel Count then cancels it, moves no stock and locks it.
     <Fact>
@@ -100,7 +100,7 @@ Public Class InventoryTests
         Assert.Equal(10.0, StockOf(300101, 1))
     End Sub
 
-    ' I3: Complete Count moves each SKU by its counted difference (reason 12, ref the count) and books the value
+    ' Complete Count moves each SKU by its counted difference (reason 12, ref the count) and books the value
     ' of the net difference: -2 x 5.00 + 3 x 1.00 = -7.00 is shrinkage (10).
     <Fact>
     Public Sub CompletingACountMovesStockByTheDifference()
@@ -142,7 +142,7 @@ Public Class InventoryTests
         Assert.ThrowsAny(Of Exception)(Sub() objCount.Status = "P")
     End Sub
 
-    ' I4: counting one SKU sets its level to the actual one, with the given reason, through limbo
+    ' Counting one SKU sets its level to the actual one, with the given reason, through limbo
     ' and shrinkage (10) or found stock (9) at cost; an equal level posts nothing.
     <Fact>
     Public Sub InventoryCountSetsTheActualLevel()
@@ -170,7 +170,7 @@ Public Class InventoryTests
         Assert.True(New clsReason(3).MatchFilter(clsReason.eReasonFilters.InventoryReasons))
     End Sub
 
-    ' I5 one to many: 1 crate (12.00) becomes 6 bottles (1.00) and 6 cans (1.50); 15.00 out of
+    ' One to many: 1 crate (12.00) becomes 6 bottles (1.00) and 6 cans (1.50); 15.00 out of
     ' 12.00 in books a transform gain (19) of 3.00.
     <Fact>
     Public Sub OneToManyTransformBooksAGain()
@@ -184,7 +184,7 @@ Public Class InventoryTests
         Assert.Equal("19:3:1", LastPostings(1))
     End Sub
 
-    ' I5 many to one: 4 x 1.00 and 2 x 2.00 become 1 pack (5.00); the 3.00 lost is a transform
+    ' Many to one: 4 x 1.00 and 2 x 2.00 become 1 pack (5.00); the 3.00 lost is a transform
     ' loss (18). More than the stock of a source SKU is refused before saving.
     <Fact>
     Public Sub ManyToOneTransformBooksALoss()
@@ -201,7 +201,7 @@ Public Class InventoryTests
             "where h.transform_type = 1 and d.from_to = 1 and d.sku = 300603")))
     End Sub
 
-    ' I9: Print in frmLabel creates the Excel application (the stand-in, found by CreateObject)
+    ' Print in frmLabel creates the Excel application (the stand-in, found by CreateObject)
     ' and prints nothing, so the items stay listed.
     <Fact>
     Public Sub PrintBarcodesKeepsTheItems()
@@ -214,7 +214,7 @@ Public Class InventoryTests
         frm.Dispose()
     End Sub
 
-    ' T1: focus leaving the empty From box (as when the form opens) asks for a warehouse (the
+    ' Focus leaving the empty From box (as when the form opens) asks for a warehouse (the
     ' seeded message rqWh). Auto Fill proposes the smaller of the From stock and the To shortfall;
     ' the saved worksheet moves no stock.
     <Fact>
@@ -236,7 +236,7 @@ Public Class InventoryTests
         Assert.Equal("", Moves(300801, 1))
     End Sub
 
-    ' T2: executing moves each line out of the From and into the To warehouse (8/7) and books the
+    ' Executing moves each line out of the From and into the To warehouse (8/7) and books the
     ' value against both (20 and 21); an executed transfer cannot change status again.
     <Fact>
     Public Sub ExecutedTransferMovesStock()
@@ -255,7 +255,7 @@ Public Class InventoryTests
         Assert.ThrowsAny(Of Exception)(Sub() objXfer.Status = "X")
     End Sub
 
-    ' T3: a worksheet can be cancelled and reopened, but a cancelled one cannot be executed.
+    ' A worksheet can be cancelled and reopened, but a cancelled one cannot be executed.
     <Fact>
     Public Sub CancelledTransferReopensOnlyAsWorksheet()
         NewProduct(301001, 2, 5) : NewStock(301001, 1, 10) : NewStock(301001, 2, 0)

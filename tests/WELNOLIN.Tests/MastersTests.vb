@@ -1,10 +1,10 @@
-' Masters (M1-M12) through the classes as their forms call them, the lookups' searches (L1-L5)
+' Masters through the classes as their forms call them, the lookups' searches
 ' and the modValidation rules the master forms rest on. Ids: SKUs 5xxxxx, others 51xx / 51.
 <Collection("db")>
 Public Class MastersTests
 
     <Fact>
-    Public Sub M1_SkuNewEditDeleteWithBarcodeAlias()
+    Public Sub SkuNewEditDeleteWithBarcodeAlias()
         Dim objSku As New clsProduct()
         objSku.SkuNo = 500101
         objSku.longDesc = "Masters item" : objSku.shortDesc = "MI" : objSku.dept = 10 : objSku.UOM = "UN"
@@ -17,7 +17,7 @@ Public Class MastersTests
         Assert.Equal(500101, objByBarcode.SkuNo)
         Assert.Equal(10, objByBarcode.DiscountBitmap)
         Assert.Equal(2L, CLng(DbFixture.Scalar("select count(*) from sku_alias where sku = 500101")))
-        Assert.Equal(500101, fnSearchSku(0, "MASTERS ITEM", 10)(1).SkuNo)     ' L1 search
+        Assert.Equal(500101, fnSearchSku(0, "MASTERS ITEM", 10)(1).SkuNo)     ' the SKU lookup's search
 
         ' Edit as subSave does: the bitmap starts from zero and takes the ticked boxes.
         Dim objEdit As New clsProduct("500101")
@@ -37,7 +37,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M2_InventoryCountBySku()
+    Public Sub InventoryCountBySku()
         NewProduct(500102, 4, 6)
         NewStock(500102, 1, 20)
 
@@ -63,7 +63,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M3_SkuAliasesAddAndRemove()
+    Public Sub SkuAliasesAddAndRemove()
         NewProduct(500103, 1, 2)
         NewProduct(500104, 1, 2)
 
@@ -88,7 +88,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M4_InitialInventoryAddEditRemove()
+    Public Sub InitialInventoryAddEditRemove()
         NewProduct(500105, 1, 2)
         Assert.Contains(500105, From o As clsInventory In clsInventory.getAllMissingInventory(1) Select o.SkuNo)
 
@@ -112,7 +112,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M5_PartyNewEditAndLookup()
+    Public Sub PartyNewEditAndLookup()
         Dim objParty As New clsParty()
         objParty.Party_Id = 5101
         objParty.Name = "Vendor 5101" : objParty.Type = clsParty.ePartyType.Vendor
@@ -130,14 +130,14 @@ Public Class MastersTests
         Assert.Equal("City 2|5105101|VAT5101", objRead.City & "|" & objRead.Phone & "|" & objRead.VatRegistrationNo)
         Assert.Equal(clsParty.ePartyType.Vendor, objRead.Type)
 
-        ' L2: the party lookup's search by phone and by type.
+        ' The party lookup's search by phone and by type.
         Assert.Equal(5101, fnSearchParty(-256, "", "510510", -256, clsParty.ePartyType.Vendor)(1).Party_Id)
         Assert.Null(fnSearchParty(-256, "", "510510", -256, clsParty.ePartyType.Customer))
     End Sub
 
     ' frmPartyMaster Edit: unticking Credit saves the customer as non-credit.
     <Fact>
-    Public Sub M5_PartyCreditUntickedIsSaved()
+    Public Sub PartyCreditUntickedIsSaved()
         NewParty(5103, clsParty.ePartyType.Customer, eCredit:=clsParty.eCreditType.Credit)
         Using objForm As New frmPartyMaster()
             objForm.Show()
@@ -153,7 +153,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M6_RegisterWithPrintersAndFormOpens()
+    Public Sub RegisterWithPrintersAndFormOpens()
         ' The form opens in View (read-only, lookup on); New opens the fields and turns the lookup off.
         Using objForm As New frmRegisterMaster()
             objForm.Show()
@@ -194,7 +194,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M7_ThresholdAndMixMatchPromotions()
+    Public Sub ThresholdAndMixMatchPromotions()
         NewProduct(500106, 10, 10)
         NewProduct(500107, 4, 4)
 
@@ -230,7 +230,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M8_DiscountNewEditDeleteWithTypedId()
+    Public Sub DiscountNewEditDeleteWithTypedId()
         Dim objDisc As New clsDiscount()
         objDisc.DiscountId = 5101
         objDisc.Description = "Staff 10"
@@ -260,7 +260,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M9_ReasonNewEditAndLookup()
+    Public Sub ReasonNewEditAndLookup()
         Dim objReason As New clsReason()
         objReason.ReasonCode = 5101
         objReason.ReasonDescription = "Cash short"
@@ -283,7 +283,7 @@ Public Class MastersTests
         objEdit.Save()
         Assert.Equal("Cash short edited", New clsReason(5101).ReasonDescription)
 
-        ' L3: the reason lookup's search filters on the bitmap; no match gives Nothing, as
+        ' The reason lookup's search filters on the bitmap; no match gives Nothing, as
         ' frmReasonLookup expects.
         Dim colFin As Collection = fnSearchReasonCode(5101, "", clsReason.eReasonFilters.FinancialReason)
         Assert.Equal(1, colFin.Count)
@@ -291,7 +291,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M10_DepartmentAppliesFlagsToItsProducts()
+    Public Sub DepartmentAppliesFlagsToItsProducts()
         Dim objDept As New clsDepartment()
         objDept.DeptId = 5101
         objDept.DeptName = "Dept 5101" : objDept.UOM = "UN" : objDept.QtyFormat = "0"
@@ -320,7 +320,7 @@ Public Class MastersTests
     End Sub
 
     <Fact>
-    Public Sub M11_M12_WarehouseAndStore()
+    Public Sub WarehouseAndStore()
         Dim objWh As New clsWarehouse()
         objWh.Wh = 51
         objWh.wh_name = "Warehouse 51" : objWh.add_line1 = "51 Depot Rd" : objWh.add_line2 = ""
@@ -330,7 +330,7 @@ Public Class MastersTests
         objWhEdit.city = "Depot City"
         objWhEdit.Save()
         Assert.Equal("Depot City", New clsWarehouse(51).city)
-        Assert.Contains(51, From o As clsWarehouse In rvDbFunct.getAllWh() Select o.Wh)   ' L5 list
+        Assert.Contains(51, From o As clsWarehouse In rvDbFunct.getAllWh() Select o.Wh)   ' the warehouse lookup's list
 
         Dim objStore As New clsStore()
         objStore.Store = 51
@@ -404,7 +404,7 @@ Public Class MastersTests
         Assert.Equal("Invalid Discount Type", fnValidateDiscountCode("5102", objDisc, 1 Or 8, False, False))
         Assert.Equal("", fnValidateDiscountCode("5102", objDisc, clsDiscount.DISCOUNT_TYPE_ALL, False, False))
 
-        ' L4: the user lookup's search hides model users.
+        ' The user lookup's search hides model users.
         Dim colUsers As Collection = clsUser.getUserByPartialName("admin")
         Assert.True(colUsers.Contains("iAdmin"))
         Assert.False(colUsers.Contains("Admin"))

@@ -100,7 +100,7 @@ Public Class PosTests
         Return CDbl(DbFixture.Scalar(strSql))
     End Function
 
-    ' P1, P3, P4, P5: two items, a promotion, a chosen discount, cash and card.
+    ' Two items, a promotion, a chosen discount, cash and card.
     <Fact>
     Public Sub SaleWithPromotionDiscountAndTwoTendersIsSavedAndReadBack()
         Item(100101, 10, 5)
@@ -128,7 +128,7 @@ Public Class PosTests
         Assert.Equal(0.0, Q("select pend_amount from account_tran_data where acct_code = 1 and xref_tran_no = " & objSale.BillNo), 2)
     End Sub
 
-    ' P2: a return against the bill gives back the promotion the sale no longer earns.
+    ' A return against the bill gives back the promotion the sale no longer earns.
     <Fact>
     Public Sub ReturnAgainstBillCancelsItsPromotionAndBalancesTheRefund()
         Item(100201, 10, 5)
@@ -165,7 +165,7 @@ Public Class PosTests
         Assert.Contains("Third at half 1201".PadRight(31) & "     5.00", New clsPrintEngine(clsPrintEngine.ePrintId.SalesBill, New clsSale(objReturn.BillNo)).getFormattedData())
     End Sub
 
-    ' P6, P8: Last Bill walks back through this POS's bills (a return shows no paid amount of its
+    ' Last Bill walks back through this POS's bills (a return shows no paid amount of its
     ' own); the bill layout prints for the POS's bill printer, which is an installed printer.
     <Fact>
     Public Sub LastBillStepsBackAndPrintsOnTheBillPrinter()
@@ -197,7 +197,7 @@ Public Class PosTests
         End Using
     End Sub
 
-    ' P1, P3: the printed bill lists each discount taken off in its sub total as a negative line; a
+    ' The printed bill lists each discount taken off in its sub total as a negative line; a
     ' Range discount prints after the sub total only.
     <Fact>
     Public Sub PrintedBillListsTheDiscountsOfItsSubTotal()
@@ -217,7 +217,7 @@ Public Class PosTests
         Assert.DoesNotContain("Discount 1352", strBill)
     End Sub
 
-    ' P8 Page Setup: a margin set there applies; one not set takes its default (25 at the sides, 50
+    ' Page Setup: a margin set there applies; one not set takes its default (25 at the sides, 50
     ' at top and bottom).
     <Fact>
     Public Sub BillMarginsNotSetTakeTheDefaults()
@@ -233,7 +233,7 @@ Public Class PosTests
         End Using
     End Sub
 
-    ' P7: the void restores stock and the register, and a second void is refused.
+    ' The void restores stock and the register, and a second void is refused.
     <Fact>
     Public Sub PostVoidRestoresStockAndRegisterOnce()
         Item(100401, 10, 5)
@@ -254,7 +254,7 @@ Public Class PosTests
         Assert.Equal("This bill is already postvoided.", sys_last_error)
     End Sub
 
-    ' P7 on a refund: voiding a return puts the refunded cash back in the till and takes the stock out.
+    ' Voiding a return puts the refunded cash back in the till and takes the stock out.
     <Fact>
     Public Sub PostVoidOfARefundPutsTheCashBack()
         Item(100451, 10, 0)

@@ -131,7 +131,7 @@ Public Class PurchaseTests
         Assert.Equal(96.0, CDbl(DbFixture.Scalar("select tran_amount from account_tran_data where acct_code = 5 and xref_tran_no = " & objRcpt.ReceiptNumber)), 3)
         Assert.Equal(6.0, CDbl(DbFixture.Scalar("select sum(amount) from vat_tran_data where tran_code = 25 and ref_no = " & objRcpt.ReceiptNumber)), 3)
 
-        ' PO5: Action › Complete of a receiving order.
+        ' Action › Complete of a receiving order.
         objOrder = New clsOrder(objOrder.OrderNo)
         objOrder.Status = "C"
         objOrder.Save()

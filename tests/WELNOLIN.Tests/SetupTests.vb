@@ -11,10 +11,10 @@ Public Class SetupTests
         If Not strPath.StartsWith(STUBS) Then Environment.SetEnvironmentVariable("PATH", STUBS & ":" & strPath)
     End Sub
 
-    ' S1 existing installation: ODBC driver, DSN (one user), then the test the splash makes with the
+    ' Existing installation: ODBC driver, DSN (one user), then the test the splash makes with the
     ' settings the DSN step keeps.
     <Fact>
-    Public Sub S1_ExistingInstallationEndsWithAWorkingDsn()
+    Public Sub ExistingInstallationEndsWithAWorkingDsn()
         Dim objSetup As clsSetup = clsSetup.getObject()
         objSetup.OdbcDriverPath = STUBS & "\psqlodbc.msi"
         Assert.True(objSetup.OdbcDriverInstall())
@@ -33,11 +33,11 @@ Public Class SetupTests
         End Try
     End Sub
 
-    ' S1 new installation, server step: the installer runs against the local server's port (its
+    ' New installation, server step: the installer runs against the local server's port (its
     ' password stays the one it has), pgpass.conf is written and pg_restore.exe is where the restore
     ' step looks for it, also for a path without a drive letter.
     <Fact>
-    Public Sub S1_NewInstallationInstallsServerForTheRestore()
+    Public Sub NewInstallationInstallsServerForTheRestore()
         Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "welnolin_setup_" & Process.GetCurrentProcess().Id)
         IO.Directory.CreateDirectory(strDir & "/appdata/postgresql")
         Environment.SetEnvironmentVariable("APPDATA", strDir & "/appdata")
@@ -56,7 +56,7 @@ Public Class SetupTests
 
     ' The server step's rules at their bounds: 8 characters (after trimming) and port 1024 pass.
     <Fact>
-    Public Sub S1_PasswordOfEightAndPort1024AreAccepted()
+    Public Sub PasswordOfEightAndPort1024AreAccepted()
         Using frm As New frmSetup()
             frm.txtDbInstallablePath.Text = STUBS & "\" & clsSetup.DEFAULT_DBINSTALLER_NAME
             frm.txtDbSuperPassword.Text = " abcd1234 "

@@ -30,10 +30,10 @@ Public Class StartupTests
         End Try
     End Function
 
-    ' S2: tick 2 opens the saved connection (no dialog when it works); tick 9 lets a fresh
+    ' Tick 2 opens the saved connection (no dialog when it works); tick 9 lets a fresh
     ' database through to the login in its trial period.
     <Fact>
-    Public Sub S2_StartConnectsAndGoesOnToLogin()
+    Public Sub StartConnectsAndGoesOnToLogin()
         Dim strCon As String = Environment.GetEnvironmentVariable("WELNOLIN_TEST_CONNECTION")
         Dim objSet As Global.WELNOLIN.Settings = Global.WELNOLIN.Settings.Default
         Dim strOld() As String = {objSet.dbDSN, objSet.dbPassword}
@@ -57,20 +57,20 @@ Public Class StartupTests
         Assert.NotNull(rv_global.getSysParam("custId"))
     End Sub
 
-    ' S3/H3 and the trial window from the first transaction: a wrong key is never Valid, so the
+    ' The product key and the trial window from the first transaction: a wrong key is never Valid, so the
     ' licence screen says "Invalid Product key" and after 60 days the login is replaced.
     <Theory>
     <InlineData(10, clsUserLic.eLicenceStatus.Trial)>
     <InlineData(45, clsUserLic.eLicenceStatus.PartiallyExpired)>
     <InlineData(90, clsUserLic.eLicenceStatus.Expired)>
-    Public Sub S3_WrongKeyFallsToTrialWindow(ByVal intDays As Integer, ByVal intStatus As clsUserLic.eLicenceStatus)
+    Public Sub WrongKeyFallsToTrialWindow(ByVal intDays As Integer, ByVal intStatus As clsUserLic.eLicenceStatus)
         Dim strTyped As String = "XABCDEFGH".Trim.ToLower.Substring(1)
         Assert.Equal(intStatus, LicenceStatusFor(intDays, strTyped))
     End Sub
 
-    ' S4: frmLogin's checks, then the current user/POS recorded as OK_Click does.
+    ' frmLogin's checks, then the current user/POS recorded as OK_Click does.
     <Fact>
-    Public Sub S4_LoginSetsCurrentUserAndPos()
+    Public Sub LoginSetsCurrentUserAndPos()
         Dim objUser As clsUser = Nothing, objPos As clsRegister = Nothing
         NewPos(71)
         Try
@@ -97,9 +97,9 @@ Public Class StartupTests
         End Try
     End Sub
 
-    ' S4 rules: a model user is refused, Force Login needs Edit on frmLogoutUser.
+    ' Login rules: a model user is refused, Force Login needs Edit on frmLogoutUser.
     <Fact>
-    Public Sub S4_ModelUserAndForceLoginRights()
+    Public Sub ModelUserAndForceLoginRights()
         Dim objUser As clsUser = Nothing
         modValidation.fnValidateUser("Admin", objUser, False, False)
         Assert.True(objUser.isModelUser)
@@ -107,9 +107,9 @@ Public Class StartupTests
         Assert.False(New clsUser("Clerk").getFormAccess(GetType(frmLogoutUser).Name).hasAccess(clsUserAccess.eAccessTypes.Edit))
     End Sub
 
-    ' S4 rule: the POS id is the prefix (any case) and a number of a POS register.
+    ' Login rule: the POS id is the prefix (any case) and a number of a POS register.
     <Fact>
-    Public Sub S4_PosIdParsing()
+    Public Sub PosIdParsing()
         Dim objPos As clsRegister = Nothing
         Assert.Equal("POS ID must start with POS", modValidation.fnValidatePos("101", objPos, False, False))
         Assert.Equal("POS ID doesnt exist", modValidation.fnValidatePos("POS999", objPos, False, False))
@@ -119,9 +119,9 @@ Public Class StartupTests
         Assert.Equal(101, objPos.RegisterId)
     End Sub
 
-    ' P11: frmChangePassword checks the old password, then setPassword/Save (rolled back).
+    ' frmChangePassword checks the old password, then setPassword/Save (rolled back).
     <Fact>
-    Public Sub P11_ChangePassword()
+    Public Sub ChangePassword()
         Dim objUser As New clsUser("iAdmin")
         Assert.False(objUser.isPasswordCorrect("wrong"))
         rv_global.StartTransaction()
@@ -136,9 +136,9 @@ Public Class StartupTests
         Assert.True(clsUser.isPasswordCorrect("iAdmin", "iRetail"))
     End Sub
 
-    ' P12: frmLogoutUser lists the logged-in POS and frees the ticked one.
+    ' frmLogoutUser lists the logged-in POS and frees the ticked one.
     <Fact>
-    Public Sub P12_LogoutOtherUser()
+    Public Sub LogoutOtherUser()
         NewPos(72).setCurrentUser(New clsUser("iAdmin"))
         Dim lst As New List(Of Integer)
         For Each objReg As clsRegister In rvDbFunct.getLoggedInRegisters()
@@ -151,9 +151,9 @@ Public Class StartupTests
         Assert.True(IsDBNull(DbFixture.Scalar("select login_time from register where register_id = 72")))
     End Sub
 
-    ' P13: closing the main window audits the logout and frees the POS (mdiMain_FormClosed).
+    ' Closing the main window audits the logout and frees the POS (mdiMain_FormClosed).
     <Fact>
-    Public Sub P13_CloseFreesTheRegister()
+    Public Sub CloseFreesTheRegister()
         Dim objPos As clsRegister = NewPos(73)
         Try
             rv_global.setCurPOS(objPos)
@@ -175,9 +175,9 @@ Public Class StartupTests
         Return objMain
     End Function
 
-    ' AD6: the menu opens the form with the saved settings; Cancel closes it unsaved.
+    ' The menu opens the form with the saved settings; Cancel closes it unsaved.
     <Fact>
-    Public Sub AD6_DatabaseConnectionShowsSettings()
+    Public Sub DatabaseConnectionShowsSettings()
         Dim objMain As mdiMain = NewMain()
         Try
             objMain.DatabaseConnectionToolStripMenuItem.PerformClick()
@@ -192,9 +192,9 @@ Public Class StartupTests
         End Try
     End Sub
 
-    ' H2: About shows the splash without its timer, so no start-up step runs again.
+    ' About shows the splash without its timer, so no start-up step runs again.
     <Fact>
-    Public Sub H2_AboutShowsSplashWithoutStartup()
+    Public Sub AboutShowsSplashWithoutStartup()
         Dim objMain As mdiMain = NewMain()
         Try
             objMain.AboutToolStripMenuItem.PerformClick()
@@ -207,9 +207,9 @@ Public Class StartupTests
         End Try
     End Sub
 
-    ' W1, W2, W3 and H1 (the build puts the help file that Load names next to the program).
+    ' The Windows menu and Help (the build puts the help file that Load names next to the program).
     <Fact>
-    Public Sub W1_W2_H1_WindowsAndHelp()
+    Public Sub WindowsAndHelp()
         Dim objMain As mdiMain = NewMain()
         Try
             Dim strHelp As String = IO.Path.GetFileName(objMain.hpMain.HelpNamespace.Replace("\", "/"))
@@ -217,7 +217,7 @@ Public Class StartupTests
             Dim frmA As New frmChangePassword, frmB As New frmChangePassword
             frmA.MdiParent = objMain : frmA.Show()
             frmB.MdiParent = objMain : frmB.Show()
-            ' W3: the Windows menu lists both; choosing the unchecked one brings it to the front.
+            ' The Windows menu lists both; choosing the unchecked one brings it to the front.
             Dim lstWin = objMain.WindowsMenu.DropDownItems.OfType(Of ToolStripMenuItem).Where(Function(i) i.Text.EndsWith(frmA.Text)).ToList
             Assert.Equal(2, lstWin.Count)
             lstWin.First(Function(i) Not i.Checked).PerformClick()
