@@ -157,7 +157,7 @@ Public Class AccountMaster
 
         If cbnr.EOF Then
             cbnr.Close()
-            Call WELNOLIN.rvErrorHandler(20001, "Invalid Account Code / Entry Guide code")
+            Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Invalid Account Code / Entry Guide code")
         End If
         acct_code = v_AccountCode
         acct_desc = CStr(cbnr.Fields(0).Value)

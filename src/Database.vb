@@ -44,7 +44,7 @@ Public Class clsParty
         rsTemp = getRs(strSQL, False)
         ' On an unknown id the error is reported and the fields keep their defaults.
         If (rsTemp.EOF) Then
-            rvErrorHandler(20001, "Invalid Party : " & v_party_id)
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid Party : " & v_party_id)
             Exit Sub
         End If
 
@@ -84,7 +84,7 @@ Public Class clsParty
             If (objectStatus = eObjStatus.StatusNew) Then
                 PartyId = value
             Else
-                rvErrorHandler(20001, "Invalid operation on existing party")
+                rvErrorHandler(ERROR_USER_DEFINED, "Invalid operation on existing party")
             End If
         End Set
     End Property
@@ -288,7 +288,7 @@ Public Class clsPrintEngine
                 colFields.Add(objPrintElement, objPrintElement.SeqNo)
             Else
                 If (Not AddToCollection(colFields, objPrintElement)) Then
-                    rvErrorHandler(20001, "Parent Field not found for element " & objPrintElement.FieldName)
+                    rvErrorHandler(ERROR_USER_DEFINED, "Parent Field not found for element " & objPrintElement.FieldName)
                 End If
             End If
             rsTemp.MoveNext()

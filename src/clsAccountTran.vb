@@ -40,7 +40,7 @@ Public Class clsAccountTran
             If objectStatus = modCommon.eObjStatus.StatusNew Then
                 party_id = Value
             Else
-                WELNOLIN.rvErrorHandler(20001, "Party cannot be changed as it impacts the Account related to him")
+                WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Party cannot be changed as it impacts the Account related to him")
             End If
         End Set
     End Property
@@ -65,14 +65,14 @@ Public Class clsAccountTran
         Set(ByVal Value As Double)
             ' Monetary accounts take their amount from Tenders and TenderChange.
             If ObjAcct.isMonitory Then
-                WELNOLIN.rvErrorHandler(20001, "For Monitory transactions, use Tenders() and TenderChange() property to amount")
+                WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "For Monitory transactions, use Tenders() and TenderChange() property to amount")
             End If
 
             If objectStatus = modCommon.eObjStatus.StatusNew Then
                 tran_amount = Value
                 pend_amount = Value
             Else
-                Call WELNOLIN.rvErrorHandler(20001, "Transaction amount cannot be changed for existing transactions")
+                Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Transaction amount cannot be changed for existing transactions")
             End If
         End Set
     End Property
@@ -120,7 +120,7 @@ Public Class clsAccountTran
             If objectStatus = modCommon.eObjStatus.StatusNew Then
                 xref_tran_no = newXref
             Else
-                Call WELNOLIN.rvErrorHandler(20001, "Cross-reference number cant be edited.")
+                Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Cross-reference number cant be edited.")
             End If
         End Set
     End Property
@@ -128,17 +128,17 @@ Public Class clsAccountTran
     Public Property Tenders() As Collection
         Get
             If colTenders Is Nothing Then
-                Call rvErrorHandler(20001, "This functionality isnt yet incorporated.")
+                Call rvErrorHandler(ERROR_USER_DEFINED, "This functionality isnt yet incorporated.")
             End If
             Return colTenders
         End Get
         Set(ByVal newColl As Collection)
             If ObjAcct.isMonitory = False Then
-                Call rvErrorHandler(20001, "Tenders can be used only for Monitory type of transactions. Use TranAmount property.")
+                Call rvErrorHandler(ERROR_USER_DEFINED, "Tenders can be used only for Monitory type of transactions. Use TranAmount property.")
             End If
 
             If objectStatus <> modCommon.eObjStatus.StatusNew Then
-                Call WELNOLIN.rvErrorHandler(20001, "Tenders cannot be changed for existing transactions")
+                Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Tenders cannot be changed for existing transactions")
             End If
 
             ' Only a new entry takes tenders; its pending amount is the full recalculated amount.
@@ -154,15 +154,15 @@ Public Class clsAccountTran
         End Get
         Set(ByVal newTender As clsTender)
             If ObjAcct.isMonitory = False Then
-                Call rvErrorHandler(20001, "Tenders can be used only for Monitory type of transactions. Use TranAmount property.")
+                Call rvErrorHandler(ERROR_USER_DEFINED, "Tenders can be used only for Monitory type of transactions. Use TranAmount property.")
             End If
 
             If newTender.TenderType <> clsTender.eTenderType.CashReturn Then
-                Call WELNOLIN.rvErrorHandler(20001, "This can only be Cash Return")
+                Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "This can only be Cash Return")
             End If
 
             If objectStatus <> modCommon.eObjStatus.StatusNew Then
-                Call WELNOLIN.rvErrorHandler(20001, "Tender change cannot be changed for existing transactions")
+                Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Tender change cannot be changed for existing transactions")
             End If
 
             objTenderChange = newTender
@@ -196,9 +196,9 @@ Public Class clsAccountTran
     Public Sub New(ByVal v_acct_code As Int32)
         ' Constructor for New transactions
         acct_tran_no = -1
-        ' -256 means the party is not set yet, and fnValidate rejects it. Wh starts at the current
+        ' NULL_CODE means the party is not set yet, and fnValidate rejects it. Wh starts at the current
         ' warehouse.
-        party_id = -256
+        party_id = NULL_CODE
         ObjAcct = New AccountMaster(v_acct_code)
         tran_type = ObjAcct.AcctType
         acct_code = v_acct_code
@@ -214,7 +214,7 @@ Public Class clsAccountTran
         Dim strSql As String
 
         If flgExisting = False Then
-            Call WELNOLIN.rvErrorHandler(20001, "This field must be 'true', the aim is to differentiate from the previous constructor")
+            Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "This field must be 'true', the aim is to differentiate from the previous constructor")
         End If
 
         strSql = "select party_id, xref_tran_no, acct_code, tran_type, tran_date, tran_amount, pend_amount, wh, post_voided " & _
@@ -223,7 +223,7 @@ Public Class clsAccountTran
         rsTmp = getRs(strSql, False)
         If rsTmp.EOF Then
             rsTmp.Close()
-            Call WELNOLIN.rvErrorHandler(20001, "Invalid Account Transaction; Transaction doesnt exist")
+            Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Invalid Account Transaction; Transaction doesnt exist")
         End If
         acct_tran_no = v_acct_tran_no
         party_id = CInt(rsTmp.Fields(0).Value)
@@ -495,9 +495,9 @@ Public Class clsAccountTran
         Dim strTmp As String
 
         If objectStatus = modCommon.eObjStatus.StatusNew Then
-            Call rvErrorHandler(20001, "New Transaction cant be postvoided.")
+            Call rvErrorHandler(ERROR_USER_DEFINED, "New Transaction cant be postvoided.")
         ElseIf isPostVoided Then
-            Call rvErrorHandler(20001, "This account transaction is already postvoided.")
+            Call rvErrorHandler(ERROR_USER_DEFINED, "This account transaction is already postvoided.")
         Else
             strTmp = " update account_tran_data " & _
                        " set post_voided = " & BoolToDb(True) & _
@@ -548,17 +548,17 @@ Public Class clsAccountTran
         ' Validates the Account 
 
         If tran_amount < 0.00999 Then
-            Call WELNOLIN.rvErrorHandler(20001, "Transaction amount cant be zero or -ve")
+            Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Transaction amount cant be zero or -ve")
         End If
 
-        ' -256 is the unset marker from the new-entry constructor. -1 is a real value and skips
+        ' NULL_CODE is the unset marker from the new-entry constructor. -1 is a real value and skips
         ' knock-off.
-        If party_id = -256 Then
-            Call WELNOLIN.rvErrorHandler(20001, "Party Id cant be blank")
+        If party_id = NULL_CODE Then
+            Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Party Id cant be blank")
         End If
 
         If ObjAcct.isEntryGuideCode() And eg_tran_details.Length = 0 Then
-            Call WELNOLIN.rvErrorHandler(20001, "Entry Guide details are needed")
+            Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Entry Guide details are needed")
         End If
 
         Return True

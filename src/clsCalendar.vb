@@ -57,7 +57,7 @@ Public Class clsCalendar
         rs = getRs(sqlstr, False)
         ' A missing year, month and type row is reported before any field is read.
         If rs.EOF Then
-            rvErrorHandler(20001, "Non existant month")
+            rvErrorHandler(ERROR_USER_DEFINED, "Non existant month")
         End If
 
         intYear = v_intYear

@@ -16,7 +16,7 @@ Public Class clsCustomProperties
         For Each strItem In strTag.Split(";"c)
             If strItem <> "" Then
                 arrPair = strItem.Split("="c)
-                If arrPair.Length < 2 Then rvErrorHandler(20001, "Property string isnt a valid string")
+                If arrPair.Length < 2 Then rvErrorHandler(ERROR_USER_DEFINED, "Property string isnt a valid string")
             End If
         Next
     End Sub

@@ -35,7 +35,7 @@ Public Class clsCycleCount
             If strStatus = "I" Then
                 intWh = value
             Else
-                rvErrorHandler(20001, "The warehouse cant be changed once the counting started")
+                rvErrorHandler(ERROR_USER_DEFINED, "The warehouse cant be changed once the counting started")
             End If
         End Set
     End Property
@@ -51,7 +51,7 @@ Public Class clsCycleCount
                 'Nothing. The same value is set
             Else
                 If strStatus = statusCompleted Then
-                    rvErrorHandler(20001, "Completed status cant be altered.")
+                    rvErrorHandler(ERROR_USER_DEFINED, "Completed status cant be altered.")
                 End If
                 Select Case value
                     Case statusCompleted
@@ -67,7 +67,7 @@ Public Class clsCycleCount
                         strStatus = value
 
                     Case Else
-                        rvErrorHandler(20001, "Invalid Status")
+                        rvErrorHandler(ERROR_USER_DEFINED, "Invalid Status")
                 End Select
             End If
         End Set
@@ -96,7 +96,7 @@ Public Class clsCycleCount
 
         rs = getRs(sqlstr, False)
         If rs.EOF Then
-            rvErrorHandler(20001, "The cycle id doesnt exist.")
+            rvErrorHandler(ERROR_USER_DEFINED, "The cycle id doesnt exist.")
         End If
         intCycleCountId = v_intCycleId
         Description = CStr(rs.Fields(0).Value)
@@ -212,9 +212,9 @@ Public Class clsCycleCount
         ' posted amount is always the absolute value, for example 7.00 for -7.00.
         If strStatus = statusCompleted Then
             If dblTotalValue > 0 Then
-                objAcTxn = New clsAccountTran(9)
+                objAcTxn = New clsAccountTran(AccountMaster.eAcctCodes.acctMerchFound)
             Else
-                objAcTxn = New clsAccountTran(10)
+                objAcTxn = New clsAccountTran(AccountMaster.eAcctCodes.acctMerchLost)
             End If
             objAcTxn.XrefNo = intCycleCountId
             objAcTxn.PartyId = -1
@@ -266,7 +266,7 @@ Public Class clsCycleDetail
 
         rs = getRs(sqlstr, False)
         If rs.EOF Then
-            rvErrorHandler(20001, "The cycle id & Sku do not exist.")
+            rvErrorHandler(ERROR_USER_DEFINED, "The cycle id & Sku do not exist.")
         End If
 
         intSku = v_intSku

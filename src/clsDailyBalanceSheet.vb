@@ -264,17 +264,17 @@ Public Class clsDailyBalanceSheet
 
         If dtmLastBalanceSheetDate <> Nothing Then
             If v_tranDate < dtmLastBalanceSheetDate Then
-                rvErrorHandler(20001, "Balance Sheet Can not be generated for past date beyond the last balance sheet")
+                rvErrorHandler(ERROR_USER_DEFINED, "Balance Sheet Can not be generated for past date beyond the last balance sheet")
             End If
         End If
 
         If dtmLastTranDate = Nothing Then
-            rvErrorHandler(20001, "You have no transaction for the run. Quit running blance sheet")
+            rvErrorHandler(ERROR_USER_DEFINED, "You have no transaction for the run. Quit running blance sheet")
         End If
 
         ' The run date must be on or after the last transaction date.
         If v_tranDate < dtmLastTranDate Then
-            rvErrorHandler(20001, "Balance Sheet cannot be generated for past date beyond the last transaction date")
+            rvErrorHandler(ERROR_USER_DEFINED, "Balance Sheet cannot be generated for past date beyond the last transaction date")
         End If
 
 
@@ -330,7 +330,7 @@ Public Class clsDailyBalanceSheet
 
             ' An unknown job leaves retval False, so the transaction is rolled back.
             Case Else
-                rvErrorHandler(20001, "Invalid Job Id")
+                rvErrorHandler(ERROR_USER_DEFINED, "Invalid Job Id")
         End Select
 
 

@@ -129,7 +129,7 @@ Public NotInheritable Class clsDailyJob
                 ' fnCheckAndRunJob is still False here, so an unknown id also rolls back and stops
                 ' the run.
                 Case Else
-                    modCommon.rvErrorHandler(20001, "This isnt a known job")
+                    modCommon.rvErrorHandler(ERROR_USER_DEFINED, "This isnt a known job")
             End Select
 
             If fnCheckAndRunJob = True Then
@@ -661,7 +661,7 @@ Public NotInheritable Class clsDailyJob
         Return True
 
 l_ErrTrap:
-        rvErrorHandler(20001, "Databackup failed.")
+        rvErrorHandler(ERROR_USER_DEFINED, "Databackup failed.")
         Return False
 
     End Function

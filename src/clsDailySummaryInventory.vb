@@ -180,7 +180,7 @@ Public Class clsDailySummaryInventory
         Dim objDeptTotal As clsDailySummaryInventory
 
         If AggrLevel <> eAggrLevel.WarehouseLevel Then
-            rvErrorHandler(20001, "This method was supposed to be invoked only by WH summary object")
+            rvErrorHandler(ERROR_USER_DEFINED, "This method was supposed to be invoked only by WH summary object")
         End If
         ' A department total is created the first time one of its skus appears and is reused for
         ' every later sku.
@@ -235,7 +235,7 @@ Public Class clsDailySummaryInventory
     Private Sub subAddToWhSummary(ByVal objDailySkuSummary As clsDailySummaryInventory)
 
         If AggrLevel <> eAggrLevel.WarehouseLevel Then
-            rvErrorHandler(20001, "This method was supposed to be invoked only by WH summary object")
+            rvErrorHandler(ERROR_USER_DEFINED, "This method was supposed to be invoked only by WH summary object")
         End If
         SalesQty += objDailySkuSummary.SalesQty
         SalesRetail += objDailySkuSummary.SalesRetail
@@ -272,7 +272,7 @@ Public Class clsDailySummaryInventory
             ' Sku objects have no sku collection, so requesting one from them is reported as error
             ' 20001.
             If intAggrLevel = eAggrLevel.SkuLevel Then
-                rvErrorHandler(20001, "Sku Level aggregate can not request this property")
+                rvErrorHandler(ERROR_USER_DEFINED, "Sku Level aggregate can not request this property")
                 SkuSummary = Nothing
             Else
                 SkuSummary = colSkuSummary
@@ -283,7 +283,7 @@ Public Class clsDailySummaryInventory
         Get
             ' Only the warehouse object owns the department collection.
             If intAggrLevel <> eAggrLevel.WarehouseLevel Then
-                rvErrorHandler(20001, "Only Warehouse Level aggregate can request this property")
+                rvErrorHandler(ERROR_USER_DEFINED, "Only Warehouse Level aggregate can request this property")
                 DeptSummary = Nothing
             Else
                 DeptSummary = colDeptSummary

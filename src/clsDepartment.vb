@@ -33,7 +33,7 @@ Public Class clsDepartment
         rsTemp = modCommon.getRs(strGetDeptDetail, False)
         If rsTemp.EOF = True Then
             rsTemp.Close()
-            Call modCommon.rvErrorHandler(20001, "Invalid Party : " & v_intDept)
+            Call modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Invalid Party : " & v_intDept)
             Exit Sub
         End If
 
@@ -72,7 +72,7 @@ Public Class clsDepartment
             If objectStatus = modCommon.eObjStatus.StatusNew Then
                 intDeptId = Value
             Else
-                modCommon.rvErrorHandler(20001, "Department ID cannot be updated")
+                modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Department ID cannot be updated")
             End If
         End Set
     End Property

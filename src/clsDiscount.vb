@@ -50,7 +50,7 @@ Public Class clsDiscount
         rsTemp = modCommon.getRs(strSelect, False)
         If rsTemp.EOF = True Then
             rsTemp.Close()
-            Call modCommon.rvErrorHandler(20001, "Discount ID Doesnt Exist")
+            Call modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Discount ID Doesnt Exist")
             Exit Sub
         Else
             intDiscountId = v_intDiscountId
@@ -108,7 +108,7 @@ Public Class clsDiscount
             If objectStatus = modCommon.eObjStatus.StatusNew Then
                 intDiscountId = Value
             Else
-                Call modCommon.rvErrorHandler(20001, "Discount Id cant be edited for existing discount")
+                Call modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Discount Id cant be edited for existing discount")
             End If
         End Set
     End Property
@@ -145,7 +145,7 @@ Public Class clsDiscount
         ' -1 is the default and means no rating was passed. A preferred discount needs a rating;
         ' without one the error handler runs and the function returns 0.
         If intDiscountType = eDiscountType.Preferred And dblCustRating = -1 Then
-            Call modCommon.rvErrorHandler(20001, "For preferred discount, customer rating should be available.")
+            Call modCommon.rvErrorHandler(ERROR_USER_DEFINED, "For preferred discount, customer rating should be available.")
             Exit Function
         End If
 

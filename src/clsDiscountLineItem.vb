@@ -46,7 +46,7 @@ Public Class clsDiscountLineItem
 
         If rsResultSet.EOF Then
             rsResultSet.Close()
-            rvErrorHandler(20001, "Discount Lineitem not found for bill " & objSale.BillNo)
+            rvErrorHandler(ERROR_USER_DEFINED, "Discount Lineitem not found for bill " & objSale.BillNo)
         End If
 
         DiscountId = rsResultSet.Fields("discount_id").Value
@@ -78,7 +78,7 @@ Public Class clsDiscountLineItem
         Dim strSql As String
 
         If objectStatus <> eObjStatus.StatusNew Then
-            rvErrorHandler(20001, "Existing Sales LineItem cant be saved again")
+            rvErrorHandler(ERROR_USER_DEFINED, "Existing Sales LineItem cant be saved again")
         Else
 
             strSql = "insert into lineitem_discount " & _
@@ -115,7 +115,7 @@ Public Class clsDiscountLineItem
             Case "amount" : Return -DiscountAmount
             Case Else
                 PrintingGetValue = Nothing
-                rvErrorHandler(20001, "Invalid Property")
+                rvErrorHandler(ERROR_USER_DEFINED, "Invalid Property")
         End Select
     End Function
 

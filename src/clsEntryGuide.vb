@@ -70,7 +70,7 @@ Public Class clsEntryGuide
         ' Loop through controls
         objRs = getRs(strSql, False)
         If objRs.EOF Then
-            rvErrorHandler(20001, "There are no controls for this account")
+            rvErrorHandler(ERROR_USER_DEFINED, "There are no controls for this account")
         End If
 
             Do While objRs.EOF = False

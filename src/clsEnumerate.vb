@@ -41,7 +41,7 @@ Public Class clsEnumerate
 
         ' i passes intIndex only when no entry matched, and then the return value stays empty.
         If i > intIndex Then
-            rvErrorHandler(20001, "Key not found for value " & v_strValue)
+            rvErrorHandler(ERROR_USER_DEFINED, "Key not found for value " & v_strValue)
 
         End If
 
@@ -60,7 +60,7 @@ Public Class clsEnumerate
         Next
 
         If i > intIndex Then
-            rvErrorHandler(20001, "Enum Value not found for Key " & v_strKey)
+            rvErrorHandler(ERROR_USER_DEFINED, "Enum Value not found for Key " & v_strKey)
         End If
 
 

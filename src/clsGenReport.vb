@@ -409,7 +409,7 @@ L0:
 
     Public Function SaveToExcel() As Boolean
         if isDataChangedAfterLastFetch() = true Then
-            rvErrorHandler(20001, "Filter criteria changed after last fetch, refresh screen again")
+            rvErrorHandler(ERROR_USER_DEFINED, "Filter criteria changed after last fetch, refresh screen again")
         end if
 
         Dim objExcel As Object = getExcelObject()
@@ -520,7 +520,7 @@ L0:
         With objWorksheet.Range(objWorksheet.Cells(v_intExcelRow, 1), objWorksheet.Cells(v_intExcelRow, intLastExcelColumn - 1))
             .Font.Bold = True
             .Interior.ColorIndex = 15
-            .Interior.Pattern = excelConstant.Excel_XlLineStyle_xlContinuous
+            .Interior.Pattern = excelConstant.Excel_XlPattern_xlPatternSolid
             .Borders.LineStyle = excelConstant.Excel_XlLineStyle_xlContinuous
             .Borders.Weight = excelConstant.Excel_XlBorderWeight_xlThin
             .Borders(excelConstant.Excel_XlBordersIndex_xlInsideVertical).LineStyle = excelConstant.Excel_XlLineStyle_xlLineStyleNone
@@ -578,7 +578,7 @@ L0:
         Dim xEventCache As New System.Diagnostics.TraceEventCache
 
         If isDataChangedAfterLastFetch() = True Then
-            rvErrorHandler(20001, "Please refresh screen (Press Fetch button)")
+            rvErrorHandler(ERROR_USER_DEFINED, "Please refresh screen (Press Fetch button)")
         End If
 
         ' The file name is the same for every export from one process, so repeated exports
@@ -657,7 +657,7 @@ L0:
         Dim xEventCache As New System.Diagnostics.TraceEventCache
 
         If isDataChangedAfterLastFetch() = True Then
-            rvErrorHandler(20001, "Please refresh screen (Press Fetch button)")
+            rvErrorHandler(ERROR_USER_DEFINED, "Please refresh screen (Press Fetch button)")
         End If
 
         ' The name is built the same way as the XML export, so a later text export from the same
@@ -837,7 +837,7 @@ L0:
         Dim strValue As String = ""
 
         If objParentForm.grdResult.SelectedRows.Count <= 0 Then
-            rvErrorHandler(20001, "Cannot drilldown without any rows selected.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Cannot drilldown without any rows selected.")
         End If
 
         '   get all the current filter values

@@ -37,7 +37,7 @@ Public Class clsInventory
         ' matches.
         If rsInventory.EOF() Then
             rsInventory.Close()
-            rvErrorHandler(20001, "The SKU - Wh combination doesnt exist.")
+            rvErrorHandler(ERROR_USER_DEFINED, "The SKU - Wh combination doesnt exist.")
         Else
             Sku = i_Sku
             wh_id = i_wh_id
@@ -132,14 +132,14 @@ Public Class clsInventory
     Public Sub Sales(ByVal saleQty As Double, ByVal intBillNo As Long)
 
         ' from_qty and to_qty are taken from the in-memory avail_qty, not from the stored row.
-        PostTransaction(avail_qty, avail_qty - saleQty, 1, 1, intBillNo)
+        PostTransaction(avail_qty, avail_qty - saleQty, clsSkuTransaction.eTranCode.Sales, clsReason.eStandardReasons.Sales, intBillNo)
         UpdateDelta(-saleQty)
 
     End Sub
 
     Public Sub Returns(ByVal ReturnQty As Double, ByVal intBillNo As Long)
 
-        PostTransaction(avail_qty, avail_qty + ReturnQty, 2, 2, intBillNo)
+        PostTransaction(avail_qty, avail_qty + ReturnQty, clsSkuTransaction.eTranCode.Returns, clsReason.eStandardReasons.Returns, intBillNo)
         UpdateDelta(ReturnQty)
 
     End Sub
@@ -147,35 +147,35 @@ Public Class clsInventory
     Public Sub PostVoidSales(ByVal saleQty As Double, ByVal intBillNo As Long)
 
         ' All void postings use reason code 13 with their own transaction code.
-        PostTransaction(avail_qty, avail_qty + saleQty, 11, 13, intBillNo)
+        PostTransaction(avail_qty, avail_qty + saleQty, clsSkuTransaction.eTranCode.PostVoidSales, clsReason.eStandardReasons.PostVoid, intBillNo)
         UpdateDelta(saleQty)
 
     End Sub
 
     Public Sub PostVoidReturns(ByVal ReturnQty As Double, ByVal intBillNo As Long)
 
-        PostTransaction(avail_qty, avail_qty - ReturnQty, 12, 13, intBillNo)
+        PostTransaction(avail_qty, avail_qty - ReturnQty, clsSkuTransaction.eTranCode.PostVoidReturns, clsReason.eStandardReasons.PostVoid, intBillNo)
         UpdateDelta(-ReturnQty)
 
     End Sub
 
     Public Sub POReceipts(ByVal ReceivedQty As Double, ByVal intRcptNo As Integer)
 
-        PostTransaction(avail_qty, avail_qty + ReceivedQty, 5, 5, intRcptNo)
+        PostTransaction(avail_qty, avail_qty + ReceivedQty, clsSkuTransaction.eTranCode.VendorReceipt, clsReason.eStandardReasons.VendorReceipt, intRcptNo)
         UpdateDelta(ReceivedQty)
 
     End Sub
 
     Public Sub PostVoidPOReceipts(ByVal ReceivedQty As Double, ByVal intRcptNo As Integer)
 
-        PostTransaction(avail_qty, avail_qty - ReceivedQty, 15, 13, intRcptNo)
+        PostTransaction(avail_qty, avail_qty - ReceivedQty, clsSkuTransaction.eTranCode.PostVoidVendRcpt, clsReason.eStandardReasons.PostVoid, intRcptNo)
         UpdateDelta(-ReceivedQty)
 
     End Sub
 
     Public Sub RTV(ByVal ReturnQty As Double, ByVal intRtvNo As Integer)
 
-        PostTransaction(avail_qty, avail_qty - ReturnQty, 6, 6, intRtvNo)
+        PostTransaction(avail_qty, avail_qty - ReturnQty, clsSkuTransaction.eTranCode.VendorReturn, clsReason.eStandardReasons.VendorReturn, intRtvNo)
         UpdateDelta(-ReturnQty)
 
     End Sub
@@ -185,31 +185,31 @@ Public Class clsInventory
         ' When dissolving to re-manifest, we can check this easily as remanifest happens with a manifest performed from the same screen.
         ' But when dissolving to break open, its difficult to guage how many did we finally put into limbo, so we just check here.
         If avail_qty < v_dblDissolveQty Then
-            rvErrorHandler(20001, "There is not enough Inventory to Dissolve, Count the FROM SKU first.")
+            rvErrorHandler(ERROR_USER_DEFINED, "There is not enough Inventory to Dissolve, Count the FROM SKU first.")
         End If
 
-        PostTransaction(avail_qty, avail_qty - v_dblDissolveQty, 9, v_intReason, v_intXfmNo)
+        PostTransaction(avail_qty, avail_qty - v_dblDissolveQty, clsSkuTransaction.eTranCode.XfmDissolve, v_intReason, v_intXfmNo)
         UpdateDelta(-v_dblDissolveQty)
 
     End Sub
 
     Public Sub TransformManifest(ByVal v_dblManifestQty As Double, ByVal v_intReason As Integer, ByVal v_intXfmNo As Integer)
 
-        PostTransaction(avail_qty, avail_qty + v_dblManifestQty, 10, v_intReason, v_intXfmNo)
+        PostTransaction(avail_qty, avail_qty + v_dblManifestQty, clsSkuTransaction.eTranCode.XfmManifest, v_intReason, v_intXfmNo)
         UpdateDelta(v_dblManifestQty)
 
     End Sub
 
     Public Sub TransferOut(ByVal TsfOutQty As Double, ByVal v_intTransferNo As Integer)
 
-        PostTransaction(avail_qty, avail_qty - TsfOutQty, 8, 8, v_intTransferNo)
+        PostTransaction(avail_qty, avail_qty - TsfOutQty, clsSkuTransaction.eTranCode.TransferOut, clsReason.eStandardReasons.TransferOut, v_intTransferNo)
         UpdateDelta(-TsfOutQty)
 
     End Sub
 
     Public Sub TransferIn(ByVal TsfInQty As Double, ByVal v_intTransferNo As Integer)
 
-        PostTransaction(avail_qty, avail_qty + TsfInQty, 7, 7, v_intTransferNo)
+        PostTransaction(avail_qty, avail_qty + TsfInQty, clsSkuTransaction.eTranCode.TransferIn, clsReason.eStandardReasons.TransferIn, v_intTransferNo)
         UpdateDelta(TsfInQty)
 
     End Sub
@@ -227,18 +227,18 @@ Public Class clsInventory
         End If
         If avail_qty > v_PhysicalQty Then
             ' shrinkage because available more than physically.
-            modid = PostLimbo(avail_qty - v_PhysicalQty, 3, -1)
-            PostTransaction(avail_qty, v_PhysicalQty, 3, v_intReason)
+            modid = PostLimbo(avail_qty - v_PhysicalQty, clsReason.eStandardReasons.Lost, -1)
+            PostTransaction(avail_qty, v_PhysicalQty, clsSkuTransaction.eTranCode.Lost, v_intReason)
 
             ' 10 is Shrinkage
-            oAccountRule = New clsAccountTran(10)
+            oAccountRule = New clsAccountTran(AccountMaster.eAcctCodes.acctMerchLost)
         Else
             ' positive adjustment because available less than physically.
-            modid = PostLimbo(v_PhysicalQty - avail_qty, 4, -1)
-            PostTransaction(avail_qty, v_PhysicalQty, 4, v_intReason)
+            modid = PostLimbo(v_PhysicalQty - avail_qty, clsReason.eStandardReasons.Found, -1)
+            PostTransaction(avail_qty, v_PhysicalQty, clsSkuTransaction.eTranCode.Found, v_intReason)
 
             ' 9 is Counting adjustment Changes.
-            oAccountRule = New clsAccountTran(9)
+            oAccountRule = New clsAccountTran(AccountMaster.eAcctCodes.acctMerchFound)
         End If
 
         oProduct = New clsProduct(Sku)
@@ -268,12 +268,12 @@ Public Class clsInventory
         ' 4.
         If v_dblOrigQty > v_dblActualQty Then
             ' shrinkage because available more than physically.
-            PostLimbo(v_dblOrigQty - v_dblActualQty, 3, v_intCycleId)
-            PostTransaction(v_dblOrigQty, v_dblActualQty, 3, 12, v_intCycleId)
+            PostLimbo(v_dblOrigQty - v_dblActualQty, clsReason.eStandardReasons.Lost, v_intCycleId)
+            PostTransaction(v_dblOrigQty, v_dblActualQty, clsSkuTransaction.eTranCode.Lost, clsReason.eStandardReasons.CycleCount, v_intCycleId)
         Else
             ' positive adjustment because available less than physically.
-            PostLimbo(v_dblActualQty - v_dblOrigQty, 4, v_intCycleId)
-            PostTransaction(v_dblOrigQty, v_dblActualQty, 4, 12, v_intCycleId)
+            PostLimbo(v_dblActualQty - v_dblOrigQty, clsReason.eStandardReasons.Found, v_intCycleId)
+            PostTransaction(v_dblOrigQty, v_dblActualQty, clsSkuTransaction.eTranCode.Found, clsReason.eStandardReasons.CycleCount, v_intCycleId)
         End If
 
         ' The delta is taken from the passed quantities, not from avail_qty. The stored row moves
@@ -291,12 +291,12 @@ Public Class clsInventory
         ' Only positive stock is written off as shrinkage before the row is removed. Zero or
         ' negative stock deletes the row without any posting.
         If avail_qty > 0 Then
-            PostTransaction(avail_qty, 0, 3, 3)
+            PostTransaction(avail_qty, 0, clsSkuTransaction.eTranCode.Lost, clsReason.eStandardReasons.Lost)
 
-            lngModId = PostLimbo(avail_qty, 3, 0)
+            lngModId = PostLimbo(avail_qty, clsReason.eStandardReasons.Lost, 0)
 
             ' 10 is Shrinkage
-            oAccountRule = New clsAccountTran(10)
+            oAccountRule = New clsAccountTran(AccountMaster.eAcctCodes.acctMerchLost)
 
             oProduct = New clsProduct(Sku)
 
@@ -434,7 +434,7 @@ Public Class clsInventory
             ' Exactly one inventory row must match sku and wh_id; zero or several is reported as
             ' an error.
             If lngRowsAffected <> 1 Then
-                rvErrorHandler(20001, "Delta Update failed. Only " & lngRowsAffected & " updated.")
+                rvErrorHandler(ERROR_USER_DEFINED, "Delta Update failed. Only " & lngRowsAffected & " updated.")
             End If
 
             avail_qty = avail_qty + v_dblDelta

@@ -49,7 +49,7 @@ Public Class clsMasterProm
 
         If rsTmp.EOF Then
             rsTmp.Close()
-            rvErrorHandler(20001, "Promotion doesnt exist")
+            rvErrorHandler(ERROR_USER_DEFINED, "Promotion doesnt exist")
         Else
             intPromNum = v_intPromNum
             strPromDesc = rsTmp.Fields(0).Value
@@ -75,7 +75,7 @@ Public Class clsMasterProm
 
                 If rsTmp.EOF Then
                     rsTmp.Close()
-                    rvErrorHandler(20001, "Promotion details doesnt exist")
+                    rvErrorHandler(ERROR_USER_DEFINED, "Promotion details doesnt exist")
                     Exit Sub
                 End If
 
@@ -99,7 +99,7 @@ Public Class clsMasterProm
 
                 If rsTmp.EOF Then
                     rsTmp.Close()
-                    rvErrorHandler(20001, "Promotion details doesnt exist")
+                    rvErrorHandler(ERROR_USER_DEFINED, "Promotion details doesnt exist")
                     Exit Sub
                 End If
 
@@ -135,7 +135,7 @@ Public Class clsMasterProm
                     colMixMatchGet = New Collection
                 End If
             Else
-                rvErrorHandler(20001, _
+                rvErrorHandler(ERROR_USER_DEFINED, _
                 "Promotion Type cant be modified once created.")
             End If
         End Set
@@ -159,7 +159,7 @@ Public Class clsMasterProm
             If objectStatus = eObjStatus.StatusNew Then
                 intPromNum = value
             Else
-                rvErrorHandler(20001, _
+                rvErrorHandler(ERROR_USER_DEFINED, _
                 "Promotion Number cant be modified once created.")
             End If
         End Set
@@ -186,7 +186,7 @@ Public Class clsMasterProm
                                     ByVal v_dblGetPercent As Double)
 
         If intPromType = ePromType.MixMatch Then
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
             "Invalid operation. Cant set Threshold data for MixMatch promotion")
         End If
 
@@ -206,7 +206,7 @@ Public Class clsMasterProm
         If intPromType = ePromType.Threshold Then
             Return objThresProm
         Else
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
             "For non-Threshold promotion, this is an illegal operation")
         End If
 
@@ -267,7 +267,7 @@ Public Class clsMasterProm
         If intPromType = ePromType.MixMatch Then
             Return colMixMatchBuy
         Else
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
             "For non-MixMatch promotion, this is an illegal operation")
         End If
 
@@ -278,7 +278,7 @@ Public Class clsMasterProm
         If intPromType = ePromType.MixMatch Then
             Return colMixMatchGet
         Else
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
             "For non-MixMatch promotion, this is an illegal operation")
         End If
 
@@ -578,7 +578,7 @@ Public Class clsThresProm
         ' This holds only while nothing of the line has been consumed. It expects CheckIfQualifies
         ' to have taken the buy quantity first.
         If objSaleLineItem.Qty = objSaleLineItem.PromotionableQty Then
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
                 "Programmer error, function called before calling CheckIfQualifies()")
         End If
 

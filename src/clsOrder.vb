@@ -57,7 +57,7 @@ Public Class clsOrder
         ' Nothing.
         If rsOrderHead.EOF Then ' there is no such Item
             objectStatus = modCommon.eObjStatus.StatusInvalid
-            rvErrorHandler(20001, "Order doesnt exist")
+            rvErrorHandler(ERROR_USER_DEFINED, "Order doesnt exist")
             rsOrderHead.Close()
         Else
             wh_id = rsOrderHead.Fields(0).Value
@@ -109,7 +109,7 @@ Public Class clsOrder
         Dim newDetail As clsOrderDetail
         AddDetail = Nothing
         If Not getOrderDetail(v_SKU) Is Nothing Then
-            rvErrorHandler(20001, "Order Detail Already exists, can not be added again.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Order Detail Already exists, can not be added again.")
         End If
 
         newDetail = New clsOrderDetail(Me, v_SKU, v_ord_qty, v_recv_qty, v_cancelled_qty, v_cost, True)
@@ -121,7 +121,7 @@ Public Class clsOrder
     Public ReadOnly Property VendorName() As String
         Get
             If vendor_id = -1 Then
-                rvErrorHandler(20001, "Supplier ID is not set, so details cant be fetched.")
+                rvErrorHandler(ERROR_USER_DEFINED, "Supplier ID is not set, so details cant be fetched.")
             End If
             Dim vendor As New clsParty(CInt(vendor_id))
             VendorName = vendor.Name
@@ -132,7 +132,7 @@ Public Class clsOrder
 
         curOrderDetail = getOrderDetail(v_SKU)
         If curOrderDetail Is Nothing Then
-            rvErrorHandler(20001, "Order Detail doesnt exists, can not be updated.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Order Detail doesnt exists, can not be updated.")
         End If
         curOrderDetail.OrdQty = v_ord_qty
         curOrderDetail.Cost = v_cost
@@ -233,7 +233,7 @@ Public Class clsOrder
             If Order_status = "W" Then
                 vendor_id = Value
             Else
-                rvErrorHandler(20001, "Vendor Id can not be modified when Order isnt in WorkSheet Status")
+                rvErrorHandler(ERROR_USER_DEFINED, "Vendor Id can not be modified when Order isnt in WorkSheet Status")
             End If
         End Set
     End Property
@@ -254,7 +254,7 @@ Public Class clsOrder
             If Order_status = "W" Then
                 delivery_date = Value
             Else
-                rvErrorHandler(20001, "Delivery Date can not be modified when order is not in WorkSheet status.")
+                rvErrorHandler(ERROR_USER_DEFINED, "Delivery Date can not be modified when order is not in WorkSheet status.")
             End If
         End Set
     End Property
@@ -275,7 +275,7 @@ Public Class clsOrder
                     ElseIf Value = "X" Then
                         ' Same as default
                     Else
-                        rvErrorHandler(20001, "Order status can be changed from WorkSheet to Approved or Cancelled.")
+                        rvErrorHandler(ERROR_USER_DEFINED, "Order status can be changed from WorkSheet to Approved or Cancelled.")
                     End If
                 Case "A"
                     Order_status = Value
@@ -288,11 +288,11 @@ Public Class clsOrder
                     If Value = "C" Then
                         Order_status = Value
                     Else
-                        rvErrorHandler(20001, "Order status can be changed from Receiving to Complete.")
+                        rvErrorHandler(ERROR_USER_DEFINED, "Order status can be changed from Receiving to Complete.")
                     End If
                 Case "C"
                     ' Only clsReceipt.PostVoid takes a complete order back to Receiving.
-                    If Value <> "R" Then rvErrorHandler(20001, "Order status cannot be changed from Complete.")
+                    If Value <> "R" Then rvErrorHandler(ERROR_USER_DEFINED, "Order status cannot be changed from Complete.")
             End Select
             Order_status = Value
         End Set
@@ -363,7 +363,7 @@ Public Class clsOrder
                 ' Index 0 means no line is selected, so PrintingElementAdvance must run first.
                 ' Collection items are numbered 1 to Count.
                 If printOrderDetailIndex = 0 Then
-                    rvErrorHandler(20001, "No Order detail in context")
+                    rvErrorHandler(ERROR_USER_DEFINED, "No Order detail in context")
                 End If
                 Dim OrdDetail As clsOrderDetail = orderDetails.Item(printOrderDetailIndex)
                 ' "OrderDetail.Quantity" passes "Quantity" to the line, and the +1 skips the dot.

@@ -82,7 +82,7 @@ Public Class clsOrderDetail
             If Parent.Status = "W" Then
                 ord_qty = Value
             Else
-                rvErrorHandler(20001, "Order Qty can be modified only when Order is in WorkSheet Status")
+                rvErrorHandler(ERROR_USER_DEFINED, "Order Qty can be modified only when Order is in WorkSheet Status")
             End If
         End Set
     End Property

@@ -56,7 +56,7 @@ Public Class clsProduct
         rsTmp = getRs(strSql, False)
         If rsTmp.EOF Then
             rsTmp.Close()
-            rvErrorHandler(20001, "Invalid SKU (alias): " & v_strSkuAlias)
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid SKU (alias): " & v_strSkuAlias)
         Else
             intSku = rsTmp(0).Value
             rsTmp.Close()
@@ -79,7 +79,7 @@ Public Class clsProduct
         rs = getRs(strSql, False)
         If rs.EOF Then
             rs.Close()
-            rvErrorHandler(20001, "Invalid SKU : " & v_intSku)
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid SKU : " & v_intSku)
         Else
             SKU = v_intSku
             longDesc = rs(0).Value
@@ -144,7 +144,7 @@ Public Class clsProduct
             If objectStatus = eObjStatus.StatusNew Then
                 SKU = Value
             Else
-                rvErrorHandler(20001, "SKU Number can not be updated")
+                rvErrorHandler(ERROR_USER_DEFINED, "SKU Number can not be updated")
             End If
         End Set
     End Property
@@ -435,17 +435,17 @@ Public Class clsProduct
         Dim blnTmp As Boolean
         blnTmp = False
 
-        If Trim(longDesc) = "" Then rvErrorHandler(20001, "Long Desc cant be empty")
-        If Trim(shortDesc) = "" Then rvErrorHandler(20001, "Short Desc cant be empty")
-        If dept = -1 Then rvErrorHandler(20001, "Invalid Department")
-        If Cost < 0 Then rvErrorHandler(20001, "Cost is invalid")
-        If RetailPrice < 0 Then rvErrorHandler(20001, "Retail Price is Invalid")
-        If SellingPrice < 0 Then rvErrorHandler(20001, "Selling Price is Invalid")
-        If Trim(UOM) = "" Then rvErrorHandler(20001, "Unit Of Measururement cant be empty")
-        If vatPercent < 0 Then rvErrorHandler(20001, "Vat % is Invalid")
-        If StorageCost < 0 Then rvErrorHandler(20001, "Storage Cost is Invalid")
-        If HandlingCost < 0 Then rvErrorHandler(20001, "Handling Cost is Invalid")
-        If Trim(QtyFormat) = "" Then rvErrorHandler(20001, "Invalid Quantity Format")
+        If Trim(longDesc) = "" Then rvErrorHandler(ERROR_USER_DEFINED, "Long Desc cant be empty")
+        If Trim(shortDesc) = "" Then rvErrorHandler(ERROR_USER_DEFINED, "Short Desc cant be empty")
+        If dept = -1 Then rvErrorHandler(ERROR_USER_DEFINED, "Invalid Department")
+        If Cost < 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Cost is invalid")
+        If RetailPrice < 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Retail Price is Invalid")
+        If SellingPrice < 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Selling Price is Invalid")
+        If Trim(UOM) = "" Then rvErrorHandler(ERROR_USER_DEFINED, "Unit Of Measururement cant be empty")
+        If vatPercent < 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Vat % is Invalid")
+        If StorageCost < 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Storage Cost is Invalid")
+        If HandlingCost < 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Handling Cost is Invalid")
+        If Trim(QtyFormat) = "" Then rvErrorHandler(ERROR_USER_DEFINED, "Invalid Quantity Format")
 
         blnTmp = True
         fnValidateAttrib = blnTmp
@@ -498,7 +498,7 @@ Public Class clsProduct
         strErrorReason = ""
 
         If Not CanBeDeleted(strErrorReason) Then
-            rvErrorHandler(20001, "SKU can not be deleted.")
+            rvErrorHandler(ERROR_USER_DEFINED, "SKU can not be deleted.")
         End If
 
         ' Dependent rows are deleted before the product row.

@@ -34,7 +34,7 @@ Public Class clsProfitLossAccount
         ' returns, dates, description and details keep their defaults.
         If rsTmp.EOF Then
             rsTmp.Close()
-            rvErrorHandler(20001, "Profit and Loss report doesnt exist.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Profit and Loss report doesnt exist.")
             Exit Sub
         End If
 

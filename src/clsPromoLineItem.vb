@@ -57,7 +57,7 @@ Public Class clsPromoLineItem
 
         If rsResultSet.EOF() Then
             rsResultSet.Close()
-            rvErrorHandler(20001, "Promo Lineitem doesnt exist")
+            rvErrorHandler(ERROR_USER_DEFINED, "Promo Lineitem doesnt exist")
             Exit Sub
         End If
 
@@ -173,7 +173,7 @@ Public Class clsPromoLineItem
         Dim strSql As String
 
         If objectStatus <> eObjStatus.StatusNew Then
-            rvErrorHandler(20001, "Existing Promo Line Item cant be saved again")
+            rvErrorHandler(ERROR_USER_DEFINED, "Existing Promo Line Item cant be saved again")
         Else
 
             strSql = "insert into lineitem_promo " & _
@@ -196,7 +196,7 @@ Public Class clsPromoLineItem
             Case "Amount" : Return If(isNegatingPromtion, PromoAmount, -PromoAmount)
             Case Else
                 PrintingGetValue = Nothing
-                rvErrorHandler(20001, "Invalid property")
+                rvErrorHandler(ERROR_USER_DEFINED, "Invalid property")
         End Select
     End Function
 

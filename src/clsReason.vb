@@ -44,7 +44,7 @@ Public Class clsReason
         ' A code with no reason_master row is reported through rvErrorHandler, and no field is
         ' loaded from the database.
         If rs.EOF Then
-            rvErrorHandler(20001, "Invalid Reason Code : " & i_reason_code)
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid Reason Code : " & i_reason_code)
         Else
 
             reason_code = i_reason_code
@@ -80,7 +80,7 @@ Public Class clsReason
             If objectStatus = eObjStatus.StatusNew Then
                 reason_code = Value
             Else
-                rvErrorHandler(20001, "Reason ID can not be updated for the existing Reason")
+                rvErrorHandler(ERROR_USER_DEFINED, "Reason ID can not be updated for the existing Reason")
             End If
         End Set
     End Property

@@ -52,7 +52,7 @@ Public Class clsReceipt
 		
 		' Only True is accepted here. New() is the constructor for a new receipt.
 		If Not flgExisting Then
-            rvErrorHandler(20001, "This must be true")
+            rvErrorHandler(ERROR_USER_DEFINED, "This must be true")
 		End If
 		
         SQLstr = "select order_no, received_date, total_amount, " _
@@ -140,7 +140,7 @@ Public Class clsReceipt
 			If rcptStatus = Value Then
 				'Do nothing
 			ElseIf rcptStatus = "C" Then 
-				rvErrorHandler(20001, "Receipt status can not be changed from Complete")
+				rvErrorHandler(ERROR_USER_DEFINED, "Receipt status can not be changed from Complete")
 			Else
 				rcptStatus = Value
 			End If
@@ -205,12 +205,12 @@ Public Class clsReceipt
         Dim objAccTran As clsAccountTran
 
         If rcptOriginalStatus = "C" Then
-            rvErrorHandler(20001, "Completed receipt can not be edited/saved")
+            rvErrorHandler(ERROR_USER_DEFINED, "Completed receipt can not be edited/saved")
         Else
             ' A mismatch means details were added to ReceiptDetails without going through
             ' AddReceiptDetail.
             If Not ReceiptDetails.Count = intDetailCount Then
-                rvErrorHandler(20001, "Use AddReceiptDetail method instead of directly adding the details")
+                rvErrorHandler(ERROR_USER_DEFINED, "Use AddReceiptDetail method instead of directly adding the details")
             End If
 
             'Compute High Level Financials
@@ -298,7 +298,7 @@ Public Class clsReceipt
 
                     ' Goods can be received only against an order with status "A" or "R".
                     If Not objOrder.Status = "A" And Not objOrder.Status = "R" Then
-                        rvErrorHandler(20001, "Merchandise cant be received against this order as Status is : " & objOrder.Status)
+                        rvErrorHandler(ERROR_USER_DEFINED, "Merchandise cant be received against this order as Status is : " & objOrder.Status)
                     End If
 
                     'Update Qty Recd at order_detail
@@ -402,7 +402,7 @@ Public Class clsReceipt
         Dim objOrderDetail As clsOrderDetail
 
         If Not rcptStatus = "C" Then
-            rvErrorHandler(20001, "This receipt cannot be postvoided")
+            rvErrorHandler(ERROR_USER_DEFINED, "This receipt cannot be postvoided")
         Else
 
             SQLstr = "update receipt_head " _

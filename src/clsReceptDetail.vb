@@ -58,7 +58,7 @@ Public Class clsReceptDetail
         Set(ByVal Value As Double)
             ' Zero is rejected as well as negative quantities. Setting the quantity also clears a
             ' pending delete.
-            If Value <= 0 Then rvErrorHandler(20001, "Receipt qty cannot be -ve")
+            If Value <= 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Receipt qty cannot be -ve")
             dblReceiptQty = Value
             CustomProperties.toBeDeleted = False
         End Set
@@ -68,7 +68,7 @@ Public Class clsReceptDetail
             Return dblCost
         End Get
         Set(ByVal Value As Double)
-            If Value < 0 Then rvErrorHandler(20001, "Cost cannot be -ve")
+            If Value < 0 Then rvErrorHandler(ERROR_USER_DEFINED, "Cost cannot be -ve")
             dblCost = Value
             CustomProperties.toBeDeleted = False
         End Set

@@ -96,7 +96,7 @@ Public Class clsRegister
 
         ' Exit Sub stops the remaining fields being read from an empty recordset if rvErrorHandler
         ' returns.
-        If rs.EOF Then rvErrorHandler(20001, "Invalid Register : " & intRegisterId) : Exit Sub
+        If rs.EOF Then rvErrorHandler(ERROR_USER_DEFINED, "Invalid Register : " & intRegisterId) : Exit Sub
         Description = rs.Fields(0).Value
         intRegisterType = rs.Fields(1).Value
         strCurUser = rs.Fields(2).Value
@@ -120,7 +120,7 @@ Public Class clsRegister
             strSQL = "select wh_id from store " & _
             " where store_id = " & intStoreId
             rs = getRs(strSQL)
-            If rs.EOF Then rvErrorHandler(20001, "Invalid Register : " & intRegisterId) : Exit Sub
+            If rs.EOF Then rvErrorHandler(ERROR_USER_DEFINED, "Invalid Register : " & intRegisterId) : Exit Sub
             intWhId = rs.Fields(0).Value
 
             rs.Close()
@@ -272,9 +272,9 @@ Public Class clsRegister
         diff = v_dblActualBal - dblCurBal
 
         If diff > 0 Then
-            objAccountTran = New clsAccountTran(14)
+            objAccountTran = New clsAccountTran(AccountMaster.eAcctCodes.acctRegCountFound)
         Else
-            objAccountTran = New clsAccountTran(15)
+            objAccountTran = New clsAccountTran(AccountMaster.eAcctCodes.acctRegCountLost)
         End If
         objAccountTran.PartyId = -1
         objAccountTran.TranAmount = Math.Abs(diff)
@@ -302,7 +302,7 @@ Public Class clsRegister
     Public Sub setCurrentUser(ByVal objUser As clsUser)
         Dim strSQL As String
         ' Only a POS may carry a logged-in user.
-        If intRegisterType <> eRegType.POS Then rvErrorHandler(20001, "Only POS can have current user")
+        If intRegisterType <> eRegType.POS Then rvErrorHandler(ERROR_USER_DEFINED, "Only POS can have current user")
         strCurUser = objUser.UserId
         strSQL = "update register set cur_user = '" & DBS(strCurUser) & "', login_time =  " & _
         rv_global.SystemDateSql() & " where register_id = " & intRegisterId
@@ -311,7 +311,7 @@ Public Class clsRegister
     Public Sub resetCurrentUser()
         Dim strSQL As String
 
-        If intRegisterType <> eRegType.POS Then rvErrorHandler(20001, "Only POS can have current user")
+        If intRegisterType <> eRegType.POS Then rvErrorHandler(ERROR_USER_DEFINED, "Only POS can have current user")
 
         strCurUser = ""
         ' Clearing the login time makes the next load report 01-Jan-1900.
@@ -362,7 +362,7 @@ Public Class clsRegister
             If objectStatus = eObjStatus.StatusNew Then
                 intRegisterId = value
             Else
-                rvErrorHandler(20001, "Register ID cant be updated")
+                rvErrorHandler(ERROR_USER_DEFINED, "Register ID cant be updated")
             End If
         End Set
     End Property
@@ -393,7 +393,7 @@ Public Class clsRegister
             If objectStatus = eObjStatus.StatusNew Then
                 dblCurBal = value
             Else
-                rvErrorHandler(20001, "This functionality isnt yet incorporated")
+                rvErrorHandler(ERROR_USER_DEFINED, "This functionality isnt yet incorporated")
             End If
         End Set
     End Property
@@ -412,14 +412,14 @@ Public Class clsRegister
             If objectStatus = eObjStatus.StatusNew Then
                 intStoreId = value
             Else
-                rvErrorHandler(20001, "Store for this register can not be edited")
+                rvErrorHandler(ERROR_USER_DEFINED, "Store for this register can not be edited")
             End If
         End Set
     End Property
     Public ReadOnly Property WhId() As Integer
         ' Only pos would be associated with a wh and the wh would eb populated based on store mapping
         Get
-            If intRegisterType <> eRegType.POS Then rvErrorHandler(20001, "Invalid property")
+            If intRegisterType <> eRegType.POS Then rvErrorHandler(ERROR_USER_DEFINED, "Invalid property")
             Return intWhId
         End Get
     End Property

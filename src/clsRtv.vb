@@ -38,7 +38,7 @@ Public Class clsRtvHead
     Public Sub New(ByVal v_intRtvNo As Integer, ByVal isExisting As Boolean)
         ' The flag carries no meaning. It exists only so that this load constructor has a
         ' different signature from the new-RTV constructor.
-        If isExisting = False Then rvErrorHandler(20001, "Value of isExisting must be True, it is here just to differentiate the constructors.")
+        If isExisting = False Then rvErrorHandler(ERROR_USER_DEFINED, "Value of isExisting must be True, it is here just to differentiate the constructors.")
 
         Dim objRs As ADODB.Recordset
         Dim sqlStr As String
@@ -55,7 +55,7 @@ Public Class clsRtvHead
 
         objRs = getRs(sqlStr, False)
         If objRs.EOF Then
-            rvErrorHandler(20001, "RTV Doesnt exist.")
+            rvErrorHandler(ERROR_USER_DEFINED, "RTV Doesnt exist.")
         Else
             intRtvNo = v_intRtvNo
             intReceiptNo = CInt(objRs.Fields(0).Value)
@@ -141,7 +141,7 @@ Public Class clsRtvHead
         ' Only the status last saved or loaded is checked, so an RTV can still be saved in the
         ' same call that moves it to "C". After that, every further save is refused.
         If strOrigStatus = "C" Then 'Completed RTV cant be modified
-            rvErrorHandler(20001, "Completed RTV cant be saved")
+            rvErrorHandler(ERROR_USER_DEFINED, "Completed RTV cant be saved")
         Else
 
             ' The head is written before any detail because detail rows use RtvNo as their key. A
@@ -205,7 +205,7 @@ Public Class clsRtvHead
                 Dim objTran As clsAccountTran
                 Dim objVatTran As clsVatTran
 
-                objTran = New clsAccountTran(7)
+                objTran = New clsAccountTran(AccountMaster.eAcctCodes.acctVendReturns)
                 objTran.PartyId = VendorId
                 ' The supplier is posted the grand total. For example, lines of 400 plus VAT 44
                 ' plus misc 20 gives 464.
@@ -279,16 +279,16 @@ Public Class clsRtvHead
                             ' date, replacing the 1900 placeholder.
                             ReturnDate = rv_global.SystemDate
                         Else
-                            rvErrorHandler(20001, "Invalid Status for RTV")
+                            rvErrorHandler(ERROR_USER_DEFINED, "Invalid Status for RTV")
                         End If
                     Case "X"
                         If value = "W" Then
                             strStatus = value
                         Else
-                            rvErrorHandler(20001, "Cancelled RTV can be converted only to Worksheet.")
+                            rvErrorHandler(ERROR_USER_DEFINED, "Cancelled RTV can be converted only to Worksheet.")
                         End If
                     Case "C"
-                        rvErrorHandler(20001, "Completed RTV cant be modified.")
+                        rvErrorHandler(ERROR_USER_DEFINED, "Completed RTV cant be modified.")
                 End Select
             End If
         End Set
@@ -298,7 +298,7 @@ Public Class clsRtvHead
         Get
             Dim result As Long
             If result = -1 Then
-                rvErrorHandler(20001, "It is still new id")
+                rvErrorHandler(ERROR_USER_DEFINED, "It is still new id")
             End If
             result = CLng(intRtvNo)
             Return result
@@ -383,7 +383,7 @@ Public Class clsRtvDetail
         Set(ByVal value As Double)
             ' Anything below 0.00999 counts as zero, so zero and negative quantities are rejected.
             If value < 0.00999 Then
-                rvErrorHandler(20001, "Qty cannot be 0 or -ve")
+                rvErrorHandler(ERROR_USER_DEFINED, "Qty cannot be 0 or -ve")
             End If
             dblQty = value
         End Set

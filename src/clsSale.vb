@@ -93,7 +93,7 @@ Public Class clsSale
         If objRs.EOF Then
             objectStatus = eObjStatus.StatusInvalid
             objRs.Close()
-            rvErrorHandler(20001, "Bill doesn't exist")
+            rvErrorHandler(ERROR_USER_DEFINED, "Bill doesn't exist")
         Else
             intBillNo = objRs.Fields("bill_no").Value
             intCustomerNo = objRs.Fields("party_id").Value
@@ -143,7 +143,7 @@ Public Class clsSale
     ''' </summary>
     Private Function getSrKey(ByVal v_intSku As Integer, ByVal v_intType As eLineItemType) As String
         If Not (v_intType = eLineItemType.Sales Or v_intType = eLineItemType.Returns) Then
-            rvErrorHandler(20001, "Invalid Type for this function")
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid Type for this function")
         End If
         Return v_intSku & "|" & v_intType
     End Function
@@ -216,7 +216,7 @@ Public Class clsSale
                 End If
             Next
             If Not isParentFound Then
-                rvErrorHandler(20001, "Promotion's parent lineitem not found")
+                rvErrorHandler(ERROR_USER_DEFINED, "Promotion's parent lineitem not found")
             End If
 
             objPromoLineItem = New clsPromoLineItem(objParentLineItem, objRs.Fields("seq_no").Value)
@@ -357,7 +357,7 @@ Public Class clsSale
     ''' </summary>
     Public Sub ApplyCancellingPromo()
         If objReturnBill Is Nothing Then
-            rvErrorHandler(20001, "This is a without receipt return, promo cant be cancelled")
+            rvErrorHandler(ERROR_USER_DEFINED, "This is a without receipt return, promo cant be cancelled")
         End If
         Dim objLineItem As clsSaleLineItem
         For Each objLineItem In colSaleReturnLineItems
@@ -399,7 +399,7 @@ Public Class clsSale
                 intCustomerNo = Value
                 objCustomer = New clsParty(intCustomerNo)
             Else
-                rvErrorHandler(20001, "Existing Sales transaction's Customer cant be changed.")
+                rvErrorHandler(ERROR_USER_DEFINED, "Existing Sales transaction's Customer cant be changed.")
             End If
         End Set
     End Property
@@ -570,7 +570,7 @@ Public Class clsSale
     ''' </summary>
     Public Function PromoBookMarkStart() As Boolean
         If blnInTransaction Then
-            rvErrorHandler(20001, "Transaction is already active, cannot start again")
+            rvErrorHandler(ERROR_USER_DEFINED, "Transaction is already active, cannot start again")
             Exit Function
         End If
         Dim objSaleLi As clsSaleLineItem
@@ -585,7 +585,7 @@ Public Class clsSale
 
     Public Function PromoBookMarkCommit() As Boolean
         If Not blnInTransaction Then
-            rvErrorHandler(20001, "No active Promo transaction for Commit.")
+            rvErrorHandler(ERROR_USER_DEFINED, "No active Promo transaction for Commit.")
             Exit Function
         End If
         Dim objSaleLi As clsSaleLineItem
@@ -600,7 +600,7 @@ Public Class clsSale
 
     Public Function PromoBookMarkRollback() As Boolean
         If Not blnInTransaction Then
-            rvErrorHandler(20001, "No active Promo transaction for Rollback.")
+            rvErrorHandler(ERROR_USER_DEFINED, "No active Promo transaction for Rollback.")
             Exit Function
         End If
         Dim objSaleLi As clsSaleLineItem
@@ -660,7 +660,7 @@ Public Class clsSale
 
         ' Saved and post-voided objects are Invalid, so a second Save is refused here.
         If objectStatus = eObjStatus.StatusInvalid Then
-            rvErrorHandler(20001, "Invalid object cant be saved")
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid object cant be saved")
         End If
 
         Dim objWhDate As clsWhDate = rv_global.getWhDate()
@@ -690,7 +690,7 @@ Public Class clsSale
                 ", '" & DBS(SalesPerson) & "', " & ReturnRefBill & ", " & dblBillAmount & ", " & (TaxAmountSales() - TaxAmountReturns()) & _
                 ", '" & DBS(rv_global.CurUserId) & "', " & rv_global.SystemDateSql & ", '" & DBS(CustomerName) & "')"
         Else
-            rvErrorHandler(20001, "Bill cannot be updated, can just be inserted.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Bill cannot be updated, can just be inserted.")
         End If
         execCmd(strSql)
 
@@ -725,7 +725,7 @@ Public Class clsSale
         ' Account transaction type 1 is the customer charge for sales net of promotions and all
         ' discounts plus sales tax. For example, 100 - 10 - 5 + 9 = 94.
         If SaleSubTotal() > 0 Then
-            CustCntrlObj = New clsAccountTran(1)
+            CustCntrlObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustSales)
             CustCntrlObj.PartyId = intCustomerNo
             CustCntrlObj.XrefNo = BillNo
             CustCntrlObj.TranAmount = SaleSubTotal() - PromoTotal() - DiscountTotal() + TaxAmountSales()
@@ -735,7 +735,7 @@ Public Class clsSale
         ' Type 3 is the return credit: 20 returned - 2 negating promotion + 1.8 return tax = 19.8.
         ' It is linked to the customer charge when both exist.
         If ReturnSubTotal() > 0 Then
-            SalCntrlObj = New clsAccountTran(3)
+            SalCntrlObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustReturns)
             SalCntrlObj.PartyId = intCustomerNo
             SalCntrlObj.XrefNo = BillNo
             SalCntrlObj.TranAmount = ReturnSubTotal() - NegatingPromoTotal() + TaxAmountReturns()
@@ -755,7 +755,7 @@ Public Class clsSale
         ' A payment posting (type 2) is made only when the customer owes money and tenders were
         ' taken. It is linked to the customer charge.
         If dblBillAmount > 0 And colTenders.Count > 0 Then
-            TranObj = New clsAccountTran(2)
+            TranObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustPay)
             TranObj.PartyId = intCustomerNo
             TranObj.XrefNo = BillNo
             TranObj.Tenders = colTenders
@@ -771,13 +771,13 @@ Public Class clsSale
             End If
         ElseIf dblBillAmount < 0 And Not objTenderReturn Is Nothing Then
             If colTenders.Count > 0 Then
-                rvErrorHandler(20001, "For return, no amount is expected from customer")
+                rvErrorHandler(ERROR_USER_DEFINED, "For return, no amount is expected from customer")
             End If
             Dim colTenderReturn As New Collection
             Dim objTender As New clsTender(clsTender.eTenderType.Cash)
             objTender.Amount = objTenderReturn.Amount
             colTenderReturn.Add(objTender)
-            TranObj = New clsAccountTran(4)
+            TranObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustPayBack)
             TranObj.PartyId = intCustomerNo
             TranObj.XrefNo = BillNo
             TranObj.Tenders = colTenderReturn
@@ -803,12 +803,12 @@ Public Class clsSale
         Dim objInventory As clsInventory
 
         If objectStatus <> eObjStatus.StatusOriginal Then
-            rvErrorHandler(20001, "Only previously posted bill can be postvoided.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Only previously posted bill can be postvoided.")
             Exit Function
         End If
 
         If isPostVoided Then
-            rvErrorHandler(20001, "This bill is already postvoided.")
+            rvErrorHandler(ERROR_USER_DEFINED, "This bill is already postvoided.")
             Exit Function
         End If
 
@@ -939,7 +939,7 @@ Public Class clsSale
         Dim dblActualTaxAmount As Double = 0
         Dim objPromoLineItem As clsPromoLineItem
         If Not Math.Abs(intSign) = 1 Then
-            rvErrorHandler(20001, "Sign must be +/- 1")
+            rvErrorHandler(ERROR_USER_DEFINED, "Sign must be +/- 1")
         End If
         For Each objSaleRetLineItem In colSaleReturnLineItems
             If objSaleRetLineItem.ItemType = eLineItemType.Sales Then
@@ -982,7 +982,7 @@ Public Class clsSale
                     LineItem = colDiscountLineItems.Item(getDiscountKey(v_intLineItem))
                 End If
             Case eLineItemType.Promotions
-                rvErrorHandler(20001, "The right call will be getPromoLineItem()")
+                rvErrorHandler(ERROR_USER_DEFINED, "The right call will be getPromoLineItem()")
         End Select
         Return LineItem
     End Function
@@ -1000,7 +1000,7 @@ Public Class clsSale
     ''' </summary>
     Public Sub AcceptReturnItem(ByVal v_objReturnLineItem As clsSaleLineItem)
         If Me.objectStatus = eObjStatus.StatusNew Then
-            rvErrorHandler(20001, "This method can be used only for the existing bill")
+            rvErrorHandler(ERROR_USER_DEFINED, "This method can be used only for the existing bill")
         End If
         colReturnItems.Add(v_objReturnLineItem, getSrKey(v_objReturnLineItem.SkuNo, eLineItemType.Returns))
     End Sub
@@ -1148,33 +1148,33 @@ Public Class clsSale
                 Return Me.FoodAmount
             Case "PaidAmount"
                 Dim strvalue As Object = Nothing
-                rvErrorHandler(20001, "Not Yet Incorporated")
+                rvErrorHandler(ERROR_USER_DEFINED, "Not Yet Incorporated")
                 Return strvalue
             Case "ChangeAmount"
                 Dim strvalue As String = Nothing
-                rvErrorHandler(20001, "Not Yet Incorporated")
+                rvErrorHandler(ERROR_USER_DEFINED, "Not Yet Incorporated")
                 Return strvalue
             Case "lineItemSales"
                 If Me.printLineItemSalesIndex = 0 Then
-                    rvErrorHandler(20001, "No LineItem in context")
+                    rvErrorHandler(ERROR_USER_DEFINED, "No LineItem in context")
                 End If
                 ' Collection indexes start at 1, so index 0 means no line is current.
                 Dim objLi As clsSaleLineItem = colSaleReturnLineItems.Item(Me.printLineItemSalesIndex)
                 Return objLi.PrintingGetValue(elementName.Substring(("lineItemSales").Length + 1))
             Case "lineItemPromo"
                 If Me.printLineItemPromoIndex = 0 Then
-                    rvErrorHandler(20001, "No Promotion LineItem in context")
+                    rvErrorHandler(ERROR_USER_DEFINED, "No Promotion LineItem in context")
                 End If
                 Dim objLi As clsPromoLineItem = Me.PrintingPromoLines.Item(Me.printLineItemPromoIndex)
                 Return objLi.PrintingGetValue(elementName.Substring(("lineItemPromo").Length + 1))
             Case "lineItemDiscount"
                 If Me.printLineItemDiscountIndex = 0 Then
-                    rvErrorHandler(20001, "No Discount LineItem in context")
+                    rvErrorHandler(ERROR_USER_DEFINED, "No Discount LineItem in context")
                 End If
                 Dim objLi As clsDiscountLineItem = colDiscountLineItems.Item(Me.printLineItemDiscountIndex)
                 Return objLi.PrintingGetValue(elementName.Substring(("lineItemDiscount").Length + 1))
         End Select
-        rvErrorHandler(20001, "Unknown Property")
+        rvErrorHandler(ERROR_USER_DEFINED, "Unknown Property")
         Return Nothing
     End Function
 

@@ -38,7 +38,7 @@ Public Class clsSaleLineItem
         ' Any type other than Sales or Returns raises error 20001, and the line's fields are left
         ' unset.
         If v_intItemType <> clsSale.eLineItemType.Sales And v_intItemType <> clsSale.eLineItemType.Returns Then
-            rvErrorHandler(20001, "This can either be Sale or Return item")
+            rvErrorHandler(ERROR_USER_DEFINED, "This can either be Sale or Return item")
         Else
             objParent = v_parent
             SeqNo = v_seq_no
@@ -69,7 +69,7 @@ Public Class clsSaleLineItem
         rsResultSet = getRs(strSql, False)
 
         If rsResultSet.EOF Then
-            rvErrorHandler(20001, "Discount Lineitem not found for bill " & objParent.BillNo)
+            rvErrorHandler(ERROR_USER_DEFINED, "Discount Lineitem not found for bill " & objParent.BillNo)
         End If
 
         intSKu = rsResultSet.Fields(0).Value
@@ -251,7 +251,7 @@ Public Class clsSaleLineItem
     Public Function getDiscountableAmount(ByVal v_intDiscountType As clsDiscount.eDiscountType) As Double
 
         If ItemType <> clsSale.eLineItemType.Sales Then
-            rvErrorHandler(20001, "There is no need to apply discount on the Return Items")
+            rvErrorHandler(ERROR_USER_DEFINED, "There is no need to apply discount on the Return Items")
         Else
             ' The discount type must share at least one bit with the line's allowed bitmap.
             If (intDiscountBitmap And v_intDiscountType) > 0 Then
@@ -267,7 +267,7 @@ Public Class clsSaleLineItem
 
     Public Sub ApplyDiscount(ByVal v_dblDiscountRatio As Double, ByVal v_intDiscountType As clsDiscount.eDiscountType)
         If ItemType <> clsSale.eLineItemType.Sales Then
-            rvErrorHandler(20001, "There is no need to apply discount on the Return Items")
+            rvErrorHandler(ERROR_USER_DEFINED, "There is no need to apply discount on the Return Items")
         Else
             If (intDiscountBitmap And v_intDiscountType) > 0 Then
                 ' The ratio applies to the remaining amount, read before this addition, so
@@ -335,7 +335,7 @@ Public Class clsSaleLineItem
 
         ' Only new lines are inserted; saving a loaded line raises error 20001.
         If objectStatus <> eObjStatus.StatusNew Then
-            rvErrorHandler(20001, "Existing Sales Line Item cant be saved again")
+            rvErrorHandler(ERROR_USER_DEFINED, "Existing Sales Line Item cant be saved again")
         Else
 
             strSql = "insert into lineitem_sales " & _
@@ -371,7 +371,7 @@ Public Class clsSaleLineItem
             ' Unknown element names raise error 20001.
             Case Else
                 PrintingGetValue = Nothing
-                rvErrorHandler(20001, "Invalid Property")
+                rvErrorHandler(ERROR_USER_DEFINED, "Invalid Property")
         End Select
     End Function
 

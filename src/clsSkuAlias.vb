@@ -20,7 +20,7 @@ Public Class clsSkuAlias
         rs = getRs(strSql)
         If rs.EOF Then
             rs.Close()
-            rvErrorHandler(20001, "Invalid SKU (alias): " & v_strAlias)
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid SKU (alias): " & v_strAlias)
             Exit Sub
         End If
 

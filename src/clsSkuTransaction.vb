@@ -38,7 +38,7 @@ Public Class clsSkuTransaction
         Try
             ' An unknown code goes to rvErrorHandler. If that returns, every field keeps its default.
             If rs.EOF Then
-                rvErrorHandler(20001, "Unsupported Inventory Transaction: " & i_tran_code)
+                rvErrorHandler(ERROR_USER_DEFINED, "Unsupported Inventory Transaction: " & i_tran_code)
             Else
                 tran_code = i_tran_code
                 tran_desc = rs(0).Value

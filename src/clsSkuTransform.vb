@@ -40,7 +40,7 @@ Public Class clsSkuTransform
                 " where transform_no = " & v_intTranformNo
         rs = getRs(strSql, False)
         If rs.EOF Then
-            rvErrorHandler(20001, "Sku Transform doesnt exist.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Sku Transform doesnt exist.")
         End If
 
         intTransformNo = v_intTranformNo
@@ -118,7 +118,7 @@ Public Class clsSkuTransform
         ' fnValidateProperties.
         If intXfmType = eXfmType.OneToMany And _
         colFromXfmDetl.Count > 0 Then
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
                         "For 'One To Many' " & _
                         "Transformation, only one " & _
                         "'From Sku' can exist")
@@ -137,7 +137,7 @@ Public Class clsSkuTransform
 
         If intXfmType = eXfmType.ManyToOne And _
         colToXfmDetl.Count > 0 Then
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
                         "For 'Many To One' " & _
                         "Transformation, only one " & _
                         "'To Sku' can exist")
@@ -161,7 +161,7 @@ Public Class clsSkuTransform
         Dim lngCostToXfmDetl As Double = 0
 
         If objectStatus <> eObjStatus.StatusNew Then
-            rvErrorHandler(20001, "Existing Transform cannot be saved.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Existing Transform cannot be saved.")
         End If
 
         If fnValidateProperties() = False Then
@@ -235,34 +235,34 @@ Public Class clsSkuTransform
     Private Function fnValidateProperties() As Boolean
 
         If objReason Is Nothing Then
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
                 "Reason is mandatory")
         End If
 
         Select Case intXfmType
             Case eXfmType.OneToMany
                 If Not colFromXfmDetl.Count = 1 Then
-                    rvErrorHandler(20001, _
+                    rvErrorHandler(ERROR_USER_DEFINED, _
                         "Invalid From SKU for One-To-Many Transform")
                 End If
                 If colToXfmDetl.Count = 0 Then
-                    rvErrorHandler(20001, _
+                    rvErrorHandler(ERROR_USER_DEFINED, _
                         "Atleast one 'To' SKU needed One-To-Many Transform")
                 End If
             Case eXfmType.ManyToOne
                 If colFromXfmDetl.Count = 0 Then
-                    rvErrorHandler(20001, _
+                    rvErrorHandler(ERROR_USER_DEFINED, _
                         "Atleast one 'Fromo' SKU needed Many-To-One Transform")
                 End If
                 If Not colToXfmDetl.Count = 1 Then
-                    rvErrorHandler(20001, _
+                    rvErrorHandler(ERROR_USER_DEFINED, _
                         "Invalid To SKU for Many-To-One Transform")
                 End If
         End Select
 
         ' -1 is the value the parameterless constructor sets.
         If Wh = -1 Then
-            rvErrorHandler(20001, _
+            rvErrorHandler(ERROR_USER_DEFINED, _
                 "Warehouse must be spacified.")
         End If
 

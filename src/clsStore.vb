@@ -27,7 +27,7 @@ Public Class clsStore
         ' An unknown id goes to rvErrorHandler and leaves every field empty.
         If rs.EOF Then
             rs.Close()
-            rvErrorHandler(20001, "Invalid Store : " & v_StoreId)
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid Store : " & v_StoreId)
         Else
             store_id = v_StoreId
             StoreName = rs(0).Value
@@ -60,7 +60,7 @@ Public Class clsStore
             If objectStatus = eObjStatus.StatusNew Then
                 store_id = Value
             Else
-                rvErrorHandler(20001, "Store Number cant be modified")
+                rvErrorHandler(ERROR_USER_DEFINED, "Store Number cant be modified")
             End If
         End Set
     End Property

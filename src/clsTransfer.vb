@@ -185,14 +185,14 @@ Public Class clsTransfer
         ' against ToWh.
         If isExecuting Then
             'Post to Accounts
-            v_objAcctTran = New clsAccountTran(20)
+            v_objAcctTran = New clsAccountTran(AccountMaster.eAcctCodes.acctTranferOut)
             v_objAcctTran.PartyId = -1
             v_objAcctTran.TranAmount = v_dblTotVal
             v_objAcctTran.XrefNo = intTransferNo
             v_objAcctTran.Wh = Me.FromWh
             v_objAcctTran.Save(Nothing)
 
-            v_objAcctTran = New clsAccountTran(21)
+            v_objAcctTran = New clsAccountTran(AccountMaster.eAcctCodes.acctTransferIn)
             v_objAcctTran.PartyId = -1
             v_objAcctTran.TranAmount = v_dblTotVal
             v_objAcctTran.XrefNo = intTransferNo

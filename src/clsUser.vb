@@ -28,7 +28,7 @@ Public Class clsUser
                 " from sys_user " & _
                 " where lower(user_id) = '" & DBS(LCase(v_strUserId)) & "'"
         rsTemp = getRs(strSql, False)
-        If rsTemp.EOF = True Then rvErrorHandler(20001, "User doesnt exist")
+        If rsTemp.EOF = True Then rvErrorHandler(ERROR_USER_DEFINED, "User doesnt exist")
         strUserId = rsTemp(0).Value
         Name = rsTemp(1).Value
         strPassword = rsTemp(2).Value
@@ -116,7 +116,7 @@ Public Class clsUser
         If colAccess.Contains(v_strStreenName) = True Then
             Return colAccess.Item(v_strStreenName)
         Else
-            Dim objAccess As clsUserAccess = addFormUserAccess(v_strStreenName, 1)
+            Dim objAccess As clsUserAccess = addFormUserAccess(v_strStreenName, clsUserAccess.eAccessTypes.View)
             Return objAccess
         End If
     End Function
@@ -158,7 +158,7 @@ Public Class clsUser
             If objectStatus = eObjStatus.StatusNew Then
                 strUserId = Value
             Else
-                rvErrorHandler(20001, "User Id cant be modified for an existing user")
+                rvErrorHandler(ERROR_USER_DEFINED, "User Id cant be modified for an existing user")
             End If
         End Set
     End Property

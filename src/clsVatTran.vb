@@ -76,7 +76,7 @@ Public Class clsVatTran
             ' Monitory transactions take their amount from the tenders, so a direct amount is
             ' refused.
             If objVatTranMaster.isMonitory Then
-                modCommon.rvErrorHandler(20001, "Monitory transaction. Tender details are needed")
+                modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Monitory transaction. Tender details are needed")
             Else
                 dblAmount = value
             End If
@@ -86,12 +86,12 @@ Public Class clsVatTran
         Get
             Tenders = colTenders
             If colTenders Is Nothing Then
-                modCommon.rvErrorHandler(20001, "This functionality isnt yet incorporated.")
+                modCommon.rvErrorHandler(ERROR_USER_DEFINED, "This functionality isnt yet incorporated.")
             End If
         End Get
         Set(ByVal Value As Collection)
             ' Assigning tenders replaces the amount with their sum. An empty collection gives 0.
-            If Not (objVatTranMaster.isMonitory) Then modCommon.rvErrorHandler(20001, "Tenders can be used only for Monitory type of transactions. Use TranAmount property.")
+            If Not (objVatTranMaster.isMonitory) Then modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Tenders can be used only for Monitory type of transactions. Use TranAmount property.")
             colTenders = value
             subRecalculateTranAmt()
         End Set
@@ -154,7 +154,7 @@ Public Class clsVatTran
             End With
             objAccountTran = Nothing
         Else
-            modCommon.rvErrorHandler(20001, "Cannot be updated.")
+            modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Cannot be updated.")
             strStrg_1 = "update vat_tran_data year = " & Year & _
                                      "month = " & Month & _
                                      "tran_code = " & TranCode & _

@@ -31,7 +31,7 @@ Public Class clsVatTranMaster
         l_rs = getRs(l_strSQL, False)
         If l_rs.EOF Then
             l_rs.Close()
-            rvErrorHandler(20001, "Vat Tran Code not found")
+            rvErrorHandler(ERROR_USER_DEFINED, "Vat Tran Code not found")
         End If
         VatTranCode = v_intVatTranCode
         Description = l_rs(0).Value
@@ -69,7 +69,7 @@ Public Class clsVatTranMaster
                 l_rs = getRs(l_strSQL, False)
                 If l_rs.EOF Then
                     l_rs.Close()
-                    rvErrorHandler(20001, "Acct Tran Code not found for Vat Code " & VatTranCode)
+                    rvErrorHandler(ERROR_USER_DEFINED, "Acct Tran Code not found for Vat Code " & VatTranCode)
                 End If
                 l_blnMonitory = DbToBool(l_rs(0).Value)
                 l_rs.Close()

@@ -22,7 +22,7 @@ Public Class clsWarehouse
         l_rs = getRs(l_strSql, False)
         ' If no row is found, no field is set here.
         If l_rs.EOF Then
-            rvErrorHandler(20001, "Invalid Warehouse : " & i_wh_id)
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid Warehouse : " & i_wh_id)
         Else
             wh_id = i_wh_id
             wh_name = l_rs(0).Value
@@ -87,7 +87,7 @@ Public Class clsWarehouse
             If objectStatus = eObjStatus.StatusNew Then
                 wh_id = value
             Else
-                rvErrorHandler(20001, "WH Id cant be changed for existing wh")
+                rvErrorHandler(ERROR_USER_DEFINED, "WH Id cant be changed for existing wh")
             End If
         End Set
     End Property

@@ -24,7 +24,7 @@ Public Class frmAccountLookUp
         txtAcctCode.Text = ""
         txtAcctDesc.Text = ""
         grdAcctLookup.Rows.Clear()
-        subShowAccounts(fnSearchAcctCode(-256, "", -256, blnEntryGuide))
+        subShowAccounts(fnSearchAcctCode(NULL_CODE, "", NULL_CODE, blnEntryGuide))
     End Sub
 
     Private Sub subHideMe(ByVal v_blnOkClick As Boolean)
@@ -73,13 +73,13 @@ Public Class frmAccountLookUp
 
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
         On Error GoTo LocalErr
-        Dim intAcctCode As Integer = -256
+        Dim intAcctCode As Integer = NULL_CODE
         Dim colTemp As Collection
 
         If IsNumeric(txtAcctCode.Text) Then
             intAcctCode = CInt(Val(txtAcctCode.Text))
         End If
-        colTemp = fnSearchAcctCode(intAcctCode, Trim(txtAcctDesc.Text), -256, blnEntryGuide)
+        colTemp = fnSearchAcctCode(intAcctCode, Trim(txtAcctDesc.Text), NULL_CODE, blnEntryGuide)
 
         ' When nothing matches, the grid keeps its previous rows.
         If colTemp Is Nothing Then

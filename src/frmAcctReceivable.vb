@@ -31,7 +31,7 @@ L0:     frmError.showForm()
         On Error GoTo L0
         Dim objParty As clsParty
 
-        objParty = fnPartyLookup(Trim(txtPartyId.Text), -256)
+        objParty = fnPartyLookup(Trim(txtPartyId.Text), NULL_CODE)
 
         If Not objParty Is Nothing Then
             subShowParty(objParty)

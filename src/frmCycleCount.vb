@@ -522,7 +522,7 @@ ErrorHandler:
         objfrmGenReport = New frmGenReport()
         objfrmGenReport.MdiParent = mdiMain
         objfrmGenReport.Show()
-        objReport = New clsGenReport(14, objfrmGenReport)
+        objReport = New clsGenReport(clsGenReport.eReportTypes.CycleCountWorksheet, objfrmGenReport)
         objfrmGenReport.showReport(objReport)
         ' Filters must be set after showReport and before FetchResults, or the results are not
         ' limited to this count.

@@ -142,7 +142,7 @@ L0:
             End If
         Else
             ' An empty result means the discount was found and objDiscount filled.
-            If fnValidateDiscountCode(txtDiscountId.Text, objDiscount, 15, False, True) = "" Then
+            If fnValidateDiscountCode(txtDiscountId.Text, objDiscount, clsDiscount.DISCOUNT_TYPE_ALL, False, True) = "" Then
                 Call subShowDiscount(objDiscount)
                 ' Only edit state unlocks the fields; view and delete show the discount read-only.
                 If intFormState = eFormState.statEdit Then
@@ -246,7 +246,7 @@ L0:
                 End If
             Else
                 ' In edit and delete state the ID must resolve to an existing discount.
-                strResult = fnValidateDiscountCode(txtDiscountId.Text, objDiscount, 15, False, False)
+                strResult = fnValidateDiscountCode(txtDiscountId.Text, objDiscount, clsDiscount.DISCOUNT_TYPE_ALL, False, False)
                 If strResult <> "" Then
                     If strMsg = "" Then
                         txtDiscountId.Focus()

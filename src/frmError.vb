@@ -13,7 +13,7 @@ Public Class frmError
         If Err.Number = 0 Then Exit Sub 'Just exit!
         Select Case Err.Number
             ' Error 20001 takes its text from sys_last_error instead of Err.Description.
-            Case 20001
+            Case ERROR_USER_DEFINED
                 txtDescription.Text = sys_last_error
             Case Else
                 txtDescription.Text = Err.Description

@@ -29,7 +29,7 @@ ErrorHandler:
         isLookupSelected = False
         ' A report without a lookup key is rejected before any filters or columns are built.
         If objGenReport.isLookupAlso = False Then
-            rvErrorHandler(20001, "This report cannot be invoked as a lookup as we dont have any lookup key")
+            rvErrorHandler(ERROR_USER_DEFINED, "This report cannot be invoked as a lookup as we dont have any lookup key")
             Exit Sub
         End If
         Call objGenReport.ShowFilters()
@@ -74,7 +74,7 @@ ErrorHandler:
     Private Sub cmdPartyLookup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPartyLookup.Click
         On Error GoTo ErrorHandler
         Dim objParty As clsParty
-        objParty = fnPartyLookup("", -256)
+        objParty = fnPartyLookup("", NULL_CODE)
         Call subShowParty(objParty)
         Exit Sub
 ErrorHandler:
@@ -535,7 +535,7 @@ ErrorHandler:
     Dim isLookupSelected As Boolean = False
     Public Function getSelectedKey() As String
         Dim strTmpVar As String = ""
-        If intInvokeMethod <> eInvokeMethod.Lookup Then rvErrorHandler(20001, "This function can be invoked only when this screen is invoked as Lookup")
+        If intInvokeMethod <> eInvokeMethod.Lookup Then rvErrorHandler(ERROR_USER_DEFINED, "This function can be invoked only when this screen is invoked as Lookup")
         ' Returns "" unless a row was double-clicked in lookup mode and a row is still selected.
         ' Cancel or closing the dialog leaves isLookupSelected False.
         If isLookupSelected = True And grdResult.SelectedRows.Count > 0 Then
