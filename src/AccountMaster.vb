@@ -117,18 +117,18 @@ Public Class AccountMaster
     ''' </summary>
     Public Function isEntryGuideCode() As Boolean
         Dim strSql As String
-        Dim cbnrRefer As ADODB.Recordset
+        Dim rsEntryGuide As ADODB.Recordset
 
         ' Queries the database on every call, and Save validation calls it on each save.
         strSql = " select 1 from entry_guide where acct_code = " & acct_code
-        cbnrRefer = getRs(strSql, False)
+        rsEntryGuide = getRs(strSql, False)
 
-        If cbnrRefer.EOF Then
+        If rsEntryGuide.EOF Then
             isEntryGuideCode = False
         Else
             isEntryGuideCode = True
         End If
-        cbnrRefer.Close()
+        rsEntryGuide.Close()
 
     End Function
 
@@ -141,7 +141,7 @@ Public Class AccountMaster
     ''' an unknown code.
     ''' </summary>
     Public Sub New(ByVal v_AccountCode As Int32, Optional ByVal v_blnEntryGuideOnly As Boolean = False)
-        Dim cbnr As ADODB.Recordset
+        Dim rsAcct As ADODB.Recordset
         Dim strSql As String
 
 
@@ -153,18 +153,18 @@ Public Class AccountMaster
             strSql = strSql & " and exists (select 1 from entry_guide where acct_code = " & v_AccountCode & ") "
         End If
 
-        cbnr = getRs(strSql, False)
+        rsAcct = getRs(strSql, False)
 
-        If cbnr.EOF Then
-            cbnr.Close()
+        If rsAcct.EOF Then
+            rsAcct.Close()
             Call WELNOLIN.rvErrorHandler(ERROR_USER_DEFINED, "Invalid Account Code / Entry Guide code")
         End If
         acct_code = v_AccountCode
-        acct_desc = CStr(cbnr.Fields(0).Value)
-        acct_type = CType(cbnr.Fields(1).Value, eAccountType)
-        blnMonitory = DbToBool(CInt(cbnr.Fields(2).Value))
-        intProfitLossFlag = CType(cbnr.Fields(3).Value, eProfitLossFlag)
-        cbnr.Close()
+        acct_desc = CStr(rsAcct.Fields(0).Value)
+        acct_type = CType(rsAcct.Fields(1).Value, eAccountType)
+        blnMonitory = DbToBool(CInt(rsAcct.Fields(2).Value))
+        intProfitLossFlag = CType(rsAcct.Fields(3).Value, eProfitLossFlag)
+        rsAcct.Close()
     End Sub
 #End Region
 
@@ -181,7 +181,7 @@ Public Class AccountMaster
     ' Utiity functions =======================================
 #Region "6. Get all accounts"
     Public Shared Function getAllAccounts() As Collection
-        Dim cbnrTrans As ADODB.Recordset
+        Dim rsAccounts As ADODB.Recordset
         Dim strSql As String
         Dim v_AccountCodes As New Collection
         Dim objAccount As AccountMaster
@@ -189,26 +189,26 @@ Public Class AccountMaster
         strSql = "select acct_code, description, acct_type, monitory, pl_flag " & _
                     " from account_master " & _
                     " order by acct_code "
-        cbnrTrans = getRs(strSql, False)
+        rsAccounts = getRs(strSql, False)
 
-        Do While cbnrTrans.EOF = False
+        Do While rsAccounts.EOF = False
             objAccount = New AccountMaster
 
             With objAccount
-                .acct_code = CInt(cbnrTrans.Fields(0).Value)
-                .acct_desc = CStr(cbnrTrans.Fields(1).Value)
-                .acct_type = CType(cbnrTrans.Fields(2).Value, eAccountType)
-                .blnMonitory = DbToBool(CInt(cbnrTrans.Fields(3).Value))
-                .intProfitLossFlag = CType(cbnrTrans.Fields(4).Value, eProfitLossFlag)
+                .acct_code = CInt(rsAccounts.Fields(0).Value)
+                .acct_desc = CStr(rsAccounts.Fields(1).Value)
+                .acct_type = CType(rsAccounts.Fields(2).Value, eAccountType)
+                .blnMonitory = DbToBool(CInt(rsAccounts.Fields(3).Value))
+                .intProfitLossFlag = CType(rsAccounts.Fields(4).Value, eProfitLossFlag)
             End With
             ' Keyed by the code as text, so callers can look an account up with CStr(code). A
             ' repeated code makes Add fail.
             v_AccountCodes.Add(objAccount, CStr(objAccount.AcctCode))
             ' Create a new instance the  for the next item
-            cbnrTrans.MoveNext()
+            rsAccounts.MoveNext()
         Loop
 
-        cbnrTrans.Close()
+        rsAccounts.Close()
         Return v_AccountCodes
     End Function
 #End Region

@@ -264,13 +264,13 @@ Public Class clsAccountTran
 #End Region
 
 #Region "3.Save a new instruction to the database from the class object"
-    Public Function Save(Optional ByVal clnAccontTranNo As Collection = Nothing) As Boolean
-        ' 1. If clnAccontTranNo is null, implies that knock-off should happen against
+    Public Function Save(Optional ByVal clnAccountTranNo As Collection = Nothing) As Boolean
+        ' 1. If clnAccountTranNo is null, implies that knock-off should happen against
         '       the existing transactions
         ' 2. Else, will mean that knock-off must happen against the transactions 
-        '       in the clnAccontTranNo
+        '       in the clnAccountTranNo
         Dim strPrimTrans As String
-        Dim cbnr As ADODB.Recordset
+        Dim rsOpenTrans As ADODB.Recordset
         Dim lng_acct_tran_no As Long
         Dim dbl_pend_amount As Double
         Dim strSql As String
@@ -370,8 +370,8 @@ Public Class clsAccountTran
             ' Caller numbers are joined for the IN clause, so "101" and "205" give "101,205"; Mid
             ' drops the leading comma. An empty collection leaves this blank and falls back to the
             ' plain oldest-first query.
-            If clnAccontTranNo Is Nothing = False Then
-                For Each strSingleTran In clnAccontTranNo
+            If clnAccountTranNo Is Nothing = False Then
+                For Each strSingleTran In clnAccountTranNo
                     strPrimTrans = strPrimTrans & "," & strSingleTran
                 Next
                 strPrimTrans = Mid(strPrimTrans, 2)
@@ -415,15 +415,15 @@ Public Class clsAccountTran
                         " order by alt_sort, tran_date, acct_tran_no"
             End If
 
-            cbnr = getRs(strSql, False)
+            rsOpenTrans = getRs(strSql, False)
 
             ' Knock-off: this entry's pending amount is used up against the opposite entries in
             ' the order the query returns them, and the loop stops once it is under 0.00999. With 100
             ' pending and open entries of 30 and 90, the first drops to 0 (allocating 30, leaving
             ' 70) and the second drops to 20 (allocating 70, leaving 0).
-            Do While ((cbnr.EOF = False) And (pend_amount > 0.00999))
-                lng_acct_tran_no = CLng(cbnr.Fields(0).Value)
-                dbl_pend_amount = CDbl(cbnr.Fields(1).Value)
+            Do While ((rsOpenTrans.EOF = False) And (pend_amount > 0.00999))
+                lng_acct_tran_no = CLng(rsOpenTrans.Fields(0).Value)
+                dbl_pend_amount = CDbl(rsOpenTrans.Fields(1).Value)
                 ' This entry still has more than the opposite entry: close that one fully and
                 ' carry the rest on.
                 If pend_amount > dbl_pend_amount Then
@@ -465,9 +465,9 @@ Public Class clsAccountTran
                     pend_amount = 0
                 End If
 
-                cbnr.MoveNext()
+                rsOpenTrans.MoveNext()
             Loop
-            cbnr.Close()
+            rsOpenTrans.Close()
 
             ' Update the pending amount
             strSql = " update account_tran_data " & _
@@ -579,7 +579,7 @@ Public Class clsAccountTran
         Dim clnAcctTrans As New Collection
         Dim objTran As clsAccountTran
 
-        Dim cbnr As ADODB.Recordset
+        Dim rsTrans As ADODB.Recordset
         Dim strSql As String
 
         ' Sales related accounts
@@ -591,15 +591,15 @@ Public Class clsAccountTran
                     ", " & AccountMaster.eAcctCodes.acctCustPay & _
                     ", " & AccountMaster.eAcctCodes.acctCustPayBack & ")"
 
-        cbnr = getRs(strSql, False)
+        rsTrans = getRs(strSql, False)
 
-        Do While ((cbnr.EOF = False))
-            objTran = New clsAccountTran(CLng(cbnr.Fields(0).Value), True)
+        Do While ((rsTrans.EOF = False))
+            objTran = New clsAccountTran(CLng(rsTrans.Fields(0).Value), True)
             clnAcctTrans.Add(objTran)
 
-            cbnr.MoveNext()
+            rsTrans.MoveNext()
         Loop
-        cbnr.Close()
+        rsTrans.Close()
 
         If clnAcctTrans.Count = 0 Then
             Return Nothing
@@ -614,7 +614,7 @@ Public Class clsAccountTran
         Dim clnAcctTrans As New Collection
         Dim objTran As clsAccountTran
 
-        Dim cbnr As ADODB.Recordset
+        Dim rsTrans As ADODB.Recordset
         Dim strSql As String
 
 
@@ -624,15 +624,15 @@ Public Class clsAccountTran
                     " where xref_tran_no = " & intReceiptNo & _
                     " and acct_code in (" & AccountMaster.eAcctCodes.acctVendRcpt & ")"
 
-        cbnr = getRs(strSql, False)
+        rsTrans = getRs(strSql, False)
 
-        Do While ((cbnr.EOF = False))
-            objTran = New clsAccountTran(CLng(cbnr.Fields(0).Value), True)
+        Do While ((rsTrans.EOF = False))
+            objTran = New clsAccountTran(CLng(rsTrans.Fields(0).Value), True)
             clnAcctTrans.Add(objTran)
 
-            cbnr.MoveNext()
+            rsTrans.MoveNext()
         Loop
-        cbnr.Close()
+        rsTrans.Close()
 
         If clnAcctTrans.Count = 0 Then
             Return Nothing

@@ -667,8 +667,8 @@ l_ErrTrap:
     End Function
 
     Private Shared Function fnCustomerRating(ByVal CloseDate As Date) As Boolean
-        Dim lngRating As Double
-        Dim v_max, v_twelve, v_min As Double
+        Dim dblRating As Double
+        Dim v_max, v_maxRating, v_min As Double
         Dim v_windowWidth As Integer, v_windowTrough As Integer
         Dim v_dateLastMonth As Date, v_noMonth As Integer
         Dim v_rsCust As ADODB.Recordset, v_rsParty As ADODB.Recordset
@@ -746,10 +746,10 @@ l_ErrTrap:
 
 
         Dim v_partyNoCurrent As Integer
-        Dim v_noOfMonthX As Integer
+        Dim v_monthGap As Integer
 
         v_partyNoCurrent = -1
-        lngRating = 0
+        dblRating = 0
 
         Do While (Not v_rsCust.EOF)
             ' Rows arrive grouped by party_id. A change of party means the previous party's total
@@ -758,23 +758,23 @@ l_ErrTrap:
             If v_partyNoCurrent <> v_rsCust.Fields(1).Value _
                     And Not (v_partyNoCurrent = -1) Then
                 l_strSQL = "update party " _
-                            & " set rating  = " & lngRating _
+                            & " set rating  = " & dblRating _
                             & " where party_id = " & v_partyNoCurrent
                 execCmd(l_strSQL)
-                lngRating = 0
+                dblRating = 0
             End If
             v_partyNoCurrent = v_rsCust.Fields(1).Value
 
-            v_noOfMonthX = fnMonthGap(v_noMonth, v_rsCust.Fields(0).Value)
+            v_monthGap = fnMonthGap(v_noMonth, v_rsCust.Fields(0).Value)
             ' Months more than windowWidth back add nothing.
-            If v_noOfMonthX <= v_windowWidth Then
+            If v_monthGap <= v_windowWidth Then
                 ' Each month's weight falls linearly with its age: min + (max - min) / (width -
                 ' trough) * (width + 1 - gap), times that month's spend. With trough 0, max 2,
                 ' width 12 and min 1, a spend of 100 in the rated month (gap 0) adds 208.33, and
                 ' the same spend twelve months back adds 108.33. Width must differ from trough, or
                 ' this step divides by zero.
-                lngRating = lngRating + (v_min + (v_max - v_min) / _
-                (v_windowWidth - v_windowTrough) * (v_windowWidth + 1 - v_noOfMonthX)) _
+                dblRating = dblRating + (v_min + (v_max - v_min) / _
+                (v_windowWidth - v_windowTrough) * (v_windowWidth + 1 - v_monthGap)) _
                     * v_rsCust.Fields(2).Value
             End If
 
@@ -786,7 +786,7 @@ l_ErrTrap:
         ' the sentinel is still -1 and nothing is written.
         If Not v_partyNoCurrent = -1 Then
             l_strSQL = "update party " _
-                        & " set rating  = " & lngRating _
+                        & " set rating  = " & dblRating _
                         & " where party_id = " & v_partyNoCurrent
             execCmd(l_strSQL)
         End If
@@ -795,12 +795,12 @@ l_ErrTrap:
         l_strSQL = "select max(rating) from party where party_id <> " & 0
         v_rsCust = getRs(l_strSQL, False)
         If Not v_rsCust.EOF Then
-            v_twelve = NVL(v_rsCust.Fields(0).Value, 0)
+            v_maxRating = NVL(v_rsCust.Fields(0).Value, 0)
             ' Dividing by the highest rating makes the top party exactly 1 and every other score
             ' at most 1. When the maximum is 0 or null, ratings are left as they are.
-            If v_twelve > 0 Then
+            If v_maxRating > 0 Then
                 l_strSQL = "update party" _
-                        & " set rating = rating / " & v_twelve
+                        & " set rating = rating / " & v_maxRating
                 execCmd(l_strSQL)
 
             End If

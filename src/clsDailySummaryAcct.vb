@@ -19,18 +19,18 @@ Public Class clsDailySummaryAcct
     ''' </summary>
     Public Shared Function getDailyAcctSummary(ByVal v_intWh As Integer, ByVal v_TranDate As Date) As Collection
         Dim rs As ADODB.Recordset
-        Dim mysql As String
+        Dim strSql As String
         Dim objDsAcct As clsDailySummaryAcct
         Dim colDsAcct As New Collection
 
-        mysql = "select dda.acct_code, am.description, dbe.value, dda.amount " & _
+        strSql = "select dda.acct_code, am.description, dbe.value, dda.amount " & _
                 " from daily_data_accounts dda, account_master am, database_enum dbe " & _
                 " where dda.tran_date = '" & modCommon.formatDate(v_TranDate) & "'" & _
                 " and dda.wh = " & v_intWh & _
                 " and dda.acct_code = am.acct_code " & _
                 " and dbe.enum_id = 1 and dbe.key = am.acct_type::text " & _
                 " order by 1"
-        rs = modCommon.getRs(mysql, False)
+        rs = modCommon.getRs(strSql, False)
         While Not rs.EOF
             objDsAcct = New clsDailySummaryAcct(v_TranDate)
             objDsAcct.Wh = v_intWh

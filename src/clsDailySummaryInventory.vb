@@ -58,7 +58,7 @@ Public Class clsDailySummaryInventory
     ''' </summary>
     Public Sub New(ByVal v_intWh As Integer, ByVal v_TranDate As Date)
         Dim rsSkuSummary As ADODB.Recordset
-        Dim mysql As String
+        Dim strSql As String
         Dim objDsInv As clsDailySummaryInventory
 
         Sku = 0
@@ -70,7 +70,7 @@ Public Class clsDailySummaryInventory
         TranDate = v_TranDate
         Wh = v_intWh
         intAggrLevel = eAggrLevel.WarehouseLevel
-        mysql = "select dds.sku, p.long_desc, p.dept_id, sales_qty, sales_retail, sales_promo, sales_discount, sales_cost, sales_tax, return_qty, " & _
+        strSql = "select dds.sku, p.long_desc, p.dept_id, sales_qty, sales_retail, sales_promo, sales_discount, sales_cost, sales_tax, return_qty, " & _
                 "return_retail, return_promo, return_cost, return_tax, purchase_qty, purchase_cost, purchase_retail, rtv_qty, rtv_cost, rtv_retail, shrink_qty, " & _
                 "shrink_cost, shrink_retail, opening_qty, opening_cost, opening_retail, closing_qty, closing_cost, closing_retail, on_order_qty " & _
                 " from daily_data_sku dds, product p " & _
@@ -78,7 +78,7 @@ Public Class clsDailySummaryInventory
                 " and wh = " & v_intWh & _
                 " and dds.sku = p.sku " & _
                 " order by dds.sku "
-        rsSkuSummary = modCommon.getRs(mysql, False)
+        rsSkuSummary = modCommon.getRs(strSql, False)
         ' Both collections must exist before the loop, because the two add methods write into
         ' them.
         colDeptSummary = New Collection

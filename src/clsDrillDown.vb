@@ -271,9 +271,9 @@ Public Class clsDrillDown
     ''' </summary>
     Private Function fnGetElementText(ByVal v_strXml As String, ByVal v_strTag As String, Optional ByVal v_strTagAlias As String = "SonOfAdam") As String
 
-        Dim nt As New System.Xml.NameTable
-        Dim nsmgr As New System.Xml.XmlNamespaceManager(nt)
-        Dim xpc As XmlParserContext
+        Dim objNameTable As New System.Xml.NameTable
+        Dim nsmgr As New System.Xml.XmlNamespaceManager(objNameTable)
+        Dim objParserContext As XmlParserContext
         Dim reader As XmlTextReader
 
         Dim strReturn As String = ""
@@ -283,10 +283,10 @@ Public Class clsDrillDown
         ' The input is parsed as an element fragment, so several top-level elements without a
         ' single root are accepted. The manager lets a "GenReport:" prefix resolve without being
         ' declared in the text.
-        xpc = New XmlParserContext(Nothing, nsmgr, Nothing, XmlSpace.None)
+        objParserContext = New XmlParserContext(Nothing, nsmgr, Nothing, XmlSpace.None)
 
         strTmp = ""
-        reader = New XmlTextReader(v_strXml, XmlNodeType.Element, xpc)
+        reader = New XmlTextReader(v_strXml, XmlNodeType.Element, objParserContext)
         Do While reader.Read()
             ' Names are compared as written, including any prefix, so "GenReport:sku" does not
             ' match "sku".

@@ -54,7 +54,7 @@ Public Class clsGenReport
     Public Const FILTER_GAP_LARGE As Integer = 5
     Public Const FILTER_GAP_SMALL As Integer = 2
     Public Const FILTER_DISTANCE_LARGE As Integer = 300
-    Public Const FILTER_NEXT_ROW_HEIGT As Integer = 30
+    Public Const FILTER_NEXT_ROW_HEIGHT As Integer = 30
     Public Const FILTER_START As String = "A4"
 
     ''' <summary>
@@ -399,9 +399,9 @@ Public Class clsGenReport
         On Error GoTo L0
         ' Any failure to start Excel returns Nothing, which SaveToExcel reports as Excel not being
         ' installed.
-        Dim obj = CreateObject("Excel.Application")
+        Dim objExcel = CreateObject("Excel.Application")
 
-        Return obj
+        Return objExcel
 
 L0:
         Return Nothing
@@ -486,7 +486,7 @@ L0:
         ' The first written filter is compared with (0, 0). Example: previous y 10 and current y
         ' 50 differ by 40, which is over 30, so a new row starts at column 0. On the same row, an
         ' x gap of 400 adds 5 columns; smaller gaps add 2.
-        If Math.Abs(intCurY - intPrevY) > FILTER_NEXT_ROW_HEIGT Then
+        If Math.Abs(intCurY - intPrevY) > FILTER_NEXT_ROW_HEIGHT Then
             '   if the current and last filter's y coordinate are too far apart, go to next row
             '   keep a minimum gap of 1 column
             intRow += 1
@@ -575,7 +575,7 @@ L0:
     ' ####################################################################################################################
     Public Function ExportToXML() As String
         ExportToXML = ""
-        Dim xEventCache As New System.Diagnostics.TraceEventCache
+        Dim objTraceCache As New System.Diagnostics.TraceEventCache
 
         If isDataChangedAfterLastFetch() = True Then
             rvErrorHandler(ERROR_USER_DEFINED, "Please refresh screen (Press Fetch button)")
@@ -583,7 +583,7 @@ L0:
 
         ' The file name is the same for every export from one process, so repeated exports
         ' overwrite the earlier file.
-        ExportToXML = XML_EXPORT_PATH & strTagName & xEventCache.ProcessId & ".xml"
+        ExportToXML = XML_EXPORT_PATH & strTagName & objTraceCache.ProcessId & ".xml"
 
         Dim objXmlWriter As System.Xml.XmlWriter = System.Xml.XmlWriter.Create(ExportToXML)
         Try
@@ -654,7 +654,7 @@ L0:
     '   Create a text file with header and columns in 132 col format
     Public Function ExportToText() As String
         Dim strFilename As String = ""
-        Dim xEventCache As New System.Diagnostics.TraceEventCache
+        Dim objTraceCache As New System.Diagnostics.TraceEventCache
 
         If isDataChangedAfterLastFetch() = True Then
             rvErrorHandler(ERROR_USER_DEFINED, "Please refresh screen (Press Fetch button)")
@@ -662,7 +662,7 @@ L0:
 
         ' The name is built the same way as the XML export, so a later text export from the same
         ' process overwrites this file.
-        strFilename = TEXT_EXPORT_PATH & strTagName & xEventCache.ProcessId & ".txt"
+        strFilename = TEXT_EXPORT_PATH & strTagName & objTraceCache.ProcessId & ".txt"
 
         Dim objWriter As IO.StreamWriter = New IO.StreamWriter(strFilename)
         Try
@@ -708,7 +708,7 @@ L0:
             strValue = tmpFilter.getText()
             If strValue = "" Then strValue = "All"
             strLine = strLine & fnFormatStr(strValue, 15, clsReportColumn.eAlignment.Left)
-            strLine = strLine & fnFormatStr(tmpFilter.getValueDesc(), FILTER_NEXT_ROW_HEIGT, clsReportColumn.eAlignment.Left)
+            strLine = strLine & fnFormatStr(tmpFilter.getValueDesc(), FILTER_NEXT_ROW_HEIGHT, clsReportColumn.eAlignment.Left)
             objStreamWriter.WriteLine(strLine)
             intLineNo = intLineNo + 1
         Next

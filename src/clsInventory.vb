@@ -215,7 +215,7 @@ Public Class clsInventory
     End Sub
 
     Public Sub InventoryCount(ByVal v_PhysicalQty As Double, ByVal v_intReason As Integer)
-        Dim modid As Long
+        Dim lngLimboNo As Long
         Dim oAccountRule As clsAccountTran
         Dim oProduct As clsProduct
 
@@ -227,14 +227,14 @@ Public Class clsInventory
         End If
         If avail_qty > v_PhysicalQty Then
             ' shrinkage because available more than physically.
-            modid = PostLimbo(avail_qty - v_PhysicalQty, clsReason.eStandardReasons.Lost, -1)
+            lngLimboNo = PostLimbo(avail_qty - v_PhysicalQty, clsReason.eStandardReasons.Lost, -1)
             PostTransaction(avail_qty, v_PhysicalQty, clsSkuTransaction.eTranCode.Lost, v_intReason)
 
             ' 10 is Shrinkage
             oAccountRule = New clsAccountTran(AccountMaster.eAcctCodes.acctMerchLost)
         Else
             ' positive adjustment because available less than physically.
-            modid = PostLimbo(v_PhysicalQty - avail_qty, clsReason.eStandardReasons.Found, -1)
+            lngLimboNo = PostLimbo(v_PhysicalQty - avail_qty, clsReason.eStandardReasons.Found, -1)
             PostTransaction(avail_qty, v_PhysicalQty, clsSkuTransaction.eTranCode.Found, v_intReason)
 
             ' 9 is Counting adjustment Changes.
@@ -247,7 +247,7 @@ Public Class clsInventory
         oAccountRule.PartyId = -1
         ' The accounting entry points to the limbo row through the sequence number PostLimbo
         ' returns.
-        oAccountRule.XrefNo = modid
+        oAccountRule.XrefNo = lngLimboNo
         ' The amount must be computed before avail_qty is overwritten below, because it uses the
         ' old quantity. For example, avail 10, physical 7 and cost 2.5 give 7.5.
         oAccountRule.TranAmount = oProduct.Cost * (Math.Abs(avail_qty - v_PhysicalQty))

@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Public Class clsProduct
-    Public Const DEFALUT_BARCODE_OFFSET = 10000
+    Public Const DEFAULT_BARCODE_OFFSET = 10000
 
     Private SKU As Integer
     Public objSkuAlias As clsSkuAlias
@@ -158,7 +158,7 @@ Public Class clsProduct
     End Property
 
     ''' <summary>
-    ''' Finds the highest product number in this product's block of DEFALUT_BARCODE_OFFSET numbers
+    ''' Finds the highest product number in this product's block of DEFAULT_BARCODE_OFFSET numbers
     ''' and returns the next one. It relies on the database dividing integers without a remainder.
     ''' For example, SkuNo 12 covers 120000 to 129999, and with no products there it returns 120001.
     ''' max() always returns one row, so the NVL fallback is what handles an empty block.
@@ -168,13 +168,13 @@ Public Class clsProduct
         Dim rsTmp As ADODB.Recordset
 
         strSql = "select max(sku) from product" & _
-                 " where (sku / " & DEFALUT_BARCODE_OFFSET & ") = " & SkuNo
+                 " where (sku / " & DEFAULT_BARCODE_OFFSET & ") = " & SkuNo
 
         rsTmp = getRs(strSql, False)
         If rsTmp.EOF Then
-            getNextBarcode = SkuNo * DEFALUT_BARCODE_OFFSET + 1
+            getNextBarcode = SkuNo * DEFAULT_BARCODE_OFFSET + 1
         Else
-            getNextBarcode = NVL(rsTmp.Fields(0).Value, SkuNo * DEFALUT_BARCODE_OFFSET) + 1
+            getNextBarcode = NVL(rsTmp.Fields(0).Value, SkuNo * DEFAULT_BARCODE_OFFSET) + 1
         End If
 
         rsTmp.Close()

@@ -229,18 +229,18 @@ Public Class clsRegister
     ''' register's side.
     ''' </summary>
     Public Sub PostTransfer(ByVal v_intToRegister As Integer, ByVal v_strInstrument As String, ByVal v_dblTranAmount As Double, ByVal flgSetFromRegOpeningBal As Boolean, ByVal flgSetToRegOpeningBal As Boolean)
-        Dim clsToReg As clsRegister
+        Dim objToRegister As clsRegister
         Dim strSQL As String
 
         subRefresh()
-        clsToReg = New clsRegister(v_intToRegister)
+        objToRegister = New clsRegister(v_intToRegister)
        
         strSQL = "insert into register_tran_data " & _
             " (acct_tran_no, reg_tran_code, register_id, to_register_id,  reg_initial_amount, to_reg_initial_amount, tender_type, " & _
             " instrument_no, tran_amount,  last_updated_by, last_update_time ) " & _
                 " values ( " & CLng(-1) & ", " & 22 & ", " & _
                 intRegisterId & ", " & v_intToRegister & ", " & dblCurBal & ", " & _
-                clsToReg.CurrentBalance & ", " & 1 & ", '" & DBS(v_strInstrument) & "', " & _
+                objToRegister.CurrentBalance & ", " & 1 & ", '" & DBS(v_strInstrument) & "', " & _
                 -v_dblTranAmount & ", '" & rv_global.CurUserId & "', " & _
                 rv_global.SystemDateSql() & " )"
         execCmd(strSQL)

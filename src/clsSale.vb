@@ -650,11 +650,11 @@ Public Class clsSale
     ''' </summary>
     Public Function Save() As Boolean
         Dim strSql As String = ""
-        Dim TranObj As clsAccountTran = Nothing
+        Dim objTenderTran As clsAccountTran = Nothing
 
-        Dim CustCntrlObj As clsAccountTran = Nothing
+        Dim objSalesTran As clsAccountTran = Nothing
 
-        Dim SalCntrlObj As clsAccountTran = Nothing
+        Dim objReturnsTran As clsAccountTran = Nothing
 
         Dim colCntrlTranIds As New Collection
 
@@ -725,28 +725,28 @@ Public Class clsSale
         ' Account transaction type 1 is the customer charge for sales net of promotions and all
         ' discounts plus sales tax. For example, 100 - 10 - 5 + 9 = 94.
         If SaleSubTotal() > 0 Then
-            CustCntrlObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustSales)
-            CustCntrlObj.PartyId = intCustomerNo
-            CustCntrlObj.XrefNo = BillNo
-            CustCntrlObj.TranAmount = SaleSubTotal() - PromoTotal() - DiscountTotal() + TaxAmountSales()
-            CustCntrlObj.Save(Nothing)
+            objSalesTran = New clsAccountTran(AccountMaster.eAcctCodes.acctCustSales)
+            objSalesTran.PartyId = intCustomerNo
+            objSalesTran.XrefNo = BillNo
+            objSalesTran.TranAmount = SaleSubTotal() - PromoTotal() - DiscountTotal() + TaxAmountSales()
+            objSalesTran.Save(Nothing)
         End If
 
         ' Type 3 is the return credit: 20 returned - 2 negating promotion + 1.8 return tax = 19.8.
         ' It is linked to the customer charge when both exist.
         If ReturnSubTotal() > 0 Then
-            SalCntrlObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustReturns)
-            SalCntrlObj.PartyId = intCustomerNo
-            SalCntrlObj.XrefNo = BillNo
-            SalCntrlObj.TranAmount = ReturnSubTotal() - NegatingPromoTotal() + TaxAmountReturns()
+            objReturnsTran = New clsAccountTran(AccountMaster.eAcctCodes.acctCustReturns)
+            objReturnsTran.PartyId = intCustomerNo
+            objReturnsTran.XrefNo = BillNo
+            objReturnsTran.TranAmount = ReturnSubTotal() - NegatingPromoTotal() + TaxAmountReturns()
             ''''' It must be error, If we are indicating that we dont want to populate colCntrlTranIds manually and thus
             ''''' leaving it blank in all other cases except this subroutine
-            If CustCntrlObj Is Nothing Then
-                SalCntrlObj.Save(Nothing)
+            If objSalesTran Is Nothing Then
+                objReturnsTran.Save(Nothing)
             Else
                 colCntrlTranIds.Clear()
-                colCntrlTranIds.Add(CustCntrlObj.AcctTranNo)
-                SalCntrlObj.Save(colCntrlTranIds)
+                colCntrlTranIds.Add(objSalesTran.AcctTranNo)
+                objReturnsTran.Save(colCntrlTranIds)
             End If
         End If
 
@@ -755,19 +755,19 @@ Public Class clsSale
         ' A payment posting (type 2) is made only when the customer owes money and tenders were
         ' taken. It is linked to the customer charge.
         If dblBillAmount > 0 And colTenders.Count > 0 Then
-            TranObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustPay)
-            TranObj.PartyId = intCustomerNo
-            TranObj.XrefNo = BillNo
-            TranObj.Tenders = colTenders
+            objTenderTran = New clsAccountTran(AccountMaster.eAcctCodes.acctCustPay)
+            objTenderTran.PartyId = intCustomerNo
+            objTenderTran.XrefNo = BillNo
+            objTenderTran.Tenders = colTenders
             If Not objTenderReturn Is Nothing Then
-                TranObj.TenderChange = objTenderReturn
+                objTenderTran.TenderChange = objTenderReturn
             End If
-            If CustCntrlObj Is Nothing Then
-                TranObj.Save(Nothing)
+            If objSalesTran Is Nothing Then
+                objTenderTran.Save(Nothing)
             Else
                 colCntrlTranIds.Clear()
-                colCntrlTranIds.Add(CustCntrlObj.AcctTranNo)
-                TranObj.Save(colCntrlTranIds)
+                colCntrlTranIds.Add(objSalesTran.AcctTranNo)
+                objTenderTran.Save(colCntrlTranIds)
             End If
         ElseIf dblBillAmount < 0 And Not objTenderReturn Is Nothing Then
             If colTenders.Count > 0 Then
@@ -777,16 +777,16 @@ Public Class clsSale
             Dim objTender As New clsTender(clsTender.eTenderType.Cash)
             objTender.Amount = objTenderReturn.Amount
             colTenderReturn.Add(objTender)
-            TranObj = New clsAccountTran(AccountMaster.eAcctCodes.acctCustPayBack)
-            TranObj.PartyId = intCustomerNo
-            TranObj.XrefNo = BillNo
-            TranObj.Tenders = colTenderReturn
-            If SalCntrlObj Is Nothing Then
-                TranObj.Save(Nothing)
+            objTenderTran = New clsAccountTran(AccountMaster.eAcctCodes.acctCustPayBack)
+            objTenderTran.PartyId = intCustomerNo
+            objTenderTran.XrefNo = BillNo
+            objTenderTran.Tenders = colTenderReturn
+            If objReturnsTran Is Nothing Then
+                objTenderTran.Save(Nothing)
             Else
                 colCntrlTranIds.Clear()
-                colCntrlTranIds.Add(SalCntrlObj.AcctTranNo)
-                TranObj.Save(colCntrlTranIds)
+                colCntrlTranIds.Add(objReturnsTran.AcctTranNo)
+                objTenderTran.Save(colCntrlTranIds)
             End If
         End If
         ' Marks the object Invalid so it cannot be saved again.

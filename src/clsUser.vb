@@ -112,11 +112,11 @@ Public Class clsUser
         Return objAccess
     End Function
 
-    Public Function getFormAccess(ByVal v_strStreenName As String) As clsUserAccess
-        If colAccess.Contains(v_strStreenName) = True Then
-            Return colAccess.Item(v_strStreenName)
+    Public Function getFormAccess(ByVal v_strScreenName As String) As clsUserAccess
+        If colAccess.Contains(v_strScreenName) = True Then
+            Return colAccess.Item(v_strScreenName)
         Else
-            Dim objAccess As clsUserAccess = addFormUserAccess(v_strStreenName, clsUserAccess.eAccessTypes.View)
+            Dim objAccess As clsUserAccess = addFormUserAccess(v_strScreenName, clsUserAccess.eAccessTypes.View)
             Return objAccess
         End If
     End Function

@@ -117,14 +117,14 @@ Public Class clsVatTran
         'Creates a new transaction. However an updation should consider deleting the old one first and then recreate (if possible)
 
         Dim objAccountTran As clsAccountTran = Nothing
-        Dim strStrg_1 As String
+        Dim strSql As String
 
         If (intVatTranNo = -1) Then
             ' The number is taken before the insert so the same value goes into XrefNo of the
             ' account posting. That is how getAllVatTransactions and PostVoidVatTrans join the two
             ' tables.
             intVatTranNo = rvDbFunct.getNextSeqNo("vat_tran_data_seq")
-            strStrg_1 = "insert into vat_tran_data (vat_tran_no, year, month, tran_code, " & _
+            strSql = "insert into vat_tran_data (vat_tran_no, year, month, tran_code, " & _
                                                    " ref_no, party_id, narration, amount, " & _
                                                    " tran_date, last_updated_by, last_update_time, wh_id " & _
                                                    ") values ( " & intVatTranNo & ", " & Year & ", " & Month & ", " & TranCode & ", '" & _
@@ -155,7 +155,7 @@ Public Class clsVatTran
             objAccountTran = Nothing
         Else
             modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Cannot be updated.")
-            strStrg_1 = "update vat_tran_data year = " & Year & _
+            strSql = "update vat_tran_data year = " & Year & _
                                      "month = " & Month & _
                                      "tran_code = " & TranCode & _
                                      "ref_no = '" & DBS(RefNo) & _
@@ -165,11 +165,11 @@ Public Class clsVatTran
                                      "tran_date = " & formatDate(TranDate) & _
                                      "'where vat_tran_no = " & intVatTranNo
         End If
-        modCommon.execCmd(strStrg_1)
+        modCommon.execCmd(strSql)
     End Sub
 
     Public Shared Function getAllVatTransactions() As Collection
-        Dim strStrg_1 As String
+        Dim strSql As String
         Dim objVatTran As clsVatTran
         Dim rsData As ADODB.Recordset
         Dim colVatTran As New Collection
@@ -177,7 +177,7 @@ Public Class clsVatTran
         ' Columns are read by position below, so this select order must match the Fields indexes.
         ' Only the current warehouse is returned, and each matching account posting yields its own
         ' entry.
-        strStrg_1 = "select vtd.vat_tran_no, vtd.year, vtd.month, vtd.tran_code, " & _
+        strSql = "select vtd.vat_tran_no, vtd.year, vtd.month, vtd.tran_code, " & _
                                                    " vtd.ref_no, vtd.party_id, vtd.narration, vtd.amount, " & _
                                                    "vtd.tran_date, pend_amount " & _
                                                    " from vat_tran_data vtd, account_tran_data atd " & _
@@ -185,7 +185,7 @@ Public Class clsVatTran
                                                    " vtd.wh_id = " & rv_global.CurWhId & " and " & _
                                                    " atd.acct_code in ( select vat_tran_code from vat_tran_master)" & _
                                                  " order by vat_tran_no "
-        rsData = modCommon.getRs(strStrg_1, False)
+        rsData = modCommon.getRs(strSql, False)
         While Not (rsData.EOF)
             objVatTran = New clsVatTran(CInt(rsData.Fields(0).Value), _
                                              CType(rsData.Fields(3).Value, clsVatTranMaster.eTranCodes), rv_global.CurWhId)
@@ -211,7 +211,7 @@ Public Class clsVatTran
     End Function
 
     Public Shared Sub PostVoidVatTrans(ByVal v_intXrefNo As Integer, ByVal v_intVatTranCode As clsVatTranMaster.eTranCodes)
-        Dim strStrg_1 As String
+        Dim strSql As String
         Dim rsData As ADODB.Recordset
         Dim intAcctTranNo As Integer
         Dim intVatTranNo As Integer
@@ -219,11 +219,11 @@ Public Class clsVatTran
 
         ' Every row whose ref_no equals v_intXrefNo and whose account code matches is voided. No
         ' match means nothing changes.
-        strStrg_1 = "select vat_tran_no, acct_tran_no " & _
+        strSql = "select vat_tran_no, acct_tran_no " & _
                      " from vat_tran_data vtd, account_tran_data atd " & _
                      " where vtd.vat_tran_no = atd.xref_tran_no and " & _
                            " atd.acct_code = " & v_intVatTranCode & " and vtd.ref_no = " & v_intXrefNo
-        rsData = modCommon.getRs(strStrg_1, False)
+        rsData = modCommon.getRs(strSql, False)
         While Not (rsData.EOF)
             intVatTranNo = CInt(rsData.Fields(0).Value)
             intAcctTranNo = CInt(rsData.Fields(1).Value)
@@ -233,13 +233,13 @@ Public Class clsVatTran
 
             'Also need to make the pend amount = 0
             'Really, these updates should be queued.. .unfortunate
-            strStrg_1 = "update vat_tran_data " & _
+            strSql = "update vat_tran_data " & _
                         " set amount = 0 , narration = 'Postvoided on " & modCommon.displayDate(Today) & " - ' || narration " & _
                         " where vat_tran_no = " & intVatTranNo
 
             ' The amount is zeroed and the narration prefixed with today's date. The || is the
             ' database's string concatenation.
-            modCommon.execCmd(strStrg_1)
+            modCommon.execCmd(strSql)
             rsData.MoveNext()
         End While
 
@@ -257,26 +257,26 @@ Public Class clsVatTran
 
     Private Shared Sub PostVatTranDetail(ByVal vatPercent As Double, ByVal vatAmountSales As Double, ByVal vatAmountPurchase As Double)
         Dim lngExecCnt As Integer = 0
-        Dim strStrg_1 As String
+        Dim strSql As String
 
         ' Rows are keyed by warehouse, today's date and the percent at two decimals, so 12.5 and
         ' 12.50 hit the same row.
-        strStrg_1 = "update vat_tran_detail " & _
+        strSql = "update vat_tran_detail " & _
                    " set amt_purc = amt_purc + " & vatAmountPurchase & ", " & _
                        "amt_sales = amt_sales + " & vatAmountSales & _
                    " where wh_id = " & rv_global.CurWhId & _
                    " and wh_date = '" & formatDate(Today) & "' and vat_percent = " & Format(vatPercent, "0.00")
-        lngExecCnt = execCmd(strStrg_1)
+        lngExecCnt = execCmd(strSql)
 
         ' No row updated means this is the day's first entry for this percent, so a row is
         ' inserted with the amounts as opening values.
         If lngExecCnt = 0 Then
-            strStrg_1 = "insert into vat_tran_detail " & _
+            strSql = "insert into vat_tran_detail " & _
                         " (wh_id, wh_date, vat_percent, " & _
                             " amt_purc, amt_sales) " & _
                         " values (" & rv_global.CurWhId & ", '" & formatDate(Today) & "', " & Format(vatPercent, "0.00") & ", " & _
                                     vatAmountPurchase & ", " & vatAmountSales & ")"
-            execCmd(strStrg_1)
+            execCmd(strSql)
         End If
     End Sub
 

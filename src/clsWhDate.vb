@@ -14,13 +14,13 @@ Public Class clsWhDate
     Private dblSalesVat As Double
     Public Sub New(ByVal v_Wh As Integer, ByVal v_WhDate As Date)
         Dim rsWhDate As ADODB.Recordset
-        Dim mysql As String
+        Dim strSql As String
 
-        mysql = "select store_close_status, balance_sheet_status, next_wh_date, sales_vat " & _
+        strSql = "select store_close_status, balance_sheet_status, next_wh_date, sales_vat " & _
                 " from wh_date " & _
                 " where wh_id = " & v_Wh & _
                 " and wh_date = '" & modCommon.formatDate(v_WhDate) & "'"
-        rsWhDate = modCommon.getRs(mysql, False)
+        rsWhDate = modCommon.getRs(strSql, False)
         intWh = v_Wh
         dtWhDate = v_WhDate
         ' A missing row gives zero statuses and a next date of the following day. No row is
@@ -97,23 +97,23 @@ Public Class clsWhDate
     ''' current statuses and this amount as its VAT.
     ''' </summary>
     Public Sub AddSalesVat(ByVal v_dblVatAmount As Double)
-        Dim mysql As String
+        Dim strSql As String
         Dim ret As Integer = 0
 
-        mysql = "update wh_date " & _
+        strSql = "update wh_date " & _
                 " set sales_vat = sales_vat + " & v_dblVatAmount & _
                 " where wh_id = " & intWh & _
                 " and wh_date = '" & modCommon.formatDate(dtWhDate) & "'"
-        ret = modCommon.execCmd(mysql)
+        ret = modCommon.execCmd(strSql)
         If ret = 0 Then
             'New record
-            mysql = "insert into wh_date (wh_id, wh_date, store_close_status, " & _
+            strSql = "insert into wh_date (wh_id, wh_date, store_close_status, " & _
                     "balance_sheet_status, " & _
                     " next_wh_date, sales_vat) values ( " & intWh & _
                     ", '" & modCommon.formatDate(dtWhDate) & "', " & _
                     StoreClosureStatus & ", " & BalanceSheetStatus & ", '" & modCommon.formatDate(NextWhDate) & "', " & _
                     v_dblVatAmount & ")"
-            modCommon.execCmd(mysql)
+            modCommon.execCmd(strSql)
         End If
         ' The in-memory figure is updated only after the database write.
         dblSalesVat += v_dblVatAmount
@@ -126,16 +126,16 @@ Public Class clsWhDate
     ''' </summary>
     Public Function PostSalesVat() As Boolean
         Dim rsWhDate As ADODB.Recordset
-        Dim mysql As String
+        Dim strSql As String
         Dim dtVatPostDate As Date
         Dim objVatTran As clsVatTran
 
         PostSalesVat = True
-        mysql = "select wh_date, sales_vat from wh_date " & _
+        strSql = "select wh_date, sales_vat from wh_date " & _
                 " where wh_id = " & intWh & _
                 " and wh_date <= '" & modCommon.formatDate(dtWhDate) & "'" & _
                 " and abs(sales_vat) > " & 0.00999
-        rsWhDate = modCommon.getRs(mysql, False)
+        rsWhDate = modCommon.getRs(strSql, False)
         While Not rsWhDate.EOF
             dblSalesVat = rsWhDate(1).Value
             dtVatPostDate = rsWhDate(0).Value
@@ -156,11 +156,11 @@ Public Class clsWhDate
             ' The amount that was read is subtracted rather than the row being set to zero. For
             ' example, -12.5 posts ReturnSales 12.5, then sales_vat - (-12.5) brings the row back
             ' to 0 so it is not picked up again.
-            mysql = "update wh_date " & _
+            strSql = "update wh_date " & _
                     " set sales_vat = sales_vat - " & dblSalesVat & _
                     " where wh_date = '" & modCommon.formatDate(dtVatPostDate) & "'" & _
                     " and wh_id = " & Me.intWh
-            Call modCommon.execCmd(mysql)
+            Call modCommon.execCmd(strSql)
             rsWhDate.MoveNext()
         End While
         rsWhDate.Close()
@@ -169,25 +169,25 @@ Public Class clsWhDate
     ''' Update first and insert only when no row matched. The insert does not set sales_vat.
     ''' </summary>
     Public Sub Save()
-        Dim mysql As String
+        Dim strSql As String
         Dim ret As Integer = 0
 
-        mysql = "update wh_date " & _
+        strSql = "update wh_date " & _
                 " set store_close_status = " & StoreClosureStatus & _
                 ", balance_sheet_status = " & BalanceSheetStatus & _
                 ", next_wh_date = '" & modCommon.formatDate(NextWhDate) & "'" & _
                 " where wh_id = " & intWh & _
                 " and wh_date = '" & modCommon.formatDate(dtWhDate) & "'"
-        ret = modCommon.execCmd(mysql)
+        ret = modCommon.execCmd(strSql)
         If ret = 0 Then
             'New record
-            mysql = "insert into wh_date (wh_id, wh_date, store_close_status, " & _
+            strSql = "insert into wh_date (wh_id, wh_date, store_close_status, " & _
                     "balance_sheet_status," & _
                     " next_wh_date) values ( " & intWh & _
                     ", '" & modCommon.formatDate(dtWhDate) & "', " & _
                     StoreClosureStatus & ", " & _
                     BalanceSheetStatus & ", '" & modCommon.formatDate(NextWhDate) & "')"
-            modCommon.execCmd(mysql)
+            modCommon.execCmd(strSql)
         End If
     End Sub
     Public Shared Function getCurrentWhDate(ByVal v_intWh As Integer) As Date

@@ -59,7 +59,7 @@ Public Class clsSetup
     ''' </summary>
     Public Shared Function isSetupComplete() As Boolean
 
-        Dim foo As ADODB.Connection = New ADODB.Connection
+        Dim objConnection As ADODB.Connection = New ADODB.Connection
         Dim strUserName As String = ""
         Dim strPassword As String = ""
         Dim strDsn As String = ""
@@ -74,12 +74,12 @@ Public Class clsSetup
                             strDsn & ";uid=" & _
                             strUserName & ";pwd=" & _
                             "*****", eDebugLevel.Exhaustive)
-        foo.Open("dsn=" & _
+        objConnection.Open("dsn=" & _
                   strDsn & ";uid=" & _
                   strUserName & ";pwd=" & _
                   strPassword)
 
-        foo.Close()
+        objConnection.Close()
         Return True
 
 notDone:
@@ -236,14 +236,14 @@ catchErr:
     ''' </summary>
     Public Function CheckConnection() As Boolean
 
-        Dim foo As ADODB.Connection = New ADODB.Connection
+        Dim objConnection As ADODB.Connection = New ADODB.Connection
         On Error GoTo notDone
-        foo.Open("dsn=" & _
+        objConnection.Open("dsn=" & _
                   DsnName & ";uid=" & _
                   DatabaseUserId & ";pwd=" & _
                   DatabasePassword)
 
-        foo.Close()
+        objConnection.Close()
         Return True
 
 notDone:

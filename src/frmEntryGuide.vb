@@ -145,7 +145,7 @@ PROC_ERR:
 
         Dim objAcct As AccountMaster = Nothing
         Dim objParty As clsParty = Nothing
-        Dim flgErrorOccured As Boolean = False
+        Dim flgErrorOccurred As Boolean = False
         Dim strError As String
 
         ' Every failing check adds its own line to the message, but focus goes only to the first
@@ -154,29 +154,29 @@ PROC_ERR:
         If strError <> "" Then
             strErrorMesg &= vbCrLf & strError
             txtAcctCode.Focus()
-            flgErrorOccured = True
+            flgErrorOccurred = True
         End If
 
         strError = fnValidateParty(txtPartyId.Text, objParty, False, False, clsParty.ePartyType.Other)
         If strError <> "" Then
             strErrorMesg &= vbCrLf & "Invalid Party Id"
-            If Not flgErrorOccured Then txtPartyId.Focus()
-            flgErrorOccured = True
+            If Not flgErrorOccurred Then txtPartyId.Focus()
+            flgErrorOccurred = True
         End If
 
         If Not IsNumeric(txtAmount.Text) Then
             strErrorMesg &= vbCrLf & "Invalid Amount"
-            If Not flgErrorOccured Then txtAmount.Focus()
-            flgErrorOccured = True
+            If Not flgErrorOccurred Then txtAmount.Focus()
+            flgErrorOccurred = True
         ElseIf Val(txtAmount.Text) <= 0 Then
             strErrorMesg &= vbCrLf & "Amount must be a +ve number."
-            If Not flgErrorOccured Then txtAmount.Focus()
-            flgErrorOccured = True
+            If Not flgErrorOccurred Then txtAmount.Focus()
+            flgErrorOccurred = True
         End If
 
         ' The extra-field check is told whether the fixed fields passed; there are no extra fields
         ' until a valid account code has been entered.
-        If Not gobjEntryGuide Is Nothing Then strError = gobjEntryGuide.Validate(Not flgErrorOccured) Else strError = ""
+        If Not gobjEntryGuide Is Nothing Then strError = gobjEntryGuide.Validate(Not flgErrorOccurred) Else strError = ""
         If strError <> "" Then
             strErrorMesg &= vbCrLf & strError
         End If

@@ -100,8 +100,8 @@ Public Class frmInvCount
         Dim actualQuantity As Double = Val(txtActualLevel.Text)
         ' The difference is system minus counted, so a shortfall shows positive: system 10,
         ' counted 7 gives 3.
-        Dim differnceQuantity As Double = currentQuantity - actualQuantity
-        txtDifference.Text = Format(differnceQuantity, strQtyFmt)
+        Dim differenceQuantity As Double = currentQuantity - actualQuantity
+        txtDifference.Text = Format(differenceQuantity, strQtyFmt)
     End Sub
 
     Private Sub cmdReasonLu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdReasonLu.Click
