@@ -353,8 +353,6 @@ Public Class clsDailyBalanceSheet
     ''' Removes every row for the warehouse and date, across all entity types.
     ''' </summary>
     Public Shared Function DeleteBalanceSheet(ByVal v_intWh As Integer, ByVal v_tranDate As Date) As Boolean
-        Dim retval As Boolean = False
-
         Dim sql As String
 
         sql = "delete from daily_balance_sheet " & _
@@ -363,14 +361,10 @@ Public Class clsDailyBalanceSheet
 
 
         execCmd(sql)
-        retval = True
-
-        Return retval
+        Return True
     End Function
 
     Public Shared Function InsertAcctPayable(ByVal v_intWh As Integer, ByVal v_tranDate As Date) As Boolean
-        Dim retval As Boolean = False
-
         Dim sql As String
 
         ' One row per party holding the sum of its pending amounts. Amounts of 0.00999 or less are
@@ -390,15 +384,11 @@ Public Class clsDailyBalanceSheet
 
 
         execCmd(sql)
-        retval = True
-
-        Return retval
+        Return True
 
     End Function
 
     Public Shared Function InsertAcctReceivable(ByVal v_intWh As Integer, ByVal v_tranDate As Date) As Boolean
-        Dim retval As Boolean = False
-
         Dim sql As String
         ' Same as payables but with tran_type -1.
         sql = "insert into daily_balance_sheet " & _
@@ -414,15 +404,11 @@ Public Class clsDailyBalanceSheet
             " group by party_id "
 
         execCmd(sql)
-        retval = True
-
-        Return retval
+        Return True
     End Function
 
 
     Public Shared Function InsertRegisterBalance(ByVal v_intWh As Integer, ByVal v_tranDate As Date) As Boolean
-        Dim retval As Boolean = False
-
         Dim sql As String
         ' Takes each register's current balance at run time, whatever tran_date is, for every
         ' store in the warehouse.
@@ -435,15 +421,11 @@ Public Class clsDailyBalanceSheet
             " where store_id in (select store_id from store where wh_id = " & v_intWh & ")"
 
         execCmd(sql)
-        retval = True
-
-        Return retval
+        Return True
     End Function
 
 
     Public Shared Function InsertClosingInventory(ByVal v_intWh As Integer, ByVal v_tranDate As Date) As Boolean
-        Dim retval As Boolean = False
-
         Dim sql As String
         ' Entity id 0 marks the single warehouse-wide total. Example: 10 units at cost 2.5 add 25.
         sql = "insert into daily_balance_sheet " & _
@@ -456,9 +438,7 @@ Public Class clsDailyBalanceSheet
             " and i.sku = p.sku "
 
         execCmd(sql)
-        retval = True
-
-        Return retval
+        Return True
     End Function
 
 #End Region

@@ -573,7 +573,6 @@ Public Class clsThresProm
 
     Public Function GetPromoGain(ByVal objSaleLineItem As clsSaleLineItem) As Double
         Dim dblGetQty As Double
-        Dim dblPromGain As Double
 
         ' This holds only while nothing of the line has been consumed. It expects CheckIfQualifies
         ' to have taken the buy quantity first.
@@ -591,9 +590,7 @@ Public Class clsThresProm
         objSaleLineItem.ReducePromotionableQty(dblGetQty)
 
         ' Example: 1 unit at 10 with GetPercent 50 gives 1 * 10 * 50 / 100 = 5.
-        dblPromGain = dblGetQty * objSaleLineItem.ActualPrice * GetPercent / 100
-
-        Return dblPromGain
+        Return dblGetQty * objSaleLineItem.ActualPrice * GetPercent / 100
     End Function
 
     Public Sub Save()

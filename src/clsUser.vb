@@ -116,8 +116,7 @@ Public Class clsUser
         If colAccess.Contains(v_strScreenName) = True Then
             Return colAccess.Item(v_strScreenName)
         Else
-            Dim objAccess As clsUserAccess = addFormUserAccess(v_strScreenName, clsUserAccess.eAccessTypes.View)
-            Return objAccess
+            Return addFormUserAccess(v_strScreenName, clsUserAccess.eAccessTypes.View)
         End If
     End Function
 
@@ -145,8 +144,7 @@ Public Class clsUser
         If colAccess.Contains(REPORT_PREFIX & v_intReportNo) = True Then
             Return colAccess.Item(REPORT_PREFIX & v_intReportNo)
         Else
-            Dim objAccess As clsUserAccess = addReportUserAccess(v_intReportNo, CInt(clsUserAccess.eAccessTypes.SaveToExcel) + CInt(clsUserAccess.eAccessTypes.View))
-            Return objAccess
+            Return addReportUserAccess(v_intReportNo, CInt(clsUserAccess.eAccessTypes.SaveToExcel) + CInt(clsUserAccess.eAccessTypes.View))
         End If
     End Function
 
