@@ -1,5 +1,5 @@
 Imports System.Xml
-Imports System.text
+Imports System.Text
 ''' <summary>
 ''' Captures the text of a form's txt/cbo controls and the cell values of its grd grids as one XML
 ''' string. A later capture is compared with it to detect unsaved changes.

@@ -1,5 +1,5 @@
 Option Explicit On
-Imports adodb
+Imports ADODB
 
 ''' <summary>
 ''' State of one wh_date row, meaning one store and one day, with job status bit sets and the sales
