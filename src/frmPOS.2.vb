@@ -75,7 +75,7 @@ Partial Public Class frmPOS
 
             Case Else
                 ' An unknown mode leaves intPOSAction and the button colours unchanged.
-                rvErrorHandler(20001, "Invalid invocation of subSetMode routine.")
+                rvErrorHandler(ERROR_USER_DEFINED, "Invalid invocation of subSetMode routine.")
         End Select
         ' Every mode change drops any partly collected barcodes, even an invalid one.
         objBarcodeStack.Clear()

@@ -209,7 +209,7 @@ Partial Public Class frmPOS
         Dim v_intColumn As Integer = 0
 
         If v_intItemType <> clsSale.eLineItemType.Sales And v_intItemType <> clsSale.eLineItemType.Returns Then
-            modCommon.rvErrorHandler(20001, "Only Sale or Return can be updated here")
+            modCommon.rvErrorHandler(ERROR_USER_DEFINED, "Only Sale or Return can be updated here")
         End If
 
         ' A row matches only on both SKU and item type, so a sale and a return of the same SKU

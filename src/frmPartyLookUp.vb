@@ -4,20 +4,20 @@ Public Class frmPartyLookUp
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
         On Error GoTo ErrorHandler
         Dim v_colParties As Collection
-        ' -256 marks a filter that was left blank. ShowForm uses the same value to mean that no
+        ' NULL_CODE marks a filter that was left blank. ShowForm uses the same value to mean that no
         ' party type is fixed.
-        Dim v_intPartyId As Integer = -256
+        Dim v_intPartyId As Integer = NULL_CODE
         Dim v_strName As String = ""
         Dim v_strPhone As String = ""
-        Dim v_intCreditType As Integer = -256
-        Dim v_intPartyType As Integer = -256
+        Dim v_intCreditType As Integer = NULL_CODE
+        Dim v_intPartyType As Integer = NULL_CODE
         Dim v_strAddress As String = ""
         Dim v_objCreditEnum As clsEnumerate
         Dim v_objPartyEnum As clsEnumerate
         Dim v_objParty As clsParty
         ''Clear grid
         grdPartyLookUp.Rows.Clear()
-        ' A blank or non-numeric id leaves -256, so the id filter is dropped rather than raising
+        ' A blank or non-numeric id leaves NULL_CODE, so the id filter is dropped rather than raising
         ' an error.
         If IsNumeric(txtPartyId.Text) = True Then
             v_intPartyId = Val(txtPartyId.Text)
@@ -79,7 +79,7 @@ ErrorHandler:
         cboPartyType.Items.Add("")
         cboPartyType.Items.AddRange(v_objPartyEnum.getValueList)
         ' A caller-given type is preselected and locked, so the search cannot leave that type.
-        If v_intPartyType <> -256 Then
+        If v_intPartyType <> NULL_CODE Then
             cboPartyType.SelectedItem = v_objPartyEnum.getValue(v_intPartyType)
             cboPartyType.Enabled = False
         Else

@@ -200,7 +200,7 @@ ErrorHandler:
 
         Dim objParty As clsParty
 
-        objParty = fnPartyLookup("", -256)
+        objParty = fnPartyLookup("", NULL_CODE)
 
         If Not (objParty Is Nothing) Then
 

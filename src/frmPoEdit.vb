@@ -47,7 +47,7 @@ ErrorHandler:
 
         'Check for invalid invocation
         If gObjOrder Is Nothing Then
-            Call rvErrorHandler(20001, "Invalid Invocation of " & Me.Name)
+            Call rvErrorHandler(ERROR_USER_DEFINED, "Invalid Invocation of " & Me.Name)
         End If
         Call formInit()
         txtStatus.Text = objOrdStatusEnum.getValue(gObjOrder.Status)

@@ -134,7 +134,7 @@ Public Class frmPoRecv
         ' One of the show methods must set gobjReceipt before Show; opening the form any other way
         ' is reported as an error.
         If gobjReceipt Is Nothing Then
-            rvErrorHandler(20001, "Incorrect invocation of the form.")
+            rvErrorHandler(ERROR_USER_DEFINED, "Incorrect invocation of the form.")
             Exit Sub
         End If
 
@@ -611,7 +611,7 @@ L0:
         Dim strCurStatus As String
 
         If gobjReceipt Is Nothing Then
-            rvErrorHandler(20001, "Invalid Action without a Receipt")
+            rvErrorHandler(ERROR_USER_DEFINED, "Invalid Action without a Receipt")
         End If
 
         strCurStatus = gobjReceipt.Status

@@ -88,14 +88,14 @@ Public Class frmReasonLookUp
         On Error GoTo LocalErr
 
         '-- Declare variables
-        Dim intReasonCode As Integer = -256
+        Dim intReasonCode As Integer = NULL_CODE
         Dim strReasonDesc As String = ""
         Dim clsTemp As clsReason
         Dim colTemp As Collection
 
         '-- Get the filter data
         If IsNumeric(txtReasonCode.Text) Then
-            ' Non-numeric input keeps -256, the value subShowAllReason passes when listing all
+            ' Non-numeric input keeps NULL_CODE, the value subShowAllReason passes when listing all
             ' reasons.
             intReasonCode = CInt(Val(txtReasonCode.Text))
         End If
@@ -138,7 +138,7 @@ LocalErr:
     '**************************************************************
     Private Sub subShowAllReason()
         '-- Declare variables
-        Dim colTemp As Collection = fnSearchReasonCode(-256, "", intFilter)
+        Dim colTemp As Collection = fnSearchReasonCode(NULL_CODE, "", intFilter)
         Dim clsTemp As clsReason
 
         '-- Check if recordset is valid

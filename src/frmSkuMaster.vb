@@ -115,7 +115,7 @@ L0:
                 cboAction.Focus()
 
             Case Else
-                rvErrorHandler(20001, "Invalid Save Click")
+                rvErrorHandler(ERROR_USER_DEFINED, "Invalid Save Click")
         End Select
 
         ' Delete was fully handled in the Select above. Only New and Edit copy the form fields

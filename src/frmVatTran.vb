@@ -280,7 +280,7 @@ ErrorHandler:
                           False, _
                           False, _
                           lblTranDate.Text) <> "" Then
-            rvErrorHandler(20001, "Tran date invalid")
+            rvErrorHandler(ERROR_USER_DEFINED, "Tran date invalid")
         End If
 
         Dim objNewVatTran As clsVatTran = New clsVatTran(Val(enumVatTranCode.getKey( _

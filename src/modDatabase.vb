@@ -155,22 +155,22 @@ Module modDatabase
                  " from receipt_head rh, party p " & _
                  " where rh.vendor_id = p.party_id "
 
-        If v_intRcptNo <> -256 Then
+        If v_intRcptNo <> NULL_CODE Then
             strSQL = strSQL & " and receipt_no = " & CStr(v_intRcptNo)
         End If
-        If v_intWh <> -256 Then
+        If v_intWh <> NULL_CODE Then
             strSQL = strSQL & " and wh_id = " & v_intWh
         End If
-        If v_intOrderNo <> -256 Then
+        If v_intOrderNo <> NULL_CODE Then
             strSQL = strSQL & " and order_no = " & v_intOrderNo
         End If
         If v_strStatus <> "" Then
             strSQL = strSQL & " and receipt_status = '" & Replace(v_strStatus, "'", "''") & "' "
         End If
-        If v_intSku <> -256 Then
+        If v_intSku <> NULL_CODE Then
             strSQL = strSQL & " and exists (select 1 from receipt_detail rd where rd.receipt_no = rh.receipt_no and sku =  " & CStr(v_intSku) & ") "
         End If
-        If v_intVendorNo <> -256 Then
+        If v_intVendorNo <> NULL_CODE Then
             strSQL = strSQL & " and vendor_id = " & v_intVendorNo
         End If
         If v_strComment <> "" Then

@@ -46,19 +46,19 @@ Friend Module modLookUp
 
     ''' <summary>
     ''' The phone number both prefills the search box and is passed to ShowForm together with the
-    ''' party type. -256 means any type.
+    ''' party type. NULL_CODE means any type.
     ''' </summary>
-    Public Function fnPartyLookup(Optional ByVal v_strPhoneNo As String = "", Optional ByVal v_intPartyType As Integer = -256) As clsParty
+    Public Function fnPartyLookup(Optional ByVal v_strPhoneNo As String = "", Optional ByVal v_intPartyType As Integer = NULL_CODE) As clsParty
 
         frmPartyLookUp.txtPhone.Text = v_strPhoneNo
         frmPartyLookUp.ShowForm(v_strPhoneNo, v_intPartyType)
         fnPartyLookup = frmPartyLookUp.getSelectedParty()
     End Function
 
-    Public Function fnSearchParty(Optional ByVal v_party_id As Integer = -256, _
+    Public Function fnSearchParty(Optional ByVal v_party_id As Integer = NULL_CODE, _
                                 Optional ByVal v_name As String = "", Optional ByVal v_phone As String = "", _
-                                Optional ByVal v_credit As Integer = -256, _
-                                Optional ByVal v_intPartyType As Integer = -256) As Collection
+                                Optional ByVal v_credit As Integer = NULL_CODE, _
+                                Optional ByVal v_intPartyType As Integer = NULL_CODE) As Collection
 
         Dim v_cnt As Integer = 0
         fnSearchParty = New Collection
@@ -66,15 +66,15 @@ Friend Module modLookUp
 
         Dim rsData As ADODB.Recordset
 
-        ' -256 stands for "any" on the numeric filters, so a real id, flag or type of -256 cannot
+        ' NULL_CODE stands for "any" on the numeric filters, so a real id, flag or type of -256 cannot
         ' be searched for. Name matching ignores case, while phone matching is a plain substring
         ' match.
         strSql = "select party_id from party " & _
-                " where ( " & -256 & " = " & v_party_id & " or party_id = " & v_party_id & ") " & _
+                " where ( " & NULL_CODE & " = " & v_party_id & " or party_id = " & v_party_id & ") " & _
                 " and   ( '' = '" & DBS(v_name) & "' or lower(party_name) like '%" & LCase(DBS(v_name)) & "%' )" & _
                 " and   ( '' = '" & DBS(v_phone) & "' or phone like '%" & DBS(v_phone) & "%' )" & _
-                " and   ( " & -256 & " = " & v_credit & " or credit_flag = " & v_credit & ") " & _
-                " and   ( " & -256 & " = " & v_intPartyType & " or party_type = " & v_intPartyType & ") " & _
+                " and   ( " & NULL_CODE & " = " & v_credit & " or credit_flag = " & v_credit & ") " & _
+                " and   ( " & NULL_CODE & " = " & v_intPartyType & " or party_type = " & v_intPartyType & ") " & _
                 " order by party_id "
 
         rsData = getRs(strSql, False)
@@ -134,9 +134,9 @@ Friend Module modLookUp
         ' This search has no order by, so row order and which 100 rows are kept depend on the
         ' database.
         strSql = "select acct_code from account_master " & _
-                " where ( " & -256 & " = " & v_intAcctCode & " or acct_code = " & v_intAcctCode & ") " & _
+                " where ( " & NULL_CODE & " = " & v_intAcctCode & " or acct_code = " & v_intAcctCode & ") " & _
                 " and   ( '' = '" & DBS(v_strAcctDesc) & "' or description like '%" & DBS(v_strAcctDesc) & "%' ) " & _
-                " and   ( " & -256 & " = " & v_intAcctType & " or acct_type = " & v_intAcctType & " ) "
+                " and   ( " & NULL_CODE & " = " & v_intAcctType & " or acct_type = " & v_intAcctType & " ) "
         If v_blnEntryGuide Then
             ' Keeps only accounts that appear in at least one entry_guide row.
             strSql = strSql & " and acct_code in (select distinct acct_code from entry_guide)"
@@ -169,7 +169,7 @@ Friend Module modLookUp
     ''' <summary>
     ''' The default filter of 1 keeps only reasons whose bitmap has its lowest bit set.
     ''' </summary>
-    Public Function fnSearchReasonCode(Optional ByVal v_intReasonCode As Integer = -256, _
+    Public Function fnSearchReasonCode(Optional ByVal v_intReasonCode As Integer = NULL_CODE, _
                                         Optional ByVal v_strReasonDesc As String = "", _
                                         Optional ByVal v_intFilter As Integer = 1)
 
@@ -181,7 +181,7 @@ Friend Module modLookUp
         Dim v_intReason As Integer
 
         strSql = "select reason_code, filter_bitmap from reason_master " & _
-                " where ( " & -256 & " = " & v_intReasonCode & " or reason_code = " & v_intReasonCode & ") " & _
+                " where ( " & NULL_CODE & " = " & v_intReasonCode & " or reason_code = " & v_intReasonCode & ") " & _
                 " and   ( '' = '" & DBS(v_strReasonDesc) & "' or description like '%" & DBS(v_strReasonDesc) & "%' ) " & _
                 " order by reason_code"
 
@@ -255,7 +255,7 @@ Friend Module modLookUp
                     ' then don't bother as user may have entered wrong value. 
                     ' Return with the error message.
                     If Math.Abs(tTender.Amount - v_dblPaidAmt) > 0.00999 Then
-                        rvErrorHandler(20001, "Tenders not correct")
+                        rvErrorHandler(ERROR_USER_DEFINED, "Tenders not correct")
                         Return False
 
                     End If
@@ -527,7 +527,7 @@ Friend Module modLookUp
 
         ' A new report form is built for each call and closed once its selected key has been read.
         Dim frmLocal As New frmGenReport()
-        Dim objReport As New clsGenReport(6, frmLocal)
+        Dim objReport As New clsGenReport(clsGenReport.eReportTypes.SalesHistory, frmLocal)
         frmLocal.showLookup(objReport, "")
         Dim strKey As String = frmLocal.getSelectedKey()
         frmLocal.Close()
@@ -543,7 +543,7 @@ Friend Module modLookUp
         fnPOLookup = Nothing
 
         Dim frmLocal As New frmGenReport()
-        Dim objReport As New clsGenReport(1, frmLocal)
+        Dim objReport As New clsGenReport(clsGenReport.eReportTypes.PoFind, frmLocal)
         Dim strSelectedKey As String
         If v_strStatus = "" Then
             frmLocal.showLookup(objReport, "")
@@ -570,7 +570,7 @@ Friend Module modLookUp
         fnReceiptLookup = Nothing
 
         Dim frmLocal As New frmGenReport()
-        Dim objReport As New clsGenReport(10, frmLocal)
+        Dim objReport As New clsGenReport(clsGenReport.eReportTypes.RecvFind, frmLocal)
         Dim strSelectedKey As String
         If v_strStatus = "" Then
             frmLocal.showLookup(objReport, "")
@@ -595,7 +595,7 @@ Friend Module modLookUp
         fnPromoLookup = Nothing
 
         Dim frmLocal As New frmGenReport()
-        Dim objReport As New clsGenReport(20, frmLocal)
+        Dim objReport As New clsGenReport(clsGenReport.eReportTypes.PromotionList, frmLocal)
         frmLocal.showLookup(objReport, "")
         Dim strKey As String = frmLocal.getSelectedKey()
         frmLocal.Close()

@@ -18,7 +18,7 @@ Public Class rptGenExpenses
         ' Any error shows frmError and ends the handler.
         On Error GoTo Err_Hdlr
 
-        objParty = fnPartyLookup("", -256)
+        objParty = fnPartyLookup("", NULL_CODE)
         If objParty Is Nothing Then Exit Sub
 
         Call subShowParty(objParty)
