@@ -442,22 +442,22 @@ Partial Public Class frmPOS
         intLineCount = intPrintHeight / v_fontNormal.Height
         v_rectPrintingArea = New RectangleF(intLeft, intTop, intPrintLength, intPrintHeight)
         v_strFormat = New StringFormat(StringFormatFlags.LineLimit)
-        ' Mid is 1-based, so v + 1 starts at the first character not yet printed. LineLimit makes
+        ' Mid is 1-based, so intBillPrintOffset + 1 starts at the first character not yet printed. LineLimit makes
         ' MeasureString count only whole lines that fit, and intLineLength is that character
         ' count.
-        e.Graphics.MeasureString(Mid(gstrBillOutput, v + 1), v_fontNormal, New SizeF(intPrintLength, intPrintHeight), v_strFormat, intLineLength, intLinesFilled)
-        e.Graphics.DrawString(Mid(gstrBillOutput, v + 1), v_fontNormal, Brushes.Black, v_rectPrintingArea, v_strFormat)
+        e.Graphics.MeasureString(Mid(gstrBillOutput, intBillPrintOffset + 1), v_fontNormal, New SizeF(intPrintLength, intPrintHeight), v_strFormat, intLineLength, intLinesFilled)
+        e.Graphics.DrawString(Mid(gstrBillOutput, intBillPrintOffset + 1), v_fontNormal, Brushes.Black, v_rectPrintingArea, v_strFormat)
 
-        ' v lives outside this handler and carries the offset from page to page. For example, a
-        ' 5000-character bill with 1800 characters fitting per page gives v = 1800, then 3600,
+        ' intBillPrintOffset lives outside this handler and carries the offset from page to page. For example, a
+        ' 5000-character bill with 1800 characters fitting per page gives intBillPrintOffset = 1800, then 3600,
         ' then 5000.
-        v = v + intLineLength
-        If v < gstrBillOutput.Length Then
+        intBillPrintOffset = intBillPrintOffset + intLineLength
+        If intBillPrintOffset < gstrBillOutput.Length Then
             e.HasMorePages = True
         Else
             e.HasMorePages = False
             ' Reset after the last page so the next print job starts at the top of gstrBillOutput.
-            v = 0
+            intBillPrintOffset = 0
         End If
         v_fontNormal.Dispose()
     End Sub

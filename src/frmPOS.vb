@@ -62,7 +62,7 @@ Partial Public Class frmPOS
     Private COLOR_PROMO_RETURN As Color = COLOR_RETURN
 
     Private intPOSAction As ePosAction
-    Private v As Integer = 0
+    Private intBillPrintOffset As Integer = 0
     Private objEnumCreditFlag As clsEnumerate
     Private objEnumDiscounts As clsEnumerate
     Private gcolTenders As Collection

@@ -359,22 +359,22 @@ ErrorHandler:
         rv_global.StartTransaction()
 
 
-        Dim octemp As clsParty
+        Dim objParty As clsParty
 
 
         If intFormState = eFormState.statNew Then
-            octemp = New clsParty
+            objParty = New clsParty
             'New record insert...
-            octemp.Party_Id = Val(txtPartyId.Text)
+            objParty.Party_Id = Val(txtPartyId.Text)
 
         Else
             ' An existing party is loaded by its ID and every editable field is then overwritten
             ' from the screen.
-            octemp = New clsParty(Val(txtPartyId.Text))
+            objParty = New clsParty(Val(txtPartyId.Text))
 
         End If
 
-        With octemp
+        With objParty
 
             .Name = Trim(txtPartyName.Text)
             ' The stored type is the key of the selected display text, not its list position.
@@ -390,10 +390,10 @@ ErrorHandler:
 
             ' Credit is set only for a customer with the box ticked; otherwise a credit party becomes
             ' non-credit (the general customer keeps its own type).
-            If octemp.Type = clsParty.ePartyType.Customer And chkCreditFlag.Checked Then
-                octemp.CreditType = clsParty.eCreditType.Credit
-            ElseIf octemp.CreditType = clsParty.eCreditType.Credit Then
-                octemp.CreditType = clsParty.eCreditType.NonCredit
+            If objParty.Type = clsParty.ePartyType.Customer And chkCreditFlag.Checked Then
+                objParty.CreditType = clsParty.eCreditType.Credit
+            ElseIf objParty.CreditType = clsParty.eCreditType.Credit Then
+                objParty.CreditType = clsParty.eCreditType.NonCredit
             End If
 
             .VatRegistrationNo = Trim(txtVatRegNo.Text)

@@ -819,14 +819,14 @@ errHandler:
 
         Dim intHeight As Integer
         Dim intWidth As Integer
-        Dim intLM As Integer
-        Dim intTM As Integer
+        Dim intLeftMargin As Integer
+        Dim intTopMargin As Integer
 
         With pdBill.DefaultPageSettings
             intHeight = .PaperSize.Height - .Margins.Top - .Margins.Bottom
             intWidth = .PaperSize.Width - .Margins.Left - .Margins.Right
-            intLM = .Margins.Left
-            intTM = .Margins.Top
+            intLeftMargin = .Margins.Left
+            intTopMargin = .Margins.Top
         End With
 
         ' PaperSize is given in portrait terms, so height and width are swapped for landscape.
@@ -839,7 +839,7 @@ errHandler:
 
         intLinesInPage = intHeight / printFont.Height
 
-        Dim rectPrintingArea As New RectangleF(intLM, intTM, intWidth, intHeight)
+        Dim rectPrintingArea As New RectangleF(intLeftMargin, intTopMargin, intWidth, intHeight)
 
         ' Work out the number of lines of text and characters in those lines that will fit in the rectangle.
         Dim fmt As New StringFormat(StringFormatFlags.LineLimit)

@@ -90,7 +90,7 @@ Public Class frmReasonLookUp
         '-- Declare variables
         Dim intReasonCode As Integer = NULL_CODE
         Dim strReasonDesc As String = ""
-        Dim clsTemp As clsReason
+        Dim objReason As clsReason
         Dim colTemp As Collection
 
         '-- Get the filter data
@@ -112,8 +112,8 @@ Public Class frmReasonLookUp
         '-- Display the RecordSet
         With grdReasonLookup
             .Rows.Clear()
-            For Each clsTemp In colTemp
-                .Rows.Add(clsTemp.ReasonCode, clsTemp.ReasonDescription)
+            For Each objReason In colTemp
+                .Rows.Add(objReason.ReasonCode, objReason.ReasonDescription)
             Next
 
             '-- Set focus on the grid
@@ -139,18 +139,18 @@ LocalErr:
     Private Sub subShowAllReason()
         '-- Declare variables
         Dim colTemp As Collection = fnSearchReasonCode(NULL_CODE, "", intFilter)
-        Dim clsTemp As clsReason
+        Dim objReason As clsReason
 
         '-- Check if recordset is valid
         If colTemp Is Nothing Then Exit Sub
 
 
         '-- Display the RecordSet
-        For Each clsTemp In colTemp
+        For Each objReason In colTemp
             With grdReasonLookup
-                .Rows.Add(clsTemp.ReasonCode, clsTemp.ReasonDescription)
+                .Rows.Add(objReason.ReasonCode, objReason.ReasonDescription)
             End With
-        Next clsTemp
+        Next objReason
 
 
     End Sub

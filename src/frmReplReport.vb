@@ -63,7 +63,7 @@ ErrHnd:
     Private Sub cmdConvertToOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdConvertToOrder.Click
         On Error GoTo ErrHnd
         Dim objOrd As New clsOrder, objPro As clsProduct, intRowIdx As Integer, intSKU As Integer
-        Dim dblOrderCrty As Double, dblAvaiableQty As Double, dblMaxQty As Double, strSelect As String
+        Dim dblOnOrderQty As Double, dblAvailableQty As Double, dblMaxQty As Double, strSelect As String
 
         objOrd.WH = Val(txtWh.Text)
         objOrd.Comment = "Replenishment Order"
@@ -71,18 +71,18 @@ ErrHnd:
 
         For intRowIdx = 0 To grdReplenish.Rows.Count - 1
             intSKU = Val(grdReplenish.Item(colSku.Index, intRowIdx).Value)
-            dblOrderCrty = Val(grdReplenish.Item(colOnOrderQty.Index, intRowIdx).Value)
+            dblOnOrderQty = Val(grdReplenish.Item(colOnOrderQty.Index, intRowIdx).Value)
             ' The hidden max column carries each item's maximum from the fetch, for use when the
             ' order is built.
             dblMaxQty = Val(grdReplenish.Item(colMaxQty.Index, intRowIdx).Value)
             strSelect = CStr(grdReplenish.Item(colSelect.Index, intRowIdx).Value)
-            dblAvaiableQty = Val(grdReplenish.Item(colAvailQty.Index, intRowIdx).Value)
+            dblAvailableQty = Val(grdReplenish.Item(colAvailQty.Index, intRowIdx).Value)
             ' CStr of the Boolean tick gives "True" or "False", so only ticked rows are ordered.
             If strSelect = "True" Then
                 objPro = New clsProduct(intSKU)
                 ' Order quantity tops the item up to its maximum, e.g. max 50, on order 10,
                 ' available 5 gives 35.
-                objOrd.AddDetail(intSKU, CDec(dblMaxQty - dblOrderCrty - dblAvaiableQty), 0, 0, CDec(objPro.Cost))
+                objOrd.AddDetail(intSKU, CDec(dblMaxQty - dblOnOrderQty - dblAvailableQty), 0, 0, CDec(objPro.Cost))
             End If
         Next
 

@@ -18,7 +18,7 @@ ErrHandler:
     Private Sub subShowReportList()
         Dim colReports As Collection = clsGenReportLight.getGenReportList
         Dim rprtLight As clsGenReportLight
-        Dim ctrler As TreeNode
+        Dim objNode As TreeNode
         Dim strHierarchy As String
         For Each rprtLight In colReports
             If rv_global.isUserHasAccess(rprtLight.ReportNo, clsUserAccess.eAccessTypes.Any) Then
@@ -26,33 +26,33 @@ ErrHandler:
                 ' blank path puts the report at the root.
                 strHierarchy = rprtLight.Hierarchy.Trim("/"c).Trim
                 If strHierarchy = "" Then
-                    ctrler = tvReports.Nodes.Add(CStr(rprtLight.ReportNo), rprtLight.Name)
-                    ctrler.Tag = rprtLight.ReportNo
+                    objNode = tvReports.Nodes.Add(CStr(rprtLight.ReportNo), rprtLight.Name)
+                    objNode.Tag = rprtLight.ReportNo
                 Else
                     Dim parts() As String = Split(strHierarchy, "/")
                     ' Folder nodes are keyed by their own name, so reports with the same path
                     ' share one folder node instead of getting duplicates.
                     If tvReports.Nodes.ContainsKey(parts(0)) Then
-                        ctrler = tvReports.Nodes.Item(parts(0))
+                        objNode = tvReports.Nodes.Item(parts(0))
                     Else
-                        ctrler = tvReports.Nodes.Add(parts(0), parts(0))
+                        objNode = tvReports.Nodes.Add(parts(0), parts(0))
                     End If
 
                     Dim i As Integer
                     ' parts(0) sits in the root collection, so nesting starts at index 1; for
                     ' "Sales" alone UBound is 0 and the loop is skipped.
                     For i = 1 To UBound(parts)
-                        If ctrler.Nodes.ContainsKey(parts(i)) Then
-                            ctrler = ctrler.Nodes.Item(parts(i))
+                        If objNode.Nodes.ContainsKey(parts(i)) Then
+                            objNode = objNode.Nodes.Item(parts(i))
                         Else
-                            ctrler = ctrler.Nodes.Add(parts(i), parts(i))
+                            objNode = objNode.Nodes.Add(parts(i), parts(i))
                         End If
                     Next
 
                     ' Only report nodes get a Tag; folder nodes have none, so opening a folder
                     ' shows the no-report message.
-                    ctrler = ctrler.Nodes.Add(CStr(rprtLight.ReportNo), rprtLight.Name)
-                    ctrler.Tag = rprtLight.ReportNo
+                    objNode = objNode.Nodes.Add(CStr(rprtLight.ReportNo), rprtLight.Name)
+                    objNode.Tag = rprtLight.ReportNo
                 End If
             End If
         Next

@@ -9,11 +9,11 @@ Public Class frmSkuLookUp
     Private Sub cmdSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSearch.Click
         On Error GoTo errHandler
 
-        Dim sk As Collection ' collection of sku objects
+        Dim colSkus As Collection ' collection of sku objects
 
         Dim itemSku As clsProduct
-        Dim dpt As clsDepartment
-        Dim sdesc As String = ""
+        Dim objDept As clsDepartment
+        Dim strDesc As String = ""
         Dim iSkuNo, iDept As Integer
 
         iSkuNo = 0
@@ -23,23 +23,23 @@ Public Class frmSkuLookUp
         If IsNumeric(txtSku.Text) Then
             iSkuNo = Val(txtSku.Text)
         End If
-        sdesc = Trim(txtDescription.Text)
+        strDesc = Trim(txtDescription.Text)
 
         If IsNumeric(txtDeptNo.Text) Then
             iDept = Val(txtDeptNo.Text)
         End If
-        sk = modLookUp.fnSearchSku(iSkuNo, sdesc, iDept)
+        colSkus = modLookUp.fnSearchSku(iSkuNo, strDesc, iDept)
         ' A Nothing result disables OK but leaves the previous rows in the grid.
-        If sk Is Nothing Then
+        If colSkus Is Nothing Then
             cmdOk.Enabled = False
             Exit Sub
         End If
         Me.grdSkuLookup.Rows.Clear()
-        For Each itemSku In sk
-            dpt = New clsDepartment(itemSku.dept)
+        For Each itemSku In colSkus
+            objDept = New clsDepartment(itemSku.dept)
             ' Values are positional and must follow the column order, including the hidden Dept
             ' column.
-            grdSkuLookup.Rows.Add(itemSku.SkuNo, itemSku.longDesc, itemSku.dept, dpt.DeptName, itemSku.Cost, _
+            grdSkuLookup.Rows.Add(itemSku.SkuNo, itemSku.longDesc, itemSku.dept, objDept.DeptName, itemSku.Cost, _
                                  itemSku.RetailPrice, itemSku.SellingPrice, itemSku.UOM)
 
         Next itemSku

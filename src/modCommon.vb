@@ -557,7 +557,7 @@ discDoesntExist:
     Public Const rcptAdhocOrderNo As Integer = 0
 
     Public Const tsfWorksheet As String = "W"
-    Public Const tsfTranferred As String = "T"
+    Public Const tsfTransferred As String = "T"
     Public Const tsfCancelled As String = "X"
 
     Public Const rtvWorksheet As String = "W"

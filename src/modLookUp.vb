@@ -237,24 +237,24 @@ Friend Module modLookUp
 
         fnFixTender = True
 
-        Dim tTender As clsTender
+        Dim objTender As clsTender
         Select Case colTenders.Count
 
             Case 0 ' If there is no tender add the Cash.
 
-                tTender = New clsTender(clsTender.eTenderType.Cash)
-                tTender.Amount = v_dblPaidAmt
-                colTenders.Add(tTender)
+                objTender = New clsTender(clsTender.eTenderType.Cash)
+                objTender.Amount = v_dblPaidAmt
+                colTenders.Add(objTender)
 
             Case 1 ' If there is one tender then set this tender to that tender.
-                tTender = colTenders.Item(1)
-                If tTender.TenderType = clsTender.eTenderType.Cash Then
-                    tTender.Amount = v_dblPaidAmt
+                objTender = colTenders.Item(1)
+                If objTender.TenderType = clsTender.eTenderType.Cash Then
+                    objTender.Amount = v_dblPaidAmt
                 Else
                     ' if there is tender other than cash and it is less than the receipt total 
                     ' then don't bother as user may have entered wrong value. 
                     ' Return with the error message.
-                    If Math.Abs(tTender.Amount - v_dblPaidAmt) > 0.00999 Then
+                    If Math.Abs(objTender.Amount - v_dblPaidAmt) > 0.00999 Then
                         rvErrorHandler(ERROR_USER_DEFINED, "Tenders not correct")
                         Return False
 

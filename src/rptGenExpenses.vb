@@ -204,7 +204,7 @@ Err_Hdlr:
         Dim intRow As Integer
         Dim objXmlNameTable As NameTable
         Dim objNsmgr As XmlNamespaceManager
-        Dim objXmParserCntxt As XmlParserContext
+        Dim objXmlParserContext As XmlParserContext
         Dim objEgControl As clsEgControl
         Dim objEgReport As clsEgReport
         Dim objEntryGuide As clsEntryGuide
@@ -218,7 +218,7 @@ Err_Hdlr:
         objXmlNameTable = New NameTable
         objNsmgr = New XmlNamespaceManager(objXmlNameTable)
         objNsmgr.AddNamespace("entryGuide", "urn:sample")
-        objXmParserCntxt = New XmlParserContext(Nothing, objNsmgr, Nothing, XmlSpace.None)
+        objXmlParserContext = New XmlParserContext(Nothing, objNsmgr, Nothing, XmlSpace.None)
 
         ' Inputs are validated before the grid is cleared, so a failed validation leaves the
         ' previous results on screen.
@@ -277,7 +277,7 @@ Skip:
                 .Cells(colAmount.Index).Value = objEgReport.Amount
                 ' XmlNodeType.Element makes the reader accept xmlData as a fragment. The parser
                 ' context declares the "entryGuide" prefix so elements using it can be parsed.
-                objXmlTextReader = New XmlTextReader(objEgReport.xmlData, XmlNodeType.Element, objXmParserCntxt)
+                objXmlTextReader = New XmlTextReader(objEgReport.xmlData, XmlNodeType.Element, objXmlParserContext)
                 ' With no resolver, external entities and DTDs in xmlData are not fetched.
                 objXmlTextReader.XmlResolver = Nothing
                 ' The last start element's name is kept, and the next node that has a value is
