@@ -401,7 +401,6 @@ Partial Public Class frmPOS
     ''' entered against the old one.
     ''' </summary>
     Private Function fnSetReturnBill(ByVal v_objReturnBill As clsSale) As Boolean
-        Dim objReturnLineItem As clsSaleLineItem
         Dim intCustomerNo As Integer = 0
         Dim i As Integer
         Dim blnDeleted As Boolean = False

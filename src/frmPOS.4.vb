@@ -562,7 +562,6 @@ Err_Handler:
     Private Function getSettingsFile(ByVal mode As IO.FileMode) As System.IO.FileStream
         Dim objSysParam As clsSysParam
         Dim strFileName As String
-        Dim fs As System.IO.FileStream
 
         objSysParam = rv_global.getSysParam("logFile")
         If objSysParam Is Nothing Then
@@ -574,8 +573,7 @@ Err_Handler:
         End If
 
         ' The caller owns the stream and must close it.
-        fs = New System.IO.FileStream(strFileName, mode)
-        Return fs
+        Return New System.IO.FileStream(strFileName, mode)
     End Function
 
     Private Sub lblPageSetup_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lblPageSetup.LinkClicked

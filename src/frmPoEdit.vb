@@ -38,8 +38,6 @@ ErrorHandler:
     Private Sub frmPoEdit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         On Error GoTo errHandler
 
-        Dim stCaller As String = ""
-
         Call LocalizeContainer(Me)
         Call LocalizeGrid(grdOrderDetails)
 

@@ -268,7 +268,6 @@ ErrorHandler:
     Private Function fnPostVatTran() As Boolean
         Dim tmpTransDate As Date
         tmpTransDate = Nothing
-        Dim blnReturn As Boolean = False
         If Not fnValidateEditRegion() Then
             Return False
         End If
@@ -310,9 +309,7 @@ ErrorHandler:
             .Save()
         End With
 
-        blnReturn = True
-
-        Return blnReturn
+        Return True
     End Function
 
     ''' <summary>
