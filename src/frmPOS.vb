@@ -1,4 +1,3 @@
-Imports WELNOLIN.GlobalProcedures
 'Last addition: 5 August 2009
 
 

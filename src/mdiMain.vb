@@ -1,4 +1,4 @@
-Imports System.Windows.forms
+Imports System.Windows.Forms
 Imports System.IO
 ''' <summary>
 ''' Main MDI window. Every screen opened from the menus lives inside it, except the pop-out sales
