@@ -338,7 +338,7 @@ Public Class frmTransfer
     ''' </summary>
     Private Function fnValidateForExecution() As Boolean
         Dim intRowIdx As Integer
-        Dim intQty As Double
+        Dim dblQty As Double
         Dim strMessage As String = ""
         Dim intSku As Integer
         Dim intFromWh As Integer = Val(txtFromWh.Text)
@@ -346,14 +346,14 @@ Public Class frmTransfer
         Dim objInventory As clsInventory
         For intRowIdx = 0 To grdTsfDetails.RowCount - 1
             intSku = Val(grdTsfDetails.Item(colSku.Index, intRowIdx).Value)
-            intQty = Val(grdTsfDetails.Item(colQty.Index, intRowIdx).Value)
+            dblQty = Val(grdTsfDetails.Item(colQty.Index, intRowIdx).Value)
 
             If Not rvDbFunct.isInventoryExist(intSku, intFromWh) Then
                 strMessage = strMessage & vbNewLine & "Item = " & intSku & ", Warehouse = " & intFromWh & " combination doesnt exist. Please add it in SKU master."
             Else
                 objInventory = New clsInventory(intSku, intFromWh)
 
-                If objInventory.AvailableQty < intQty Then
+                If objInventory.AvailableQty < dblQty Then
                     strMessage = strMessage & vbNewLine & "For Item = " & intSku & "in Warehouse = " & intFromWh & " there arent enough inventory for transfer. Count the inventory before transfer."
                 End If
             End If
@@ -559,7 +559,7 @@ Public Class frmTransfer
     Private Function fnSave(v_strStatus As String) As clsTransfer
         On Error GoTo L0
         Dim intRowIdx As Integer
-        Dim intQty As Double
+        Dim dblQty As Double
         Dim dblCost As Double
         Dim intSkuNo As Integer
         Dim objTransferDetail As clsTransferDetail
@@ -592,14 +592,14 @@ Public Class frmTransfer
 
         For intRowIdx = 0 To grdTsfDetails.RowCount - 1
             intSkuNo = Val(grdTsfDetails.Item(colSku.Index, intRowIdx).Value)
-            intQty = Val(grdTsfDetails.Item(colQty.Index, intRowIdx).Value)
+            dblQty = Val(grdTsfDetails.Item(colQty.Index, intRowIdx).Value)
             dblCost = Val(grdTsfDetails.Item(colCost.Index, intRowIdx).Value)
 
             objTransferDetail = objTransfer.getDetail(intSkuNo)
             If objTransferDetail Is Nothing Then
-                objTransfer.AddDetail(intSkuNo, intQty, dblCost)
+                objTransfer.AddDetail(intSkuNo, dblQty, dblCost)
             Else
-                objTransfer.UpdateDetail(intSkuNo, intQty, dblCost)
+                objTransfer.UpdateDetail(intSkuNo, dblQty, dblCost)
             End If
 
         Next
