@@ -35,18 +35,17 @@ Public Class clsSkuTransaction
                     " from sku_tran_master " & _
                     " where tran_code = " & i_tran_code
         rs = getRs(strSql, False)
-        Try
-            ' An unknown code goes to rvErrorHandler. If that returns, every field keeps its default.
-            If rs.EOF Then
-                rvErrorHandler(ERROR_USER_DEFINED, "Unsupported Inventory Transaction: " & i_tran_code)
-            Else
-                tran_code = i_tran_code
-                tran_desc = rs(0).Value
-                inventory_multiplier = rs(1).Value
-            End If
-        Finally
+
+        ' An unknown code goes to rvErrorHandler, which raises; the recordset is closed first.
+        If rs.EOF Then
             rs.Close()
-        End Try
+            rvErrorHandler(ERROR_USER_DEFINED, "Unsupported Inventory Transaction: " & i_tran_code)
+        Else
+            tran_code = i_tran_code
+            tran_desc = rs(0).Value
+            inventory_multiplier = rs(1).Value
+        End If
+        rs.Close()
     End Sub
     Public ReadOnly Property TranCode() As eTranCode
         Get
