@@ -19,6 +19,16 @@ Public Class AccountingTests
         Return objTender
     End Function
 
+    ' A vendor payment as frmAcctPayable makes it, paid in cash; not saved yet.
+    Private Shared Function CashPayment(ByVal intParty As Integer, ByVal dblAmount As Double) As clsAccountTran
+        Dim colTenders As New Collection
+        colTenders.Add(Cash(dblAmount))
+        Dim objPay As New clsAccountTran(AccountMaster.eAcctCodes.acctPayablePaid)
+        objPay.PartyId = intParty
+        objPay.Tenders = colTenders
+        Return objPay
+    End Function
+
     Private Shared Function Pend(ByVal objTran As clsAccountTran) As Double
         Return CDbl(DbFixture.Scalar("select pend_amount from account_tran_data where acct_tran_no = " & objTran.AcctTranNo))
     End Function
@@ -38,11 +48,7 @@ Public Class AccountingTests
         Assert.Equal(3, objVendor.GetOpenTrans(AccountMaster.eAccountType.Credit, DATE_LOW, DATE_HIGH).Count)
         Dim dblBefore As Double = Balance(101)
 
-        Dim colTenders As New Collection
-        colTenders.Add(Cash(130))
-        Dim objPay As New clsAccountTran(AccountMaster.eAcctCodes.acctPayablePaid)
-        objPay.PartyId = objVendor.Party_Id
-        objPay.Tenders = colTenders
+        Dim objPay As clsAccountTran = CashPayment(objVendor.Party_Id, 130)
         Dim colTicked As New Collection
         colTicked.Add(r2.AcctTranNo) : colTicked.Add(r3.AcctTranNo)
         objPay.Save(colTicked)
@@ -211,11 +217,7 @@ Public Class AccountingTests
     Public Sub UnmatchedPaymentKnocksOffLaterReceipt()
         NewParty(400701, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
         Dim r1 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 400701, 40)
-        Dim colTenders As New Collection
-        colTenders.Add(Cash(50))
-        Dim objPay As New clsAccountTran(AccountMaster.eAcctCodes.acctPayablePaid)
-        objPay.PartyId = 400701
-        objPay.Tenders = colTenders
+        Dim objPay As clsAccountTran = CashPayment(400701, 50)
         objPay.Save()
         Assert.Equal(0.0, Pend(r1))
         Assert.Equal(10.0, Pend(objPay))
@@ -267,16 +269,12 @@ Public Class AccountingTests
     Public Sub SavedEntryIsNotPostedTwiceAndVoidsOnce()
         NewParty(401001, clsParty.ePartyType.Vendor, eCredit:=clsParty.eCreditType.Credit)
         Dim r1 As clsAccountTran = OpenItem(AccountMaster.eAcctCodes.acctVendRcpt, 401001, 40)
-        Dim colTenders As New Collection
-        colTenders.Add(Cash(30))
-        Dim objPay As New clsAccountTran(AccountMaster.eAcctCodes.acctPayablePaid)
-        objPay.PartyId = 401001
-        objPay.Tenders = colTenders
+        Dim objPay As clsAccountTran = CashPayment(401001, 30)
         objPay.Save()
         objPay.Save()
         Assert.Equal(1L, CLng(DbFixture.Scalar("select count(*) from account_tran_data where acct_code = 12 and party_id = 401001")))
         Assert.Equal(10.0, Pend(r1))
-        Assert.ThrowsAny(Of Exception)(Sub() objPay.Tenders = colTenders)
+        Assert.ThrowsAny(Of Exception)(Sub() objPay.Tenders = objPay.Tenders)
 
         objPay.PostVoid()
         Assert.ThrowsAny(Of Exception)(Sub() objPay.PostVoid())
