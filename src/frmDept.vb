@@ -219,6 +219,9 @@ Public Class frmDept
         ' subSave runs inside the transaction, so the department row and the product updates are
         ' committed or rolled back together.
         On Error GoTo L0
+        ' Validation runs before the transaction starts, so a rejected entry is neither committed
+        ' nor reported as saved.
+        If Not fnValidateInputs() Then Exit Sub
         rv_global.StartTransaction()
         subSave()
         rv_global.CommitTransaction()
@@ -236,8 +239,6 @@ L0:
 
 
     Private Sub subSave()
-        If Not fnValidateInputs() Then Exit Sub
-
         Dim objDept As clsDepartment
         If intFormState = eFormState.statNew Then
             objDept = New clsDepartment

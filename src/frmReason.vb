@@ -161,6 +161,10 @@ Public Class frmReason
         ' form and then rolls back.
         On Error GoTo errhandler
 
+        ' Validation runs before the transaction starts, so a rejected entry is neither committed
+        ' nor reported as saved.
+        If Not fnValidateInputs() Then Exit Sub
+
         rv_global.StartTransaction()
 
         subSave()
@@ -180,8 +184,6 @@ errhandler:
     End Sub
 
     Private Sub subSave()
-
-        If Not fnValidateInputs() Then Exit Sub
 
         Dim objReason As clsReason
 
