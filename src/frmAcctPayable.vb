@@ -476,8 +476,10 @@ L0:
         Exit Sub
 
 L0:
-        frmError.showForm()
+        ' The error goes back to cmdOk_Click, which shows it and reports no posting.
+        Dim exSave As Exception = Err.GetException()
         rv_global.RollbackTransaction()
+        Throw exSave
 
     End Sub
 

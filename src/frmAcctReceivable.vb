@@ -437,8 +437,10 @@ L0:     frmError.showForm()
 
         rv_global.CommitTransaction()
         Return
-L0:     frmError.showForm()
+' The error goes back to cmdOk_Click, which shows it and reports no posting.
+L0:     Dim exSave As Exception = Err.GetException()
         rv_global.RollbackTransaction()
+        Throw exSave
     End Sub
 
     Private Sub txtChange_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtChange.LostFocus

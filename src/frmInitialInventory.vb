@@ -151,7 +151,8 @@ ErrorHandler:
     Private Sub cmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSave.Click
         On Error GoTo ErrorHandler
 
-        fnSave()
+        ' A rejected entry or a rolled-back save has already been reported by fnSave.
+        If Not fnSave() Then Exit Sub
 
         subResetForm()
         mesgHandler("Inventory Saved successfully.", eMesgType.Informative)

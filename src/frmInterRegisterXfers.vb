@@ -194,9 +194,9 @@ Error1:
     End Sub
 
     ''' <summary>
-    ''' Everything after StartTransaction runs inside the transaction, including clearing and
-    ''' refilling the screen. An error in any of these steps reaches ERROR1 and rolls back the
-    ''' posted transfer. Commit happens only once the screen has been reset.
+    ''' The transfer is committed as soon as it is posted, before the screen is cleared and
+    ''' refilled, so success is reported only for a committed transfer. An error while posting or
+    ''' committing reaches ERROR1 and rolls the transfer back.
     ''' </summary>
     Private Sub cmdTransfer_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdTransfer.Click
         On Error GoTo ERROR1
@@ -208,6 +208,8 @@ Error1:
         rv_global.StartTransaction()
 
         subPostTransfer()
+
+        rv_global.CommitTransaction()
 
         subClearAllFields()
 
@@ -221,8 +223,6 @@ Error1:
             txtToRegisterId.Enabled = False
         End If
         txtFromRegisterId.Focus()
-
-        rv_global.CommitTransaction()
 
         Exit Sub
 
