@@ -44,6 +44,8 @@ L0:
             Next
         Next
 
+        ' A reused form starts unchosen, so closing it without OK returns no key.
+        blnOkClick = False
         Me.ShowDialog()
 
     End Sub
