@@ -113,4 +113,8 @@ Public Class clsStore
         objectStatus = eObjStatus.StatusOriginal
     End Sub
 
+    Public Sub Delete()
+        execCmd("delete from store where store_id = ?", store_id)
+    End Sub
+
 End Class

@@ -226,6 +226,11 @@ Public Class clsUser
         objectStatus = eObjStatus.StatusOriginal
     End Sub
 
+    Public Sub Delete()
+        execCmd("delete from sys_access where lower(user_id) = ?", LCase(strUserId))
+        execCmd("delete from sys_user where user_id = ?", strUserId)
+    End Sub
+
     Public Sub setPassword(ByVal v_strPassword As String)
         strPassword = v_strPassword
     End Sub

@@ -239,7 +239,7 @@ errHandler:
             .Phone = Trim(txtPhoneNo.Text)
             .Mobile = Trim(txtMobileNo.Text)
             .WarehouseID = Val(txtWhId.Text)
-            .Save()
+            If intFormState = eFormState.statDelete Then .Delete() Else .Save()
         End With
         objStore = Nothing
         rv_global.CommitTransaction()

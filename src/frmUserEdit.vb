@@ -569,7 +569,7 @@ ErrorHandler:
         If Me.chkOther.Checked Then gobjUser.setRegisterAccess(clsRegister.eRegType.Other)
 
         rv_global.StartTransaction()
-        gobjUser.Save()
+        If intFormState = eFormState.statDelete Then gobjUser.Delete() Else gobjUser.Save()
         rv_global.CommitTransaction()
 
         ' Re-applying the state clears the screen and, in New, reselects a type for the next user.

@@ -243,9 +243,10 @@ Public Class AdminTests
         End Try
     End Sub
 
-    ' frmUserEdit New: once a user is saved, the next id is taken up and saved in the same window.
+    ' frmUserEdit New: once a user is saved, the next id is taken up and saved in the same window;
+    ' Delete removes a saved user.
     <Fact>
-    Public Sub UserScreenSavesNewUsersOneAfterAnother()
+    Public Sub UserScreenSavesNewUsersOneAfterAnotherAndDeletesOne()
         Using frm As New frmUserEdit
             frm.Show()
             frm.cboAction.SelectedItem = "New"
@@ -257,6 +258,8 @@ Public Class AdminTests
                 frm.cmdSave.PerformClick()
                 Assert.True(rvDbFunct.isUserExists(strId))
             Next
+            DeleteOnScreen(frm, frm.txtUserId, "adm9004")
+            Assert.False(rvDbFunct.isUserExists("adm9004"))
         End Using
     End Sub
 

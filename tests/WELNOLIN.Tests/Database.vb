@@ -73,6 +73,15 @@ Public Module TestData
             .Invoke(objBox, New Object() {EventArgs.Empty})
     End Sub
 
+    ' Action Delete on a shown master screen: the id is typed and left, and Save deletes it.
+    Public Sub DeleteOnScreen(ByVal frm As Form, ByVal objIdBox As TextBox, ByVal strId As String)
+        frm.Show()
+        CType(frm.Controls.Find("cboAction", True)(0), ComboBox).SelectedItem = "Delete"
+        objIdBox.Text = strId
+        LeaveBox(objIdBox)
+        CType(frm.Controls.Find("cmdSave", True)(0), Button).PerformClick()
+    End Sub
+
     Public Function StockOf(ByVal intSku As Integer, ByVal intWh As Integer) As Double
         Return CDbl(DbFixture.Scalar("select avail_qty from inventory where sku = " & intSku & " and wh_id = " & intWh))
     End Function

@@ -120,6 +120,7 @@ Public Class MastersTests
         objParty.Pin = "" : objParty.Phone = "5105101" : objParty.Mobile = "" : objParty.eMailId = ""
         objParty.VatRegistrationNo = "VAT5101"
         objParty.Save()
+        objParty.Save()   ' saved again: an update
 
         ' Edit as subSave does: load, overwrite from the screen (which showed the phone), save.
         Dim objEdit As New clsParty(5101)
@@ -250,11 +251,7 @@ Public Class MastersTests
 
         ' Delete: the discount is picked and Save removes it.
         Using objForm As New frmDiscountMaster()
-            objForm.Show()
-            objForm.cboAction.SelectedItem = "Delete"
-            objForm.txtDiscountId.Text = "5101"
-            LeaveBox(objForm.txtDiscountId)
-            objForm.cmdSave.PerformClick()
+            DeleteOnScreen(objForm, objForm.txtDiscountId, "5101")
         End Using
         Assert.False(rvDbFunct.isDiscountExists(5101))
     End Sub
@@ -331,6 +328,19 @@ Public Class MastersTests
         objWhEdit.Save()
         Assert.Equal("Depot City", New clsWarehouse(51).city)
         Assert.Contains(51, From o As clsWarehouse In rvDbFunct.getAllWh() Select o.Wh)   ' the warehouse lookup's list
+        ' The warehouse lookup: OK gives the chosen warehouse; the same window closed later gives none.
+        Dim intTicks As Integer = 0
+        Dim frmLookup As frmGeneralLookup = Global.WELNOLIN.My.MyProject.Forms.frmGeneralLookup
+        Using tmrClose As New Windows.Forms.Timer With {.Interval = 300}
+            AddHandler tmrClose.Tick, Sub()
+                                          If Not frmLookup.Visible Then Exit Sub
+                                          intTicks += 1
+                                          If intTicks = 1 Then frmLookup.cmdOk.PerformClick() Else frmLookup.Close()
+                                      End Sub
+            tmrClose.Start()
+            Assert.NotNull(fnWarehouseLookup())
+            Assert.Null(fnWarehouseLookup())
+        End Using
 
         Dim objStore As New clsStore()
         objStore.Store = 51
@@ -343,6 +353,12 @@ Public Class MastersTests
         objStoreEdit.Save()
         Dim objRead As New clsStore(51)
         Assert.Equal("North|51|51", objRead.State & "|" & objRead.Pin & "|" & objRead.WarehouseID)
+
+        ' Delete: the store is picked and Save removes it.
+        Using objForm As New frmStoreMaster()
+            DeleteOnScreen(objForm, objForm.txtStoreId, "51")
+        End Using
+        Assert.Null(DbFixture.Scalar("select store_id from store where store_id = 51"))
     End Sub
 
     <Fact>
