@@ -239,6 +239,8 @@ Public Class clsParty
            " where party_id = " & Party_Id
         End If
         execCmd(strSQL)
+        ' After the first Save, later saves update instead of insert.
+        objectStatus = eObjStatus.StatusOriginal
     End Sub
 
 End Class

@@ -57,7 +57,7 @@ Public Class clsAudit
 
     End Sub
 
-    Public Shared Sub POEdit(ByVal intPONum As Integer, ByVal dblAmount As Integer, ByVal strStatus As String)
+    Public Shared Sub POEdit(ByVal intPONum As Integer, ByVal dblAmount As Double, ByVal strStatus As String)
         Dim objAudit As New clsAudit
         objAudit.AuditType = eAuditType.POEdit
         objAudit.RefNo = intPONum
@@ -67,7 +67,7 @@ Public Class clsAudit
 
     End Sub
 
-    Public Shared Sub Receive(ByVal intRcptNo As Integer, ByVal dblAmount As Integer, ByVal strStatus As String, ByVal intPONum As Integer)
+    Public Shared Sub Receive(ByVal intRcptNo As Integer, ByVal dblAmount As Double, ByVal strStatus As String, ByVal intPONum As Integer)
         Dim objAudit As New clsAudit
         objAudit.AuditType = eAuditType.Receive
         objAudit.RefNo = intRcptNo

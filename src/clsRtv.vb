@@ -421,6 +421,8 @@ Public Class clsRtvDetail
         End If
 
         execCmd(sqlst)
+        ' After the first Save, later saves update or delete instead of insert.
+        objectStatus = eObjStatus.StatusOriginal
 
         ' Stock and cost are moved only for kept lines, and only while the head's status is "C".
         If objParent.Status = "C" And CustomProperties.toBeDeleted = False Then

@@ -492,7 +492,7 @@ errHandler:
 
         ' CInt rounds the subtotal to a whole number using banker's rounding. For example, 1234.50
         ' becomes 1234 and 1235.50 becomes 1236.
-        Call clsAudit.POEdit(CInt(objOrder.OrderNo), CInt(objOrder.SubTotal), objOrdStatusEnum.getValue(objOrder.Status))
+        Call clsAudit.POEdit(CInt(objOrder.OrderNo), objOrder.SubTotal, objOrdStatusEnum.getValue(objOrder.Status))
         Call rv_global.CommitTransaction()
 
         ' This reloads the screen from the saved order. formInit does not run again because of its

@@ -21,7 +21,7 @@ Public Class PurchaseTests
         objOrder.EndUpdateAll()
         objOrder.Status = strStatus
         objOrder.Save()
-        clsAudit.POEdit(CInt(objOrder.OrderNo), CInt(objOrder.SubTotal), strStatus)
+        clsAudit.POEdit(CInt(objOrder.OrderNo), objOrder.SubTotal, strStatus)
         rv_global.CommitTransaction()
         Return objOrder
     End Function
@@ -194,8 +194,9 @@ Public Class PurchaseTests
     Public Sub AdhocReceiptIsCompletedWithoutOrder()
         NewProduct(200501, 5, 8)
         NewParty(2005, clsParty.ePartyType.Vendor)
-        Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2005, "C", 200501, 10, 5, 0)
+        Dim objRcpt As clsReceipt = SaveReceipt(New clsReceipt, 0, 2005, "C", 200501, 10, 5.25, 0)
         Assert.Equal(0, CInt(DbFixture.Scalar("select order_no from receipt_head where receipt_no = " & objRcpt.ReceiptNumber)))
+        Assert.Equal(52.5, CDbl(DbFixture.Scalar("select amount from audit_log where audit_type = " & clsAudit.eAuditType.Receive & " and ref_no = " & objRcpt.ReceiptNumber)))
         Assert.Equal(10.0, StockOf(200501, 1))
         Fails("Completed receipt", Sub() objRcpt.Save())
         Fails("changed from Complete", Sub() objRcpt.Status = "R")
@@ -260,6 +261,14 @@ Public Class PurchaseTests
         Assert.Equal(3.0, StockOf(200802, 1))
         Assert.Equal(23.2, CDbl(DbFixture.Scalar("select tran_amount from account_tran_data where acct_code = 7 and xref_tran_no = " & objRtv.RtvNo)), 3)
         Fails("Completed RTV", Sub() objRtv.Save())
+
+        ' A worksheet completed on the same object updates its line instead of inserting it again.
+        objRtv = SaveRtv(0, objRcpt.ReceiptNumber, "W", 0, 200801, 1, 5)
+        objRtv.Status = "C"
+        rv_global.StartTransaction()
+        objRtv.Save()
+        rv_global.CommitTransaction()
+        Assert.Equal(7.0, StockOf(200801, 1))
     End Sub
 
     ' frmRtv: leaving the Receipt No box again keeps the receipt's lines once, with the quantities
