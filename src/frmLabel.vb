@@ -18,8 +18,8 @@ Public Class frmLabel
         ' (append is False), so any other lines in that file are replaced. The same entry is
         ' written once for each spelling of the host name.
         swPass = My.Computer.FileSystem.OpenTextFileWriter(My.Application.GetEnvironmentVariable("APPDATA") & "\postgresql\pgpass.conf", False, System.Text.Encoding.ASCII)
-        swPass.WriteLine("localhost:5432:*:postgres:DB_PASSWORD_PLACEHOLDER")
-        swPass.WriteLine("LOCALHOST:5432:*:postgres:DB_PASSWORD_PLACEHOLDER")
+        swPass.WriteLine("localhost:5432:*:" & My.Settings.dbUserId & ":" & My.Settings.dbPassword)
+        swPass.WriteLine("LOCALHOST:5432:*:" & My.Settings.dbUserId & ":" & My.Settings.dbPassword)
         swPass.Close()
     End Sub
 

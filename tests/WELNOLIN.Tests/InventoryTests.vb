@@ -202,11 +202,20 @@ Public Class InventoryTests
     End Sub
 
     ' Print in frmLabel creates the Excel application (the stand-in, found by CreateObject)
-    ' and prints nothing, so the items stay listed.
+    ' and prints nothing, so the items stay listed. Opening the form writes pgpass.conf with the
+    ' program's own database login.
     <Fact>
     Public Sub PrintBarcodesKeepsTheItems()
         NewProduct(300701, 1, 2)
         Dim frm As New frmLabel
+        Dim strDir As String = IO.Path.Combine(IO.Path.GetTempPath(), "welnolin_label")
+        IO.Directory.CreateDirectory(strDir & "/postgresql")
+        Dim strAppData As String = Environment.GetEnvironmentVariable("APPDATA")
+        Environment.SetEnvironmentVariable("APPDATA", strDir)
+        frm.Show()
+        Environment.SetEnvironmentVariable("APPDATA", strAppData)
+        Dim objSet As Global.WELNOLIN.Settings = Global.WELNOLIN.Settings.Default
+        Assert.Equal("localhost:5432:*:" & objSet.dbUserId & ":" & objSet.dbPassword, IO.File.ReadAllLines(strDir & "/postgresql/pgpass.conf")(0))
         frm.txtSku.Text = "300701" : frm.txtBarcode.Text = "8900000300701" : frm.txtLabelQty.Text = "10"
         Raise(frm, "cmdUpdate_Click")
         Raise(frm, "cmdPrint_Click")
