@@ -81,6 +81,13 @@ PROC_ERR:
             Dim flgAmount As Double = Val(txtAmount.Text)
 
             If objAccount.Acct.isMonitory Then
+                ' A cash split that no longer adds up to the amount (the amount was edited after
+                ' it) is dropped, so the amount shown is what is saved.
+                Dim flgSplit As Double = 0
+                For Each objSplit As clsTender In colTenders
+                    flgSplit += objSplit.Amount
+                Next
+                If Math.Abs(flgSplit - flgAmount) > 0.00999 Then colTenders.Clear()
                 ' With no split entered, any amount of at least one cent is saved as a single cash
                 ' tender, so 25.00 with no tenders becomes one Cash tender of 25.00.
                 If flgAmount > 0.00999 And colTenders.Count = 0 Then

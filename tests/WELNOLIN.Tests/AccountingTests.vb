@@ -158,6 +158,20 @@ Public Class AccountingTests
         Assert.Equal("Postage", CType(objShown.colControls("ExpenseType"), clsEgControl).Value)
         Assert.Equal("B-4", CType(objShown.colControls("BillNo"), clsEgControl).Value)
         Assert.Equal(150.0, objBack.TranAmount)
+
+        ' On the screen: a cash split of 10 + 15, then the amount typed as 30: OK pays 30.
+        Using frmNew As New frmEntryGuide
+            frmNew.Show()
+            frmNew.txtAcctCode.Text = "100" : LeaveBox(frmNew.txtAcctCode)
+            frmNew.txtPartyId.Text = "400301"
+            Dim objOnForm As clsEntryGuide = GetType(frmEntryGuide).GetField("gobjEntryGuide", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmNew)
+            CType(objOnForm.colControls("ExpenseType"), clsEgControl).Value = "Postage"
+            Dim colSplit As Collection = GetType(frmEntryGuide).GetField("colTenders", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmNew)
+            colSplit.Add(Cash(10)) : colSplit.Add(Cash(15))
+            frmNew.txtAmount.Text = "30.00"
+            Raise(frmNew, "cmdOk_Click")
+        End Using
+        Assert.Equal(30.0, CDbl(DbFixture.Scalar("select tran_amount from account_tran_data where acct_code = 100 and party_id = 400301 order by acct_tran_no desc limit 1")))
     End Sub
 
     ' frmInterRegisterXfers moves cash between registers; the To register's opening balance
