@@ -488,4 +488,9 @@ Public Class clsRegister
             Next
         End If
     End Sub
+
+    Public Sub Delete()
+        execCmd("delete from printer where register_id = ?", intRegisterId)
+        execCmd("delete from register where register_id = ?", intRegisterId)
+    End Sub
 End Class

@@ -129,4 +129,8 @@ Public Class clsWarehouse
         objectStatus = eObjStatus.StatusOriginal
 
     End Sub
+
+    Public Sub Delete()
+        execCmd("delete from warehouse where wh_id = ?", wh_id)
+    End Sub
 End Class

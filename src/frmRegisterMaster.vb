@@ -377,7 +377,7 @@ L0:
             objRegister.UpsertPrinter(clsPrinter.ePrinterType.GeneralPrinter, cboGeneralPrinter.SelectedItem, 0)
         End If
 
-        objRegister.Save()
+        If intFormState = eFormState.statDelete Then objRegister.Delete() Else objRegister.Save()
         ' If this is the register the session is running on, the in-memory copy is replaced so the
         ' new settings apply without reloading.
         If objRegister.RegisterId = rv_global.CurPosId Then rv_global.CurPOS = objRegister

@@ -255,7 +255,7 @@ L0:
             .pin = Trim(txtPinNo.Text)
             .phone = Trim(txtPhoneNo.Text)
             .mobile = Trim(txtMobileNo.Text)
-            .Save()
+            If intFormState = eFormState.statDelete Then .Delete() Else .Save()
         End With
 
         objWh = Nothing

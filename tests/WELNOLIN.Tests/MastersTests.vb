@@ -192,6 +192,12 @@ Public Class MastersTests
         Assert.Equal("Register 51 edited", objRead.Description)
         Assert.Equal("Other", objRead.getPrinter(clsPrinter.ePrinterType.BillPrinter).PrinterName)
         Assert.Equal(2L, CLng(DbFixture.Scalar("select count(*) from printer where register_id = 51 and print_type in (1, 5)")))
+
+        ' Delete removes the register and its printers.
+        Using objForm As New frmRegisterMaster()
+            DeleteOnScreen(objForm, objForm.txtRegisterId, "51")
+        End Using
+        Assert.Equal(0L, CLng(DbFixture.Scalar("select (select count(*) from register where register_id = 51) + (select count(*) from printer where register_id = 51)")))
     End Sub
 
     <Fact>
@@ -359,6 +365,10 @@ Public Class MastersTests
             DeleteOnScreen(objForm, objForm.txtStoreId, "51")
         End Using
         Assert.Null(DbFixture.Scalar("select store_id from store where store_id = 51"))
+        Using objForm As New frmWhMaster()
+            DeleteOnScreen(objForm, objForm.txtWhId, "51")
+        End Using
+        Assert.Null(DbFixture.Scalar("select wh_id from warehouse where wh_id = 51"))
     End Sub
 
     <Fact>
