@@ -306,6 +306,9 @@ L0:     frmError.showForm()
         If fnValidateNumeric(txtRcvdAmt.Text, strMesg, CURRENCY_FORMAT, lblRcvdAmt.Text, False, True) = "" Then
             txtRcvdAmt.Text = strMesg
             dblPaid = Val(strMesg)
+            ' An edited amount is the amount of the sole cash tender (the amount is editable only
+            ' then), as in frmAcctPayable.
+            If colTenders.Count = 1 AndAlso colTenders.Item(1).TenderType = clsTender.eTenderType.Cash Then colTenders.Item(1).Amount = dblPaid
             subRefreshTotals()
         End If
         Return

@@ -110,6 +110,17 @@ Public Class AccountingTests
         Dim objBack As New clsAccountTran(objRcv.AcctTranNo, True)
         Assert.Equal(50.0, objBack.TranAmount)
         Assert.Equal(10.0, objBack.TenderChange.Amount)
+
+        ' On the screen: a sole cash tender of 20 from the tender dialog, then Received typed as
+        ' 30: 30 is received, so the first debit is paid off and 10 of the second.
+        Using frm As New frmAcctReceivable
+            Raise(frm, "frmAcctReceivable_Load")
+            frm.txtPartyId.Text = "400201" : Raise(frm, "cmdSearch_Click")
+            CType(FieldOf(frm, "colTenders"), Collection).Add(Cash(20))
+            frm.txtRcvdAmt.Text = "30" : LeaveBox(frm.txtRcvdAmt)
+            Raise(frm, "cmdOk_Click")
+        End Using
+        Assert.Equal(20.0, Pend(s2))
     End Sub
 
     ' frmEntryGuide builds the fields of account 100 from entry_guide, validates them, and
@@ -164,9 +175,8 @@ Public Class AccountingTests
             frmNew.Show()
             frmNew.txtAcctCode.Text = "100" : LeaveBox(frmNew.txtAcctCode)
             frmNew.txtPartyId.Text = "400301"
-            Dim objOnForm As clsEntryGuide = GetType(frmEntryGuide).GetField("gobjEntryGuide", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmNew)
-            CType(objOnForm.colControls("ExpenseType"), clsEgControl).Value = "Postage"
-            Dim colSplit As Collection = GetType(frmEntryGuide).GetField("colTenders", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmNew)
+            CType(CType(FieldOf(frmNew, "gobjEntryGuide"), clsEntryGuide).colControls("ExpenseType"), clsEgControl).Value = "Postage"
+            Dim colSplit As Collection = FieldOf(frmNew, "colTenders")
             colSplit.Add(Cash(10)) : colSplit.Add(Cash(15))
             frmNew.txtAmount.Text = "30.00"
             Raise(frmNew, "cmdOk_Click")

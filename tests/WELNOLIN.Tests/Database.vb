@@ -67,6 +67,11 @@ Public Module TestData
         frm.GetType().GetMethod(strHandler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frm, {Nothing, EventArgs.Empty})
     End Sub
 
+    ' A private field of a form, as the form's own code holds it.
+    Public Function FieldOf(ByVal frm As Form, ByVal strField As String) As Object
+        Return frm.GetType().GetField(strField, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)
+    End Function
+
     ' Leaving a box: its LostFocus handlers run as when the user tabs away.
     Public Sub LeaveBox(ByVal objBox As Control)
         GetType(Control).GetMethod("OnLostFocus", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
