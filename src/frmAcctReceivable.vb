@@ -212,9 +212,11 @@ L0:     frmError.showForm()
         txtDue.Text = Format(dblSelected, CURRENCY_FORMAT)
         If IsNumeric(txtRcvdAmt.Text) Then
             ' Change is written only when the received amount exceeds the due amount. For example,
-            ' 100.00 received against 80.00 due gives 20.00.
+            ' 100.00 received against 80.00 due gives 20.00; otherwise no change is left.
             If Val(txtRcvdAmt.Text) > dblSelected Then
                 txtChange.Text = Format(Val(txtRcvdAmt.Text) - dblSelected, CURRENCY_FORMAT)
+            Else
+                txtChange.Text = ""
             End If
         End If
 

@@ -112,11 +112,13 @@ Public Class AccountingTests
         Assert.Equal(10.0, objBack.TenderChange.Amount)
 
         ' On the screen: a sole cash tender of 20 from the tender dialog, then Received typed as
-        ' 30: 30 is received, so the first debit is paid off and 10 of the second.
+        ' 60 (10 change against 50 due) and corrected to 30: 30 is received with no change, so the
+        ' first debit is paid off and 10 of the second.
         Using frm As New frmAcctReceivable
             Raise(frm, "frmAcctReceivable_Load")
             frm.txtPartyId.Text = "400201" : Raise(frm, "cmdSearch_Click")
             CType(FieldOf(frm, "colTenders"), Collection).Add(Cash(20))
+            frm.txtRcvdAmt.Text = "60" : LeaveBox(frm.txtRcvdAmt)
             frm.txtRcvdAmt.Text = "30" : LeaveBox(frm.txtRcvdAmt)
             Raise(frm, "cmdOk_Click")
         End Using
