@@ -262,8 +262,10 @@ L0:
         rv_global.CommitTransaction()
         Exit Sub
 L0:
-        frmError.showForm()
+        ' The error goes back to cmdSave_Click, which shows it and keeps the entry on screen.
+        Dim exSave As Exception = Err.GetException()
         rv_global.RollbackTransaction()
+        Throw exSave
     End Sub
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
         Me.Close()
