@@ -520,6 +520,8 @@ ErrHandler:
 
     Private Sub CompletedToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CompletedToolStripMenuItem.Click
         Dim objResultRtv As clsRtvHead
+        ' Completing moves stock and accounts, so it takes the checks of Save (a completed receipt).
+        If Not fnValidateInputs() Then Exit Sub
         objResultRtv = fnSave("C")
 
         If Not (objResultRtv Is Nothing) Then
