@@ -357,6 +357,8 @@ L0:
         ' Commit is reached only if Save or Delete raised no error; any error jumps to L0, which
         ' rolls back.
         rv_global.CommitTransaction()
+        ' The POS applies the cached discounts, so the cache is reloaded, as frmSysParam does.
+        rv_global.RefreshAvailableDiscounts()
         ' Returning here keeps success from falling through into the rollback at L0.
         Return True
 

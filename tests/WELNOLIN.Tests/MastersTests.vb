@@ -255,11 +255,13 @@ Public Class MastersTests
         Assert.Equal(12.0, New clsDiscount(5101).DiscountPercent)
         Assert.Equal(12.0, New clsDiscount(5101).getDiscountGain(100))
 
-        ' Delete: the discount is picked and Save removes it.
+        ' Delete: the discount is picked and Save removes it, also from the POS's cached discounts.
+        rv_global.RefreshAvailableDiscounts()
         Using objForm As New frmDiscountMaster()
             DeleteOnScreen(objForm, objForm.txtDiscountId, "5101")
         End Using
         Assert.False(rvDbFunct.isDiscountExists(5101))
+        Assert.False(rv_global.colDiscounts.Contains("5101"))
     End Sub
 
     <Fact>
