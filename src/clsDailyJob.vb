@@ -718,7 +718,7 @@ l_ErrTrap:
                     & " select " & v_noMonth & ", party_id, sum(bill_amount) " _
                     & " from sales_head " _
                     & " where bill_date between '" & formatDate(New DateTime(v_dateLastMonth.Year, v_dateLastMonth.Month, 1)) & "' " _
-                    & " and '" & formatDate(v_dateLastMonth.AddDays(1)) & "' " _
+                    & " and '" & formatDate(v_dateLastMonth) & "' " _
                     & " and post_voided = " & BoolToDb(False) _
                     & " group by party_id"
 

@@ -24,13 +24,14 @@ Public Class frmPartyLookUp
         End If
         v_strName = Trim(txtName.Text)
         v_strPhone = Trim(txtPhone.Text)
+        v_strAddress = Trim(txtAddress.Text)
 
         v_objCreditEnum = rv_global.getEnumerate(clsEnumList.eEnumList.CreditType)
         v_objPartyEnum = rv_global.getEnumerate(clsEnumList.eEnumList.PartyType)
         If cboCredit.SelectedItem <> "" Then v_intCreditType = v_objCreditEnum.getKey(cboCredit.SelectedItem)
         If cboPartyType.SelectedItem <> "" Then v_intPartyType = Val(v_objPartyEnum.getKey(cboPartyType.SelectedItem))
 
-        v_colParties = fnSearchParty(v_intPartyId, v_strName, v_strPhone, v_intCreditType, v_intPartyType)
+        v_colParties = fnSearchParty(v_intPartyId, v_strName, v_strPhone, v_intCreditType, v_intPartyType, v_strAddress)
         If v_colParties Is Nothing = True Then
             mesgHandler("No matching records for the given inputs", eMesgType.Informative)
             txtPartyId.Focus()

@@ -290,6 +290,7 @@ Public Class frmRtv
 
         txtSku.Focus()
         subRefreshSubTotals()
+        subRefreshGrandTotal()
         subClearEditRegion()
     End Sub
 
@@ -482,8 +483,8 @@ ErrHandler:
         Dim tmpStr As String = ""
         Dim errMesg As String = ""
 
-        ' A valid, completed receipt, at least one row and valid misc and VAT amounts are all
-        ' required.
+        ' A valid, completed receipt, at least one row to return and valid misc and VAT amounts are
+        ' all required.
         errMesg = fnValidateReceipt(txtReceiptNo.Text, objReceipt, False, False)
         If (errMesg <> "") Then
             If (strErrorMsg = "") Then txtReceiptNo.Focus()
@@ -492,7 +493,8 @@ ErrHandler:
             strErrorMsg = strErrorMsg & vbCrLf & "RTV can be raised only against the Completed receipts"
         End If
 
-        If (grdReturnItems.RowCount = 0) Then
+        ' Rows preloaded from the receipt count only once a return quantity is entered, as in fnSave.
+        If Not grdReturnItems.Rows.Cast(Of DataGridViewRow).Any(Function(r) Val(r.Cells(colReturnQty.Index).Value) >= 0.00999) Then
             If (strErrorMsg = "") Then txtSku.Focus()
             strErrorMsg = strErrorMsg & vbCrLf & "There are no Return details."
         End If

@@ -394,6 +394,10 @@ L0:
         chkVatIncluded.Checked = objProduct.VatIncluded
         chkSellPriceEditable.Checked = objProduct.SellingPriceEditable
 
+        ' A product without a barcode or parent leaves these boxes blank, not those of the last one shown.
+        txtBarcode.Clear()
+        txtQtyPerUnit.Clear()
+        txtParentSku.Clear()
         If objProduct.Barcode <> "" Then
             txtBarcode.Text = objProduct.Barcode
             ' The quantity per unit is shown in the product's own quantity format.

@@ -58,7 +58,8 @@ Friend Module modLookUp
     Public Function fnSearchParty(Optional ByVal v_party_id As Integer = NULL_CODE, _
                                 Optional ByVal v_name As String = "", Optional ByVal v_phone As String = "", _
                                 Optional ByVal v_credit As Integer = NULL_CODE, _
-                                Optional ByVal v_intPartyType As Integer = NULL_CODE) As Collection
+                                Optional ByVal v_intPartyType As Integer = NULL_CODE, _
+                                Optional ByVal v_address As String = "") As Collection
 
         Dim v_cnt As Integer = 0
         fnSearchParty = New Collection
@@ -79,9 +80,13 @@ Friend Module modLookUp
 
         rsData = getRs(strSql, False)
         Do While Not rsData.EOF And v_cnt < 100
-            fnSearchParty.Add(New clsParty(rsData.Fields(0).Value))
+            Dim objParty As New clsParty(rsData.Fields(0).Value)
+            ' The address matches either address line, ignoring case, as the name does.
+            If v_address = "" OrElse InStr(LCase(objParty.Address1 & vbLf & objParty.Address2), LCase(v_address)) > 0 Then
+                fnSearchParty.Add(objParty)
+                v_cnt = v_cnt + 1
+            End If
             rsData.MoveNext()
-            v_cnt = v_cnt + 1
         Loop
         rsData.Close()
         If v_cnt > 0 Then

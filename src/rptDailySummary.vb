@@ -202,10 +202,11 @@ ErrHandler:
         frmError.showForm()
     End Sub
 
-    ''' <summary>
-    ''' The cash, credit and total sales boxes are not cleared here.
-    ''' </summary>
     Private Sub subClearAllFields()
+        txtCashSales.Clear()
+        txtCreditSales.Clear()
+        txtTotalSales.Clear()
+
         txtNetSalesRetail.Clear()
         txtNetSalesCost.Clear()
 

@@ -136,6 +136,17 @@ Public Class AdminTests
         Assert.Equal(0.0, objDay.SalesVat)
         Assert.Equal(1.0, CDbl(DbFixture.Scalar("select sum(amount) from vat_tran_data where wh_id = 9001 and tran_code = 24")))
         Assert.True(New IO.FileInfo(BackupFile).Length > 0)
+
+        ' The customer rating sums the rated month's bills of each customer (the month before,
+        ' or this month on its last day), and not those of the next month's first day.
+        Dim dtLast As Date = If(Today.AddDays(1).Day = 1, Today, Today.AddDays(1 - Today.Day).AddDays(-1))
+        NewParty(9005, clsParty.ePartyType.Customer)
+        execCmd("delete from sales_summary_cust where month_no = ?", dtLast.Year * 100 + dtLast.Month)
+        For Each dtBill As Date In {dtLast, dtLast.AddDays(1)}
+            execCmd("insert into sales_head (bill_no, party_id, pos_id, bill_date, bill_amount) values (nextval('sales_head_seq'), 9005, 9001, ?, ?)", dtBill, dtBill.Day)
+        Next
+        Assert.True(RunClosure(clsDailyJob.eStoreCloseJobs.CustomerRating, 9001))
+        Assert.Equal(CDbl(dtLast.Day), CDbl(DbFixture.Scalar("select bill_amount from sales_summary_cust where party_id = 9005")))
     End Sub
 
     ' The opening-stock job run again after more items were stocked adds them to this
@@ -295,6 +306,21 @@ Public Class AdminTests
         Dim colAcct As Collection = clsDailySummaryAcct.getDailyAcctSummary(9001, Today)
         Assert.Equal(21.0, CType(colAcct("1"), clsDailySummaryAcct).TranAmount)
         Assert.Equal(30.0, CType(colAcct("5"), clsDailySummaryAcct).TranAmount)
+
+        ' rptDailySummary at warehouse 9001: the closed day's sales, then the day before (not
+        ' closed), which shows none.
+        DbFixture.Login("iAdmin", 9001)
+        Try
+            Using objForm As New rptDailySummary()
+                objForm.Show()
+                objForm.cmdNext.PerformClick()
+                Assert.Equal("21.00", objForm.txtTotalSales.Text)
+                objForm.cmdPrevious.PerformClick()
+                Assert.Equal("", objForm.txtTotalSales.Text)
+            End Using
+        Finally
+            DbFixture.Login("iAdmin", 101)
+        End Try
     End Sub
 
     ' frmDailyBalSheetJob Start for a warehouse and date (the form shows the job statuses).

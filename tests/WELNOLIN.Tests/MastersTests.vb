@@ -28,6 +28,17 @@ Public Class MastersTests
         Assert.Equal("Masters item edited", New clsProduct(500101).longDesc)
         Assert.Equal(2, New clsProduct(500101).DiscountBitmap)
 
+        ' frmSkuMaster Edit: a product without a barcode, shown after one with a barcode, shows none.
+        NewProduct(500109, 1, 2)
+        Using objForm As New frmSkuMaster()
+            objForm.Show()
+            objForm.cboAction.SelectedItem = "Edit"
+            objForm.txtSku.Text = "500101" : LeaveBox(objForm.txtSku)
+            Assert.Equal("5001010001", objForm.txtBarcode.Text)
+            objForm.txtSku.Text = "500109" : LeaveBox(objForm.txtSku)
+            Assert.Equal("", objForm.txtBarcode.Text & objForm.txtQtyPerUnit.Text)
+        End Using
+
         Dim strReason As String = ""
         Assert.True(objEdit.CanBeDeleted(strReason))
         objEdit.Delete()
@@ -134,6 +145,15 @@ Public Class MastersTests
         ' The party lookup's search by phone and by type.
         Assert.Equal(5101, fnSearchParty(-256, "", "510510", -256, clsParty.ePartyType.Vendor)(1).Party_Id)
         Assert.Null(fnSearchParty(-256, "", "510510", -256, clsParty.ePartyType.Customer))
+        ' frmPartyLookUp Search with an address lists only the parties at that address.
+        Using objForm As New frmPartyLookUp()
+            objForm.txtPhone.Text = "510510" : objForm.txtAddress.Text = "main RD"
+            Raise(objForm, "cmdSearch_Click")
+            Assert.Equal(5101, objForm.grdPartyLookUp(0, 0).Value)
+            objForm.txtAddress.Text = "Other St"
+            Raise(objForm, "cmdSearch_Click")
+            Assert.Equal(0, objForm.grdPartyLookUp.Rows.Count)
+        End Using
     End Sub
 
     ' frmPartyMaster Edit: unticking Credit saves the customer as non-credit.

@@ -285,6 +285,10 @@ Public Class PurchaseTests
             frm.grdReturnItems(frm.colReturnQty.Index, 0).Value = 1 : frm.grdReturnItems(frm.colReturnQty.Index, 1).Value = 1
             LeaveBox(frm.txtReceiptNo)
             Assert.Equal(2, frm.grdReturnItems.RowCount)
+            ' A line updated from the edit region brings the grand total up to date.
+            frm.txtSku.Text = "202203" : frm.txtQty.Text = "1" : frm.txtCost.Text = "5"
+            Raise(frm, "cmdUpdateGrid_Click")
+            Assert.Equal("5.00", frm.txtGrandTotal.Text)
             frm.txtVAT.Text = "0.50"
             Raise(frm, "cmdSave_Click")
             LeaveBox(frm.txtReceiptNo)
