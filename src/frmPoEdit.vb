@@ -490,8 +490,6 @@ errHandler:
         End If
         txtStatus.Text = objOrdStatusEnum.getValue(gObjOrder.Status)
 
-        ' CInt rounds the subtotal to a whole number using banker's rounding. For example, 1234.50
-        ' becomes 1234 and 1235.50 becomes 1236.
         Call clsAudit.POEdit(CInt(objOrder.OrderNo), objOrder.SubTotal, objOrdStatusEnum.getValue(objOrder.Status))
         Call rv_global.CommitTransaction()
 
